@@ -1,0 +1,60 @@
+Imports AplikaciaWinDu
+
+Public Class frmEditDuMesacnaPlatba
+
+    ''' <summary>
+    ''' Binds nothing; only the constructor taking EditDetailParametre wires the fields to the
+    ''' record.
+    ''' </summary>
+    Public Sub New()
+
+        ' Toto volanie je vyžadované dizajnérom.
+        InitializeComponent()
+
+        ' Pridať akýkoľvek iný inicializačný kód po InitializeComponent().
+    End Sub
+    Public Sub New(ByVal EDP As SunSoft.Fw.Win.EditDetailParametre)
+        MyBase.New(EDP)
+        ' Toto volanie je vyžadované dizajnérom.
+        InitializeComponent()
+        ' Must follow InitializeComponent, because the bindings need the controls it creates.
+        Call InitProperties()
+        ' Pridať akýkoľvek iný inicializačný kód po InitializeComponent().
+    End Sub
+
+    ''' <summary>
+    ''' Binds each editor to its tDuMesacnaPlatba field, with all lookups sharing EditUnitOfWork.
+    ''' </summary>
+    Private Sub InitProperties()
+        'Field bindings
+        Call BindXpoTextEdit(CType(Me.BDateEditPlatnostOd, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.PlatnostOd.PropertyName)
+        Call BindXpoTextEdit(CType(Me.BDateEditPlatnostDo, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.PlatnostDo.PropertyName)
+        Call BindXpoTextEdit(CType(Me.BTextEditPopis, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.Popis.PropertyName)
+        Call BindXpoTextEdit(CType(Me.BCalcEditSuma, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.Suma.PropertyName)
+        Call BindXpoTextEdit(CType(Me.BSpinEditDenVMesiaci, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.DenVMesiaci.PropertyName)
+
+        'Enum lookup
+        Call BindEnumLookup(CType(BLookUpEditTyp, DevExpress.XtraEditors.LookUpEdit), GetType(eTypPlatby), tDuMesacnaPlatba.Fields.Typ.PropertyName)
+
+        'GridLookUp
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditRodinnyPrislusnik, DevExpress.XtraEditors.GridLookUpEdit), "MenoPriezvisko", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuOsoba)), BindProperty(tDuMesacnaPlatba.Fields.RodinnyPrislusnik), New String() {"Meno", "Priezvisko"})
+        ' This editor holds the account (Ucet); the payment type is the enum lookup
+        ' BLookUpEditTyp.
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditTypPlatby, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuUcet)), BindProperty(tDuMesacnaPlatba.Fields.Ucet), New String() {"Nazov"})
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditHlavnaKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuKategoria)), BindProperty(tDuMesacnaPlatba.Fields.HlavnaKategoria), New String() {"Nazov"})
+        ' Starts with every subcategory; the main-category handler below narrows it.
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditPodKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPodKategoria)), BindProperty(tDuMesacnaPlatba.Fields.PodKategoria), New String() {"Nazov"})
+
+        'Panels
+        Call InitPanels()
+    End Sub
+
+    Private Sub BGridLookUpEditHlavnaKategoria_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BGridLookUpEditHlavnaKategoria.EditValueChanged
+        ' A DBNull value leaves the previous subcategory list in place.
+        If Not BGridLookUpEditHlavnaKategoria Is Nothing AndAlso (Not IsDBNull(BGridLookUpEditHlavnaKategoria.EditValue)) Then
+            ' Rebuilds the subcategory list on every change, keeping only rows whose
+            ' HlavnaKategoria matches the chosen category's Oid.
+            Me.BGridLookUpEditPodKategoria.Properties.DataSource = New SunSoft.Fw.Data.XPCollectionSun(EditUnitOfWork, GetType(tDuPodKategoria), DevExpress.Data.Filtering.CriteriaOperator.Parse("HlavnaKategoria=? ", CType(BGridLookUpEditHlavnaKategoria.EditValue, tDuKategoria).Oid))
+        End If
+    End Sub
+End Class

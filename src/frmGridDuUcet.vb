@@ -1,0 +1,30 @@
+Imports DevExpress.Xpo
+Imports SunSoft.Fw.Data
+Imports SunSoft.Fw.Win
+
+Public Class frmGridDuUcet
+
+    Public Sub New(ByVal lAplikaciaWin As AplikaciaWin, ByVal lGridFormParam As GridFormParametre)
+        MyBase.New(lAplikaciaWin, lGridFormParam)
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+        ' Add any initialization after the InitializeComponent() call.
+    End Sub
+    Public Sub New(ByVal lAplikaciaWin As AplikaciaWin)
+        MyBase.New(lAplikaciaWin)
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+        ' Add any initialization after the InitializeComponent() call.
+    End Sub
+    Private Sub GridHS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim Uow As New UnitOfWorkDu(AplikaciaData)
+        Dim xpCollection As New XPServerCollectionSourceSun(Uow, GetType(tDuUcet))
+        ' Semicolon-separated property names of tDuUcet; if a property is renamed, this string
+        ' must change too, because the compiler does not check it.
+        xpCollection.DisplayablePropertiesSun = "Nazov;Popis"
+
+        ' Rows open frmEditDuUcet for editing.
+        UPanelGridDuTypPlatby.InitAsParent(xpCollection, GetType(frmEditDuUcet), AplikaciaWin, False)
+    End Sub
+
+End Class
