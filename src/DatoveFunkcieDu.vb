@@ -37,16 +37,16 @@ Friend Class DatoveFunkcieDu
     ''' Main categories are created before subcategories because each subcategory link looks up its
     ''' main category by Nazov.
     ''' </summary>
-    Public Shared Sub ImportCiselnikovDu(ByVal lAplikaciaData As SunSoft.Fw.Data.AplikaciaData)
+    Public Shared Sub ImportCiselnikovDu(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
         VytvorRodinnyPrislusnik(lAplikaciaData)
         VytvorTypPlatby(lAplikaciaData)
         VytvorHlavnuKategoriu(lAplikaciaData)
         VytvorPodKategoria(lAplikaciaData)
     End Sub
 
-    Public Shared Sub VytvorRodinnyPrislusnik(ByVal lAplikaciaData As SunSoft.Fw.Data.AplikaciaData)
+    Public Shared Sub VytvorRodinnyPrislusnik(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
         ' Each row gives values in the column order Meno, Priezvisko; the surname is left empty.
-        Dim vTabulka As New SunSoft.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {"Meno", "Priezvisko"}, GetType(tDuOsoba), New UnitOfWorkDu(lAplikaciaData))
+        Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {"Meno", "Priezvisko"}, GetType(tDuOsoba), New UnitOfWorkDu(lAplikaciaData))
 
         With vTabulka
             .PridajRiadok("Otec", "")
@@ -57,8 +57,8 @@ Friend Class DatoveFunkcieDu
 
     End Sub
 
-    Public Shared Sub VytvorTypPlatby(ByVal lAplikaciaData As SunSoft.Fw.Data.AplikaciaData)
-        Dim vTabulka As New SunSoft.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {STR_Nazov}, GetType(tDuUcet), New UnitOfWorkDu(lAplikaciaData))
+    Public Shared Sub VytvorTypPlatby(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
+        Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {STR_Nazov}, GetType(tDuUcet), New UnitOfWorkDu(lAplikaciaData))
 
 
         With vTabulka
@@ -70,8 +70,8 @@ Friend Class DatoveFunkcieDu
     End Sub
 
 
-    Public Shared Sub VytvorHlavnuKategoriu(ByVal lAplikaciaData As SunSoft.Fw.Data.AplikaciaData)
-        Dim vTabulka As New SunSoft.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {STR_Nazov}, GetType(tDuKategoria), New UnitOfWorkDu(lAplikaciaData))
+    Public Shared Sub VytvorHlavnuKategoriu(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
+        Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {STR_Nazov}, GetType(tDuKategoria), New UnitOfWorkDu(lAplikaciaData))
 
 
         With vTabulka
@@ -87,8 +87,8 @@ Friend Class DatoveFunkcieDu
 
     End Sub
 
-    Public Shared Sub VytvorPodKategoria(ByVal lAplikaciaData As SunSoft.Fw.Data.AplikaciaData)
-        Dim vTabulka As New SunSoft.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {STR_Nazov}, GetType(tDuPodKategoria), New UnitOfWorkDu(lAplikaciaData))
+    Public Shared Sub VytvorPodKategoria(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
+        Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, True, {STR_Nazov}, GetType(tDuPodKategoria), New UnitOfWorkDu(lAplikaciaData))
 
         ' Each row is added and then linked by its own Nazov, so a link must follow the
         ' PridajRiadok that creates the row it names.
@@ -141,7 +141,7 @@ Friend Class DatoveFunkcieDu
     ''' This is not called from ImportCiselnikovDu. It links to "Otec" and "Banka", so
     ''' VytvorRodinnyPrislusnik and VytvorTypPlatby must have run first.
     ''' </summary>
-    Public Shared Sub VytvorOpakovanuAkciu(ByVal lAplikaciaData As SunSoft.Fw.Data.AplikaciaData)
+    Public Shared Sub VytvorOpakovanuAkciu(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
         Dim vUoW As New UnitOfWorkDu(lAplikaciaData)
 
         Dim vUdrzbovaciAid As Boolean = True
@@ -154,7 +154,7 @@ Friend Class DatoveFunkcieDu
         lRiadok = vUoW.FindObject(Of tDuMesacnaPlatba)(DevExpress.Data.Filtering.CriteriaOperator.Parse("[Popis] = ? ", "Vyplata"))
 
         If lRiadok Is Nothing Then
-            Dim vTabulka As New SunSoft.Fw.Data.TabulkaCiselnika(lAplikaciaData, vUdrzbovaciAid, {"Popis", "Suma"}, GetType(tDuMesacnaPlatba), vUoW)
+            Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, vUdrzbovaciAid, {"Popis", "Suma"}, GetType(tDuMesacnaPlatba), vUoW)
 
             With vTabulka
                 ' Values follow the column order Popis, Suma. The amount is passed as text.

@@ -291,7 +291,7 @@ Public Class DatoveGeneracneFunkcie
             '--Pre kriok vsetky poloziek v zostatkoch spocitat v dennniku potom vyplnit 
             'Vynuluje hodnoty z prihod a vydaj a zostatok
             PrediducziZostatok = Nothing
-            If ZaxCollectionZaznamyZostatky.Count = 0 Then
+            If ZaxCollectionZaznamyZostatky.Count > 0 Then
                 Dim prvyzoznam As tDuZostatok = ZaxCollectionZaznamyZostatky.Object(0)
                 ' All rows are zeroed before re-summing, so months without journal entries end at
                 ' zero instead of keeping stale sums.

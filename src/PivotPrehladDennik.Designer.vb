@@ -2,6 +2,6 @@ Option Strict On
 Option Explicit On
 
 Partial Class PivotPrehladDennik
-    Inherits SunSoft.Fw.Win.PivotPrehladBase
+    Inherits ObneDor.Fw.Win.PivotPrehladBase
 
 End Class

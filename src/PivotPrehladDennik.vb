@@ -1,10 +1,10 @@
 Option Strict On
 Option Explicit On
 
-Imports SunSoft.Fw
-Imports SunSoft.Fw.Base
-Imports SunSoft.Fw.Data
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw
+Imports ObneDor.Fw.Base
+Imports ObneDor.Fw.Data
+Imports ObneDor.Fw.Win
 Imports DevExpress.Xpo
 Imports DevExpress.XtraLayout
 

@@ -1,8 +1,8 @@
 Option Strict On
 Option Explicit On
 
-Imports SunSoft.Fw.win
-Imports SunSoft.Fw.Base
+Imports ObneDor.Fw.Win
+Imports ObneDor.Fw.Base
 Module Start
     ''' <summary>
     ''' Windows Forms needs a single-threaded apartment on the UI thread.
@@ -14,7 +14,7 @@ Module Start
 
         dat = New AplikaciaDataDu(eAplikaciaTyp.DomaceUctovnictvo)
         ' Configured on dat before dat is passed to the application object.
-        dat.AutoDatabaseStart = New SunSoft.Fw.Base.DatabaseAutoStart("DomaceUctovnictvo", "DomaceUctovnictvo")
+        dat.AutoDatabaseStart = New ObneDor.Fw.Base.DatabaseAutoStart("DomaceUctovnictvo", "DomaceUctovnictvo")
         app = New AplikaciaWinDu(dat)
         app.Start(New frmMDI)
     End Sub

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditDuDennik
-    Inherits SunSoft.Fw.Win._frmEditDetail
+    Inherits ObneDor.Fw.Win._frmEditDetail
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,39 +19,39 @@ Partial Class frmEditDuDennik
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim LookUpEditFunkcie1 As SunSoft.Fw.Win.LookUpEditFunkcie = New SunSoft.Fw.Win.LookUpEditFunkcie
-        Dim LookUpEditFunkcie2 As SunSoft.Fw.Win.LookUpEditFunkcie
-        Dim LookUpEditFunkcie3 As SunSoft.Fw.Win.LookUpEditFunkcie
-        Dim LookUpEditFunkcie4 As SunSoft.Fw.Win.LookUpEditFunkcie
-        Dim LookUpEditFunkcie5 As SunSoft.Fw.Win.LookUpEditFunkcie
+        Dim LookUpEditFunkcie1 As ObneDor.Fw.Win.LookUpEditFunkcie = New ObneDor.Fw.Win.LookUpEditFunkcie
+        Dim LookUpEditFunkcie2 As ObneDor.Fw.Win.LookUpEditFunkcie
+        Dim LookUpEditFunkcie3 As ObneDor.Fw.Win.LookUpEditFunkcie
+        Dim LookUpEditFunkcie4 As ObneDor.Fw.Win.LookUpEditFunkcie
+        Dim LookUpEditFunkcie5 As ObneDor.Fw.Win.LookUpEditFunkcie
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmEditDuDennik))
         Dim SerializableAppearanceObject3 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
         Dim SerializableAppearanceObject4 As DevExpress.Utils.SerializableAppearanceObject
         Dim SerializableAppearanceObject7 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
-        LookUpEditFunkcie2 = New SunSoft.Fw.Win.LookUpEditFunkcie
+        LookUpEditFunkcie2 = New ObneDor.Fw.Win.LookUpEditFunkcie
         Dim SerializableAppearanceObject1 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
         Dim SerializableAppearanceObject8 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
-        LookUpEditFunkcie3 = New SunSoft.Fw.Win.LookUpEditFunkcie
+        LookUpEditFunkcie3 = New ObneDor.Fw.Win.LookUpEditFunkcie
         Dim SerializableAppearanceObject2 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
         Dim SerializableAppearanceObject9 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
-        LookUpEditFunkcie4 = New SunSoft.Fw.Win.LookUpEditFunkcie
+        LookUpEditFunkcie4 = New ObneDor.Fw.Win.LookUpEditFunkcie
         Dim SerializableAppearanceObject5 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
         Dim SerializableAppearanceObject6 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
-        LookUpEditFunkcie5 = New SunSoft.Fw.Win.LookUpEditFunkcie
+        LookUpEditFunkcie5 = New ObneDor.Fw.Win.LookUpEditFunkcie
         Dim SerializableAppearanceObject10 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject
         SerializableAppearanceObject4 = New DevExpress.Utils.SerializableAppearanceObject
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl
-        Me.BLookUpEditXnoPreddefinovana = New SunSoft.Fw.Win.bLookUpEditXno
-        Me.BLookUpEditPodkategoria = New SunSoft.Fw.Win.bLookUpEdit
-        Me.BGridLookUpEditTypPlatby = New SunSoft.Fw.Win.bLookUpEditXno
-        Me.BGridLookUpEditRodinnyPrislusnik = New SunSoft.Fw.Win.bLookUpEditXno
-        Me.BSimpleButtonDoPreddef = New SunSoft.Fw.Win.bSimpleButton
-        Me.BGridLookUpEditHlavnaKategoria = New SunSoft.Fw.Win.bLookUpEditXno
-        Me.BLookUpEditXnoPozicka = New SunSoft.Fw.Win.bLookUpEditXno
-        Me.BCalcEditVydaj = New SunSoft.Fw.Win.bCalcEdit
-        Me.BCalcEditPrijem = New SunSoft.Fw.Win.bCalcEdit
-        Me.BTextEditPopis = New SunSoft.Fw.Win.bTextEdit
-        Me.BDateEditDatum = New SunSoft.Fw.Win.bDateEdit
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
+        Me.BLookUpEditXnoPreddefinovana = New ObneDor.Fw.Win.bLookUpEditXno
+        Me.BLookUpEditPodkategoria = New ObneDor.Fw.Win.bLookUpEdit
+        Me.BGridLookUpEditTypPlatby = New ObneDor.Fw.Win.bLookUpEditXno
+        Me.BGridLookUpEditRodinnyPrislusnik = New ObneDor.Fw.Win.bLookUpEditXno
+        Me.BSimpleButtonDoPreddef = New ObneDor.Fw.Win.bSimpleButton
+        Me.BGridLookUpEditHlavnaKategoria = New ObneDor.Fw.Win.bLookUpEditXno
+        Me.BLookUpEditXnoPozicka = New ObneDor.Fw.Win.bLookUpEditXno
+        Me.BCalcEditVydaj = New ObneDor.Fw.Win.bCalcEdit
+        Me.BCalcEditPrijem = New ObneDor.Fw.Win.bCalcEdit
+        Me.BTextEditPopis = New ObneDor.Fw.Win.bTextEdit
+        Me.BDateEditDatum = New ObneDor.Fw.Win.bDateEdit
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlGroup2 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlItem5 = New DevExpress.XtraLayout.LayoutControlItem
@@ -148,7 +148,7 @@ Partial Class frmEditDuDennik
         Me.BLookUpEditXnoPreddefinovana.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
         Me.BLookUpEditXnoPreddefinovana.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.BLookUpEditXnoPreddefinovana.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.BLookUpEditXnoPreddefinovana.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPreddefinovana.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject3, "Nový záznam", SunSoft.Fw.Win.EditMod.Novy, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPreddefinovana.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject7, "Oprava záznamu", SunSoft.Fw.Win.EditMod.Oprava, Nothing, True)})
+        Me.BLookUpEditXnoPreddefinovana.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPreddefinovana.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject3, "Nový záznam", ObneDor.Fw.Win.EditMod.NovyZaznam, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPreddefinovana.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject7, "Oprava záznamu", ObneDor.Fw.Win.EditMod.OpravaZaznamu, Nothing, True)})
         Me.BLookUpEditXnoPreddefinovana.Properties.NullText = "-"
         Me.BLookUpEditXnoPreddefinovana.Size = New System.Drawing.Size(160, 22)
         Me.BLookUpEditXnoPreddefinovana.StyleController = Me.BLayoutControl1
@@ -180,7 +180,7 @@ Partial Class frmEditDuDennik
         Me.BGridLookUpEditTypPlatby.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
         Me.BGridLookUpEditTypPlatby.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.BGridLookUpEditTypPlatby.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.BGridLookUpEditTypPlatby.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditTypPlatby.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject1, "Nový záznam", SunSoft.Fw.Win.EditMod.Novy, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditTypPlatby.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject8, "Oprava záznamu", SunSoft.Fw.Win.EditMod.Oprava, Nothing, True)})
+        Me.BGridLookUpEditTypPlatby.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditTypPlatby.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject1, "Nový záznam", ObneDor.Fw.Win.EditMod.NovyZaznam, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditTypPlatby.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject8, "Oprava záznamu", ObneDor.Fw.Win.EditMod.OpravaZaznamu, Nothing, True)})
         Me.BGridLookUpEditTypPlatby.Properties.NullText = "-"
         Me.BGridLookUpEditTypPlatby.Size = New System.Drawing.Size(143, 22)
         Me.BGridLookUpEditTypPlatby.StyleController = Me.BLayoutControl1
@@ -197,7 +197,7 @@ Partial Class frmEditDuDennik
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.BGridLookUpEditRodinnyPrislusnik.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditRodinnyPrislusnik.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject2, "Nový záznam", SunSoft.Fw.Win.EditMod.Novy, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditRodinnyPrislusnik.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject9, "Oprava záznamu", SunSoft.Fw.Win.EditMod.Oprava, Nothing, True)})
+        Me.BGridLookUpEditRodinnyPrislusnik.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditRodinnyPrislusnik.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject2, "Nový záznam", ObneDor.Fw.Win.EditMod.NovyZaznam, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditRodinnyPrislusnik.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject9, "Oprava záznamu", ObneDor.Fw.Win.EditMod.OpravaZaznamu, Nothing, True)})
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.NullText = "-"
         Me.BGridLookUpEditRodinnyPrislusnik.Size = New System.Drawing.Size(144, 22)
         Me.BGridLookUpEditRodinnyPrislusnik.StyleController = Me.BLayoutControl1
@@ -224,7 +224,7 @@ Partial Class frmEditDuDennik
         Me.BGridLookUpEditHlavnaKategoria.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
         Me.BGridLookUpEditHlavnaKategoria.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.BGridLookUpEditHlavnaKategoria.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.BGridLookUpEditHlavnaKategoria.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditHlavnaKategoria.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject5, "Nový záznam", SunSoft.Fw.Win.EditMod.Novy, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditHlavnaKategoria.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject6, "Oprava záznamu", SunSoft.Fw.Win.EditMod.Oprava, Nothing, True)})
+        Me.BGridLookUpEditHlavnaKategoria.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditHlavnaKategoria.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject5, "Nový záznam", ObneDor.Fw.Win.EditMod.NovyZaznam, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BGridLookUpEditHlavnaKategoria.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject6, "Oprava záznamu", ObneDor.Fw.Win.EditMod.OpravaZaznamu, Nothing, True)})
         Me.BGridLookUpEditHlavnaKategoria.Properties.NullText = "-"
         Me.BGridLookUpEditHlavnaKategoria.Size = New System.Drawing.Size(144, 22)
         Me.BGridLookUpEditHlavnaKategoria.StyleController = Me.BLayoutControl1
@@ -241,7 +241,7 @@ Partial Class frmEditDuDennik
         Me.BLookUpEditXnoPozicka.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
         Me.BLookUpEditXnoPozicka.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.BLookUpEditXnoPozicka.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.BLookUpEditXnoPozicka.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPozicka.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject10, "Nový záznam", SunSoft.Fw.Win.EditMod.Novy, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPozicka.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject4, "Oprava záznamu", SunSoft.Fw.Win.EditMod.Oprava, Nothing, True)})
+        Me.BLookUpEditXnoPozicka.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear), New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPozicka.Properties.Buttons"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject10, "Nový záznam", ObneDor.Fw.Win.EditMod.NovyZaznam, Nothing, True), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "", -1, True, True, False, DevExpress.XtraEditors.ImageLocation.MiddleCenter, CType(resources.GetObject("BLookUpEditXnoPozicka.Properties.Buttons1"), System.Drawing.Image), New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject4, "Oprava záznamu", ObneDor.Fw.Win.EditMod.OpravaZaznamu, Nothing, True)})
         Me.BLookUpEditXnoPozicka.Properties.NullText = "-"
         Me.BLookUpEditXnoPozicka.Size = New System.Drawing.Size(377, 22)
         Me.BLookUpEditXnoPozicka.StyleController = Me.BLayoutControl1
@@ -559,33 +559,33 @@ Partial Class frmEditDuDennik
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents BTextEditPopis As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents BDateEditDatum As SunSoft.Fw.Win.bDateEdit
+    Friend WithEvents BTextEditPopis As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents BDateEditDatum As ObneDor.Fw.Win.bDateEdit
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BCalcEditVydaj As SunSoft.Fw.Win.bCalcEdit
-    Friend WithEvents BCalcEditPrijem As SunSoft.Fw.Win.bCalcEdit
+    Friend WithEvents BCalcEditVydaj As ObneDor.Fw.Win.bCalcEdit
+    Friend WithEvents BCalcEditPrijem As ObneDor.Fw.Win.bCalcEdit
     Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BLookUpEditXnoPozicka As SunSoft.Fw.Win.bLookUpEditXno
+    Friend WithEvents BLookUpEditXnoPozicka As ObneDor.Fw.Win.bLookUpEditXno
     Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BGridLookUpEditHlavnaKategoria As SunSoft.Fw.Win.bLookUpEditXno
+    Friend WithEvents BGridLookUpEditHlavnaKategoria As ObneDor.Fw.Win.bLookUpEditXno
     Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BGridLookUpEditTypPlatby As SunSoft.Fw.Win.bLookUpEditXno
-    Friend WithEvents BGridLookUpEditRodinnyPrislusnik As SunSoft.Fw.Win.bLookUpEditXno
+    Friend WithEvents BGridLookUpEditTypPlatby As ObneDor.Fw.Win.bLookUpEditXno
+    Friend WithEvents BGridLookUpEditRodinnyPrislusnik As ObneDor.Fw.Win.bLookUpEditXno
     Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents BLookUpEditXnoPreddefinovana As SunSoft.Fw.Win.bLookUpEditXno
-    Friend WithEvents BLookUpEditPodkategoria As SunSoft.Fw.Win.bLookUpEdit
+    Friend WithEvents BLookUpEditXnoPreddefinovana As ObneDor.Fw.Win.bLookUpEditXno
+    Friend WithEvents BLookUpEditPodkategoria As ObneDor.Fw.Win.bLookUpEdit
     Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BSimpleButtonDoPreddef As SunSoft.Fw.Win.bSimpleButton
+    Friend WithEvents BSimpleButtonDoPreddef As ObneDor.Fw.Win.bSimpleButton
     Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents SimpleSeparator1 As DevExpress.XtraLayout.SimpleSeparator

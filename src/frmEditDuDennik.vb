@@ -1,6 +1,6 @@
-Imports SunSoft.Fw.Data
-Imports SunSoft.Fw.Win
-Imports SunSoft.Fw.Win.SpolFun
+Imports ObneDor.Fw.Data
+Imports ObneDor.Fw.Win
+Imports ObneDor.Fw.Win.SpolFun
 Imports AplikaciaWinDu
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.Data.Filtering
@@ -69,10 +69,10 @@ Public Class frmEditDuDennik
                       "Popis", _
                       New XPCollectionSun(EditUnitOfWork, GetType(tDuPreddefinovana)), _
                       "Preddefinovana!", _
-                      New String() {"Popis", "Prijem", "Vydaj", "Kategoria.Nazov"})
+                      New String() {"Popis", "Prijem", "Vydaj", "HlavnaKategoria.Nazov"})
 
 
-        If EditMod = EditMod.Oprava Then
+        If EditMod = EditMod.OpravaZaznamu Then
             TrebaRefreshGridu = True
         End If
 
@@ -116,7 +116,7 @@ Public Class frmEditDuDennik
         Dim Pred As tDuPreddefinovana
         ' Templates only fill new records; when editing an existing one, choosing a template
         ' changes nothing.
-        If EditMod = EditMod.Oprava Then Exit Sub
+        If EditMod = EditMod.OpravaZaznamu Then Exit Sub
         If IsDBNull(BLookUpEditXnoPreddefinovana.EditValue) Then
             DennikClear()
             BSimpleButtonDoPreddef.Text = "Pridať do preddefinovaných"
@@ -182,7 +182,7 @@ Public Class frmEditDuDennik
     ''' A loan created from this lookup takes its start date and name from the journal record.
     ''' </summary>
     Private Sub BLookUpEditXnoPozicka_BeforeEditFormShowDialog(ByRef EditForm As _frmEditDetail) Handles BLookUpEditXnoPozicka.BeforeEditFormShowDialog
-        If EditForm.EditMod = EditMod.Novy Then
+        If EditForm.EditMod = EditMod.NovyZaznam Then
             Dim EditFormEx As frmEditDuPozicka = CType(EditForm, frmEditDuPozicka)
             Dim Pozicka As tDuPozicka = CType(EditFormEx.EditObject, tDuPozicka)
             Pozicka.DatumZaciatok = EditObjectDennik.Datum

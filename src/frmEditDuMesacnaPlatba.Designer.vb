@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditDuMesacnaPlatba
-    Inherits SunSoft.Fw.Win._frmEditDetail
+    Inherits ObneDor.Fw.Win._frmEditDetail
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,23 +19,23 @@ Partial Class frmEditDuMesacnaPlatba
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl
-        Me.BGridLookUpEdit1 = New SunSoft.Fw.Win.bGridLookUpEdit
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
+        Me.BGridLookUpEdit1 = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.GridView4 = New DevExpress.XtraGrid.Views.Grid.GridView
-        Me.BLookUpEditTyp = New SunSoft.Fw.Win.bLookUpEdit
-        Me.BSpinEditDenVMesiaci = New SunSoft.Fw.Win.bSpinEdit
-        Me.BDateEditPlatnostDo = New SunSoft.Fw.Win.bDateEdit
-        Me.BCalcEditSuma = New SunSoft.Fw.Win.bCalcEdit
-        Me.BGridLookUpEditPodKategoria = New SunSoft.Fw.Win.bGridLookUpEdit
+        Me.BLookUpEditTyp = New ObneDor.Fw.Win.bLookUpEdit
+        Me.BSpinEditDenVMesiaci = New ObneDor.Fw.Win.bSpinEdit
+        Me.BDateEditPlatnostDo = New ObneDor.Fw.Win.bDateEdit
+        Me.BCalcEditSuma = New ObneDor.Fw.Win.bCalcEdit
+        Me.BGridLookUpEditPodKategoria = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.GridView3 = New DevExpress.XtraGrid.Views.Grid.GridView
-        Me.BGridLookUpEditHlavnaKategoria = New SunSoft.Fw.Win.bGridLookUpEdit
+        Me.BGridLookUpEditHlavnaKategoria = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.GridView2 = New DevExpress.XtraGrid.Views.Grid.GridView
-        Me.BGridLookUpEditTypPlatby = New SunSoft.Fw.Win.bGridLookUpEdit
+        Me.BGridLookUpEditTypPlatby = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView
-        Me.BGridLookUpEditRodinnyPrislusnik = New SunSoft.Fw.Win.bGridLookUpEdit
+        Me.BGridLookUpEditRodinnyPrislusnik = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.BGridLookUpEdit1View = New DevExpress.XtraGrid.Views.Grid.GridView
-        Me.BTextEditPopis = New SunSoft.Fw.Win.bTextEdit
-        Me.BDateEditPlatnostOd = New SunSoft.Fw.Win.bDateEdit
+        Me.BTextEditPopis = New ObneDor.Fw.Win.bTextEdit
+        Me.BDateEditPlatnostOd = New ObneDor.Fw.Win.bDateEdit
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem
         Me.LayoutControlItem3 = New DevExpress.XtraLayout.LayoutControlItem
@@ -556,20 +556,20 @@ Partial Class frmEditDuMesacnaPlatba
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents BTextEditPopis As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents BDateEditPlatnostOd As SunSoft.Fw.Win.bDateEdit
+    Friend WithEvents BTextEditPopis As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents BDateEditPlatnostOd As ObneDor.Fw.Win.bDateEdit
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BCalcEditSuma As SunSoft.Fw.Win.bCalcEdit
-    Friend WithEvents BGridLookUpEditPodKategoria As SunSoft.Fw.Win.bGridLookUpEdit
+    Friend WithEvents BCalcEditSuma As ObneDor.Fw.Win.bCalcEdit
+    Friend WithEvents BGridLookUpEditPodKategoria As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents BGridLookUpEditHlavnaKategoria As SunSoft.Fw.Win.bGridLookUpEdit
+    Friend WithEvents BGridLookUpEditHlavnaKategoria As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents BGridLookUpEditTypPlatby As SunSoft.Fw.Win.bGridLookUpEdit
+    Friend WithEvents BGridLookUpEditTypPlatby As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents BGridLookUpEditRodinnyPrislusnik As SunSoft.Fw.Win.bGridLookUpEdit
+    Friend WithEvents BGridLookUpEditRodinnyPrislusnik As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents BGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
@@ -578,13 +578,13 @@ Partial Class frmEditDuMesacnaPlatba
     Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents SimpleSeparator1 As DevExpress.XtraLayout.SimpleSeparator
-    Friend WithEvents BDateEditPlatnostDo As SunSoft.Fw.Win.bDateEdit
+    Friend WithEvents BDateEditPlatnostDo As ObneDor.Fw.Win.bDateEdit
     Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BSpinEditDenVMesiaci As SunSoft.Fw.Win.bSpinEdit
+    Friend WithEvents BSpinEditDenVMesiaci As ObneDor.Fw.Win.bSpinEdit
     Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BLookUpEditTyp As SunSoft.Fw.Win.bLookUpEdit
+    Friend WithEvents BLookUpEditTyp As ObneDor.Fw.Win.bLookUpEdit
     Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BGridLookUpEdit1 As SunSoft.Fw.Win.bGridLookUpEdit
+    Friend WithEvents BGridLookUpEdit1 As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup

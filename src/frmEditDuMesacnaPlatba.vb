@@ -13,7 +13,7 @@ Public Class frmEditDuMesacnaPlatba
 
         ' Pridať akýkoľvek iný inicializačný kód po InitializeComponent().
     End Sub
-    Public Sub New(ByVal EDP As SunSoft.Fw.Win.EditDetailParametre)
+    Public Sub New(ByVal EDP As ObneDor.Fw.Win.EditDetailParametre)
         MyBase.New(EDP)
         ' Toto volanie je vyžadované dizajnérom.
         InitializeComponent()
@@ -37,13 +37,13 @@ Public Class frmEditDuMesacnaPlatba
         Call BindEnumLookup(CType(BLookUpEditTyp, DevExpress.XtraEditors.LookUpEdit), GetType(eTypPlatby), tDuMesacnaPlatba.Fields.Typ.PropertyName)
 
         'GridLookUp
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditRodinnyPrislusnik, DevExpress.XtraEditors.GridLookUpEdit), "MenoPriezvisko", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuOsoba)), BindProperty(tDuMesacnaPlatba.Fields.RodinnyPrislusnik), New String() {"Meno", "Priezvisko"})
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditRodinnyPrislusnik, DevExpress.XtraEditors.GridLookUpEdit), "MenoPriezvisko", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuOsoba)), BindProperty(tDuMesacnaPlatba.Fields.RodinnyPrislusnik), New String() {"Meno", "Priezvisko"})
         ' This editor holds the account (Ucet); the payment type is the enum lookup
         ' BLookUpEditTyp.
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditTypPlatby, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuUcet)), BindProperty(tDuMesacnaPlatba.Fields.Ucet), New String() {"Nazov"})
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditHlavnaKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuKategoria)), BindProperty(tDuMesacnaPlatba.Fields.HlavnaKategoria), New String() {"Nazov"})
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditTypPlatby, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuUcet)), BindProperty(tDuMesacnaPlatba.Fields.Ucet), New String() {"Nazov"})
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditHlavnaKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuKategoria)), BindProperty(tDuMesacnaPlatba.Fields.HlavnaKategoria), New String() {"Nazov"})
         ' Starts with every subcategory; the main-category handler below narrows it.
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditPodKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New SunSoft.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPodKategoria)), BindProperty(tDuMesacnaPlatba.Fields.PodKategoria), New String() {"Nazov"})
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditPodKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPodKategoria)), BindProperty(tDuMesacnaPlatba.Fields.PodKategoria), New String() {"Nazov"})
 
         'Panels
         Call InitPanels()
@@ -54,7 +54,7 @@ Public Class frmEditDuMesacnaPlatba
         If Not BGridLookUpEditHlavnaKategoria Is Nothing AndAlso (Not IsDBNull(BGridLookUpEditHlavnaKategoria.EditValue)) Then
             ' Rebuilds the subcategory list on every change, keeping only rows whose
             ' HlavnaKategoria matches the chosen category's Oid.
-            Me.BGridLookUpEditPodKategoria.Properties.DataSource = New SunSoft.Fw.Data.XPCollectionSun(EditUnitOfWork, GetType(tDuPodKategoria), DevExpress.Data.Filtering.CriteriaOperator.Parse("HlavnaKategoria=? ", CType(BGridLookUpEditHlavnaKategoria.EditValue, tDuKategoria).Oid))
+            Me.BGridLookUpEditPodKategoria.Properties.DataSource = New ObneDor.Fw.Data.XPCollectionSun(EditUnitOfWork, GetType(tDuPodKategoria), DevExpress.Data.Filtering.CriteriaOperator.Parse("HlavnaKategoria=? ", CType(BGridLookUpEditHlavnaKategoria.EditValue, tDuKategoria).Oid))
         End If
     End Sub
 End Class

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditDuOsoba
-    Inherits SunSoft.Fw.Win._frmEditDetail
+    Inherits ObneDor.Fw.Win._frmEditDetail
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,9 +19,9 @@ Partial Class frmEditDuOsoba
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl()
-        Me.BTextEditPriezvisko = New SunSoft.Fw.Win.bTextEdit()
-        Me.BTextEditMeno = New SunSoft.Fw.Win.bTextEdit()
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl()
+        Me.BTextEditPriezvisko = New ObneDor.Fw.Win.bTextEdit()
+        Me.BTextEditMeno = New ObneDor.Fw.Win.bTextEdit()
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
@@ -157,10 +157,10 @@ Partial Class frmEditDuOsoba
         Me.ResumeLayout(false)
 
 End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents BTextEditPriezvisko As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents BTextEditMeno As SunSoft.Fw.Win.bTextEdit
+    Friend WithEvents BTextEditPriezvisko As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents BTextEditMeno As ObneDor.Fw.Win.bTextEdit
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup

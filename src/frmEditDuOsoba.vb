@@ -1,4 +1,4 @@
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw.Win
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraLayout
 

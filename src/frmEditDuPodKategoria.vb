@@ -1,8 +1,8 @@
-Imports SunSoft.Fw.Base
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw.Base
+Imports ObneDor.Fw.Win
 
 Public Class frmEditDuPodKategoria
-    Inherits SunSoft.Fw.Win._frmEditDetail
+    Inherits ObneDor.Fw.Win._frmEditDetail
 
     Sub New()
 

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditDuPozicka
-    Inherits SunSoft.Fw.Win._frmEditDetail
+    Inherits ObneDor.Fw.Win._frmEditDetail
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,14 +19,14 @@ Partial Class frmEditDuPozicka
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl
-        Me.BCalcEditSuma = New SunSoft.Fw.Win.bCalcEdit
-        Me.BCalcEditZostatok = New SunSoft.Fw.Win.bCalcEdit
-        Me.BLookUpEditTyp = New SunSoft.Fw.Win.bLookUpEdit
-        Me.BDateEditKoniec = New SunSoft.Fw.Win.bDateEdit
-        Me.BDateEditZaciatok = New SunSoft.Fw.Win.bDateEdit
-        Me.BTextEditKomu = New SunSoft.Fw.Win.bTextEdit
-        Me.BTextEditNazov = New SunSoft.Fw.Win.bTextEdit
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
+        Me.BCalcEditSuma = New ObneDor.Fw.Win.bCalcEdit
+        Me.BCalcEditZostatok = New ObneDor.Fw.Win.bCalcEdit
+        Me.BLookUpEditTyp = New ObneDor.Fw.Win.bLookUpEdit
+        Me.BDateEditKoniec = New ObneDor.Fw.Win.bDateEdit
+        Me.BDateEditZaciatok = New ObneDor.Fw.Win.bDateEdit
+        Me.BTextEditKomu = New ObneDor.Fw.Win.bTextEdit
+        Me.BTextEditNazov = New ObneDor.Fw.Win.bTextEdit
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem
         Me.LayoutControlItem6 = New DevExpress.XtraLayout.LayoutControlItem
@@ -333,21 +333,21 @@ Partial Class frmEditDuPozicka
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents BTextEditKomu As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents BTextEditNazov As SunSoft.Fw.Win.bTextEdit
+    Friend WithEvents BTextEditKomu As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents BTextEditNazov As ObneDor.Fw.Win.bTextEdit
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BDateEditKoniec As SunSoft.Fw.Win.bDateEdit
-    Friend WithEvents BDateEditZaciatok As SunSoft.Fw.Win.bDateEdit
+    Friend WithEvents BDateEditKoniec As ObneDor.Fw.Win.bDateEdit
+    Friend WithEvents BDateEditZaciatok As ObneDor.Fw.Win.bDateEdit
     Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BLookUpEditTyp As SunSoft.Fw.Win.bLookUpEdit
+    Friend WithEvents BLookUpEditTyp As ObneDor.Fw.Win.bLookUpEdit
     Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BCalcEditZostatok As SunSoft.Fw.Win.bCalcEdit
+    Friend WithEvents BCalcEditZostatok As ObneDor.Fw.Win.bCalcEdit
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BCalcEditSuma As SunSoft.Fw.Win.bCalcEdit
+    Friend WithEvents BCalcEditSuma As ObneDor.Fw.Win.bCalcEdit
     Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
 End Class

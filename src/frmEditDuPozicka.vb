@@ -1,4 +1,4 @@
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw.Win
 Public Class frmEditDuPozicka
     '--------------------------------------------------------------------------------------------------
     Public Sub New()

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditDuUcet
-    Inherits SunSoft.Fw.Win._frmEditDetail
+    Inherits ObneDor.Fw.Win._frmEditDetail
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,8 +19,8 @@ Partial Class frmEditDuUcet
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl()
-        Me.BTextEditNazov = New SunSoft.Fw.Win.bTextEdit()
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl()
+        Me.BTextEditNazov = New ObneDor.Fw.Win.bTextEdit()
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.LayoutControlGroup2 = New DevExpress.XtraLayout.LayoutControlGroup()
@@ -126,9 +126,9 @@ Partial Class frmEditDuUcet
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents BTextEditNazov As SunSoft.Fw.Win.bTextEdit
+    Friend WithEvents BTextEditNazov As ObneDor.Fw.Win.bTextEdit
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
 End Class

@@ -7,7 +7,7 @@ Public Class frmEditDuUcet
 
 	End Sub
 
-	Sub New(ByVal EDP As SunSoft.Fw.Win.EditDetailParametre)
+	Sub New(ByVal EDP As ObneDor.Fw.Win.EditDetailParametre)
 		MyBase.New(EDP)
 		' Pridaj ľubovoľný kód inicializácie za InitializeComponent()
 		InitializeComponent()

@@ -32,13 +32,13 @@ Public Class frmGridDuDennik
         ksfc.DisplayablePropertiesSun = _
 "Datum;" & _
 "Popis;" & _
-"RodinnyPrislusnik.MenoPriezvisko;" & _
+"Osoba.MenoPriezvisko;" & _
 "HlavnaKategoria;" & _
 "PodKategoria;" & _
 "Prijem;" & _
 "Vydaj;" & _
-"OpakovanaUdalost.Popis;" & _
-"TypPlatby"
+"MesacnaPlatba.Popis;" & _
+"Ucet"
 
         UPanelGridDuDennik.InitAsParent(ksfc, GetType(frmEditDuDennik), AplikaciaWin, False)
 

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmGridDuKategoria
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,9 +19,9 @@ Partial Class frmGridDuKategoria
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl
-        Me.UPanelGridPodKategorie = New SunSoft.Fw.Win.uPanelGrid
-        Me.UPanelGridDuHlavnaKategoria = New SunSoft.Fw.Win.uPanelGrid
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
+        Me.UPanelGridPodKategorie = New ObneDor.Fw.Win.uPanelGrid
+        Me.UPanelGridDuHlavnaKategoria = New ObneDor.Fw.Win.uPanelGrid
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem
         Me.TabbedControlGroup1 = New DevExpress.XtraLayout.TabbedControlGroup
@@ -162,11 +162,11 @@ Partial Class frmGridDuKategoria
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents UPanelGridDuHlavnaKategoria As SunSoft.Fw.Win.uPanelGrid
+    Friend WithEvents UPanelGridDuHlavnaKategoria As ObneDor.Fw.Win.uPanelGrid
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents UPanelGridPodKategorie As SunSoft.Fw.Win.uPanelGrid
+    Friend WithEvents UPanelGridPodKategorie As ObneDor.Fw.Win.uPanelGrid
     Friend WithEvents TabbedControlGroup1 As DevExpress.XtraLayout.TabbedControlGroup
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem

@@ -1,6 +1,6 @@
-Imports SunSoft.Fw.Win
-Imports SunSoft.Fw.Base
-Imports SunSoft.Fw.Data
+Imports ObneDor.Fw.Win
+Imports ObneDor.Fw.Base
+Imports ObneDor.Fw.Data
 Imports DevExpress.Xpo
 
 Public Class frmGridDuKategoria

@@ -1,10 +1,10 @@
-Imports SunSoft.Fw.Win
-Imports SunSoft.Fw.Data
+Imports ObneDor.Fw.Win
+Imports ObneDor.Fw.Data
 
 Public Class frmGridDuMesacnePlatby
     Inherits bXtraForm
 
-    Public Sub New(ByVal lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin, _
+    Public Sub New(ByVal lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin, _
                     ByVal lGridFormParam As GridFormParametre)
         MyBase.New(lAplikaciaWin, lGridFormParam)
         ' This call is required by the Windows Form Designer.
@@ -12,7 +12,7 @@ Public Class frmGridDuMesacnePlatby
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Public Sub New(ByVal lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin)
+    Public Sub New(ByVal lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin)
         MyBase.New(lAplikaciaWin)
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -28,7 +28,7 @@ Public Class frmGridDuMesacnePlatby
         ' related RodinnyPrislusnik.
         lDataSource.DisplayablePropertiesSun = "Popis;Suma;Typ;PlatnostOd;PlatnostDo;" & _
                                                 "DenVMesiaci;RodinnyPrislusnik.MenoPriezvisko;" & _
-                                                "HlavnaKategoria;PodKategoria;TypPlatby"
+                                                "HlavnaKategoria;PodKategoria;Ucet"
         ' A selected row opens frmEditDuMesacnaPlatba, which edits the same tDuMesacnaPlatba rows.
         UPanelGridDuDennik.InitAsParent(lDataSource, GetType(frmEditDuMesacnaPlatba), AplikaciaWin, False)
     End Sub

@@ -1,10 +1,10 @@
-Imports SunSoft.Fw.Win
-Imports SunSoft.Fw.Data
+Imports ObneDor.Fw.Win
+Imports ObneDor.Fw.Data
 
 Public Class frmGridDuOsoby
     Inherits bXtraForm
 
-    Public Sub New(ByVal lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin, _
+    Public Sub New(ByVal lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin, _
                     ByVal lGridFormParam As GridFormParametre)
         MyBase.New(lAplikaciaWin, lGridFormParam)
         ' This call is required by the Windows Form Designer.
@@ -12,7 +12,7 @@ Public Class frmGridDuOsoby
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Public Sub New(ByVal lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin)
+    Public Sub New(ByVal lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin)
         MyBase.New(lAplikaciaWin)
         ' This call is required by the Windows Form Designer.
         InitializeComponent()

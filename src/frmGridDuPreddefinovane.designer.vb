@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmGridDuPreddefinovane
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,8 +19,8 @@ Partial Class frmGridDuPreddefinovane
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl
-        Me.UPanelGridDuDennik = New SunSoft.Fw.Win.uPanelGrid
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
+        Me.UPanelGridDuDennik = New ObneDor.Fw.Win.uPanelGrid
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem
         CType(Me.BLayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -96,8 +96,8 @@ Partial Class frmGridDuPreddefinovane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents UPanelGridDuDennik As SunSoft.Fw.Win.uPanelGrid
+    Friend WithEvents UPanelGridDuDennik As ObneDor.Fw.Win.uPanelGrid
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
 End Class

@@ -1,6 +1,6 @@
 Imports DevExpress.Xpo
-Imports SunSoft.Fw.Data
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw.Data
+Imports ObneDor.Fw.Win
 
 Public Class frmGridDuUcet
 

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmGridDuZostatky
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -35,11 +35,11 @@ Partial Class frmGridDuZostatky
         Dim PointSeriesLabel5 As DevExpress.XtraCharts.PointSeriesLabel = New DevExpress.XtraCharts.PointSeriesLabel
         Dim LineSeriesView4 As DevExpress.XtraCharts.LineSeriesView = New DevExpress.XtraCharts.LineSeriesView
         Dim ChartTitle1 As DevExpress.XtraCharts.ChartTitle = New DevExpress.XtraCharts.ChartTitle
-        Me.BLayoutControl1 = New SunSoft.Fw.Win.bLayoutControl
-        Me.UPanelGridUdajeZDennika = New SunSoft.Fw.Win.uPanelGrid
+        Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
+        Me.UPanelGridUdajeZDennika = New ObneDor.Fw.Win.uPanelGrid
         Me.UPanelGridDuZostatky = New DomaceUctovnictvo.UPanelGridZostatky
-        Me.BChartControl1 = New SunSoft.Fw.Win.bChartControl
-        Me.XpServerCollectionSourceSun1 = New SunSoft.Fw.Data.XPServerCollectionSourceSun
+        Me.BChartControl1 = New ObneDor.Fw.Win.bChartControl
+        Me.XpServerCollectionSourceSun1 = New ObneDor.Fw.Data.XPServerCollectionSourceSun
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem
         Me.TabbedControlGroup1 = New DevExpress.XtraLayout.TabbedControlGroup
@@ -306,16 +306,16 @@ Partial Class frmGridDuZostatky
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BLayoutControl1 As SunSoft.Fw.Win.bLayoutControl
+    Friend WithEvents BLayoutControl1 As ObneDor.Fw.Win.bLayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents UPanelGridDuZostatky As DomaceUctovnictvo.UPanelGridZostatky
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents UPanelGridUdajeZDennika As SunSoft.Fw.Win.uPanelGrid
+    Friend WithEvents UPanelGridUdajeZDennika As ObneDor.Fw.Win.uPanelGrid
     Friend WithEvents TabbedControlGroup1 As DevExpress.XtraLayout.TabbedControlGroup
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents XpServerCollectionSourceSun1 As SunSoft.Fw.Data.XPServerCollectionSourceSun
-    Friend WithEvents BChartControl1 As SunSoft.Fw.Win.bChartControl
+    Friend WithEvents XpServerCollectionSourceSun1 As ObneDor.Fw.Data.XPServerCollectionSourceSun
+    Friend WithEvents BChartControl1 As ObneDor.Fw.Win.bChartControl
     Friend WithEvents SplitterItem1 As DevExpress.XtraLayout.SplitterItem
     Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem

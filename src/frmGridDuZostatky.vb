@@ -1,13 +1,13 @@
 Public Class frmGridDuZostatky
 
-    Private DuColZostatky As SunSoft.Fw.Data.XPServerCollectionSourceSun
+    Private DuColZostatky As ObneDor.Fw.Data.XPServerCollectionSourceSun
 
-    Sub New(ByVal lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin, ByVal lGridFormParam As SunSoft.Fw.Win.GridFormParametre)
+    Sub New(ByVal lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin, ByVal lGridFormParam As ObneDor.Fw.Win.GridFormParametre)
         MyBase.New(lAplikaciaWin, lGridFormParam)
         InitializeComponent()
     End Sub
 
-    Sub New(ByVal lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin)
+    Sub New(ByVal lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin)
         MyBase.New(lAplikaciaWin)
         InitializeComponent()
     End Sub
@@ -24,9 +24,9 @@ Public Class frmGridDuZostatky
         AddHandler Me.UPanelGridDuZostatky.GridView.ColumnFilterChanged, AddressOf view_ColumnFilterChanged
 
         Dim uow As New UnitOfWorkDu(AplikaciaData)
-        Me.DuColZostatky = New SunSoft.Fw.Data.XPServerCollectionSourceSun(uow, GetType(tDuZostatok))
+        Me.DuColZostatky = New ObneDor.Fw.Data.XPServerCollectionSourceSun(uow, GetType(tDuZostatok))
         Me.DuColZostatky.DefaultSorting = "Datum"
-        Me.DuColZostatky.DisplayablePropertiesSun = "Popis;MesiacNazov;Zostatok;ZostatokPrijem;Prijem;ZostatokVydaj;Vydaj;Mesiac;Rok"
+        Me.DuColZostatky.DisplayablePropertiesSun = "Popis;ObdobieNazov;Zostatok;ZostatokPrijem;Prijem;ZostatokVydaj;Vydaj;Mesiac;Rok"
 
         Me.UPanelGridDuZostatky.ZakazEdit = True
         Me.UPanelGridDuZostatky.VypniEdit = True

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmHeslo
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,11 +19,11 @@ Partial Class frmHeslo
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.lblHeslo = New SunSoft.Fw.Win.bLabelControl()
-        Me.txtHeslo = New SunSoft.Fw.Win.bTextEdit()
-        Me.cmdOK = New SunSoft.Fw.Win.bSimpleButton()
-        Me.cmdZrusit = New SunSoft.Fw.Win.bSimpleButton()
-        Me.BPictureEdit1 = New SunSoft.Fw.Win.bPictureEdit()
+        Me.lblHeslo = New ObneDor.Fw.Win.bLabelControl()
+        Me.txtHeslo = New ObneDor.Fw.Win.bTextEdit()
+        Me.cmdOK = New ObneDor.Fw.Win.bSimpleButton()
+        Me.cmdZrusit = New ObneDor.Fw.Win.bSimpleButton()
+        Me.BPictureEdit1 = New ObneDor.Fw.Win.bPictureEdit()
         CType(Me.txtHeslo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BPictureEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -103,9 +103,9 @@ Partial Class frmHeslo
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents lblHeslo As SunSoft.Fw.Win.bLabelControl
-    Friend WithEvents txtHeslo As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents cmdOK As SunSoft.Fw.Win.bSimpleButton
-    Friend WithEvents cmdZrusit As SunSoft.Fw.Win.bSimpleButton
-    Friend WithEvents BPictureEdit1 As SunSoft.Fw.Win.bPictureEdit
+    Friend WithEvents lblHeslo As ObneDor.Fw.Win.bLabelControl
+    Friend WithEvents txtHeslo As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents cmdOK As ObneDor.Fw.Win.bSimpleButton
+    Friend WithEvents cmdZrusit As ObneDor.Fw.Win.bSimpleButton
+    Friend WithEvents BPictureEdit1 As ObneDor.Fw.Win.bPictureEdit
 End Class

@@ -1,4 +1,4 @@
-Imports SunSoft.Fw
+Imports ObneDor.Fw
 
 Public Class frmHeslo
 

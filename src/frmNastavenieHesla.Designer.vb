@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmNastavenieHesla
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,14 +19,14 @@ Partial Class frmNastavenieHesla
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.txtPovodne = New SunSoft.Fw.Win.bTextEdit()
-        Me.lblPovodne = New SunSoft.Fw.Win.bLabelControl()
-        Me.cmdOK = New SunSoft.Fw.Win.bSimpleButton()
-        Me.txtNove1 = New SunSoft.Fw.Win.bTextEdit()
-        Me.txtNove2 = New SunSoft.Fw.Win.bTextEdit()
-        Me.BLabelControl1 = New SunSoft.Fw.Win.bLabelControl()
-        Me.BLabelControl2 = New SunSoft.Fw.Win.bLabelControl()
-        Me.cmdZrusit = New SunSoft.Fw.Win.bSimpleButton()
+        Me.txtPovodne = New ObneDor.Fw.Win.bTextEdit()
+        Me.lblPovodne = New ObneDor.Fw.Win.bLabelControl()
+        Me.cmdOK = New ObneDor.Fw.Win.bSimpleButton()
+        Me.txtNove1 = New ObneDor.Fw.Win.bTextEdit()
+        Me.txtNove2 = New ObneDor.Fw.Win.bTextEdit()
+        Me.BLabelControl1 = New ObneDor.Fw.Win.bLabelControl()
+        Me.BLabelControl2 = New ObneDor.Fw.Win.bLabelControl()
+        Me.cmdZrusit = New ObneDor.Fw.Win.bSimpleButton()
         CType(Me.txtPovodne.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtNove1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtNove2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -140,12 +140,12 @@ Partial Class frmNastavenieHesla
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents txtPovodne As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents lblPovodne As SunSoft.Fw.Win.bLabelControl
-    Friend WithEvents cmdOK As SunSoft.Fw.Win.bSimpleButton
-    Friend WithEvents txtNove1 As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents txtNove2 As SunSoft.Fw.Win.bTextEdit
-    Friend WithEvents BLabelControl1 As SunSoft.Fw.Win.bLabelControl
-    Friend WithEvents BLabelControl2 As SunSoft.Fw.Win.bLabelControl
-    Friend WithEvents cmdZrusit As SunSoft.Fw.Win.bSimpleButton
+    Friend WithEvents txtPovodne As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents lblPovodne As ObneDor.Fw.Win.bLabelControl
+    Friend WithEvents cmdOK As ObneDor.Fw.Win.bSimpleButton
+    Friend WithEvents txtNove1 As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents txtNove2 As ObneDor.Fw.Win.bTextEdit
+    Friend WithEvents BLabelControl1 As ObneDor.Fw.Win.bLabelControl
+    Friend WithEvents BLabelControl2 As ObneDor.Fw.Win.bLabelControl
+    Friend WithEvents cmdZrusit As ObneDor.Fw.Win.bSimpleButton
 End Class

@@ -1,7 +1,7 @@
 Public Class frmNastavenieHesla
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
-    Public Sub New(lAplikaciaWin As SunSoft.Fw.Win.AplikaciaWin)
+    Public Sub New(lAplikaciaWin As ObneDor.Fw.Win.AplikaciaWin)
         MyBase.New(lAplikaciaWin)
 
         InitializeComponent()
@@ -22,13 +22,13 @@ Public Class frmNastavenieHesla
 
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
         If txtPovodne.Text <> AplikaciaWin.AplikaciaData.AktualnyUzivatel.Heslo Then
-            SunSoft.Fw.Win.Info.Vystraha("Zadané pôvodné heslo nie je správne!")
+            ObneDor.Fw.Win.Info.Vystraha("Zadané pôvodné heslo nie je správne!")
             txtPovodne.Focus()
             Exit Sub
         End If
 
         If txtNove1.Text <> txtNove2.Text Then
-            SunSoft.Fw.Win.Info.Vystraha("Zadané nové a zopakované heslo nie sú rovnaké!")
+            ObneDor.Fw.Win.Info.Vystraha("Zadané nové a zopakované heslo nie sú rovnaké!")
             txtNove1.Text = ""
             txtNove2.Text = ""
             txtNove1.Focus()
@@ -41,9 +41,9 @@ Public Class frmNastavenieHesla
 
 
         If String.IsNullOrEmpty(txtNove1.Text) Then
-            SunSoft.Fw.Win.Info.Oznam("Zabezpečenie programu heslom je vypnuté.")
+            ObneDor.Fw.Win.Info.Oznam("Zabezpečenie programu heslom je vypnuté.")
         Else
-            SunSoft.Fw.Win.Info.Oznam("Zabezpečenie programu heslom je zapnuté.")
+            ObneDor.Fw.Win.Info.Oznam("Zabezpečenie programu heslom je zapnuté.")
         End If
         Me.Close()
     End Sub

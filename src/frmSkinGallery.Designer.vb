@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmSkinGallery
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -19,7 +19,7 @@ Partial Class frmSkinGallery
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.GalleryControlSkiny = New SunSoft.Fw.Win.bGalleryControl()
+        Me.GalleryControlSkiny = New ObneDor.Fw.Win.bGalleryControl()
         Me.GalleryControlClient1 = New DevExpress.XtraBars.Ribbon.GalleryControlClient()
         CType(Me.GalleryControlSkiny, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GalleryControlSkiny.SuspendLayout()
@@ -57,7 +57,7 @@ Partial Class frmSkinGallery
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents GalleryControlSkiny As SunSoft.Fw.Win.bGalleryControl
+    Friend WithEvents GalleryControlSkiny As ObneDor.Fw.Win.bGalleryControl
     Friend WithEvents GalleryControlClient1 As DevExpress.XtraBars.Ribbon.GalleryControlClient
 
 End Class

@@ -1,7 +1,7 @@
 Imports DevExpress.XtraBars.Helpers
 
 Public Class frmSkinGallery
-    Inherits SunSoft.Fw.Win.bXtraForm
+    Inherits ObneDor.Fw.Win.bXtraForm
 
     Private Sub frmSkinGallery_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         SkinHelper.InitSkinGallery(GalleryControlSkiny, True, True)

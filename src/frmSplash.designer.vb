@@ -25,8 +25,8 @@ Partial Class frmSplash
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.lblVerzia = New SunSoft.Fw.Win.bLabelControl
-        Me.timAutoHide = New SunSoft.Fw.Win.bTimer
+        Me.lblVerzia = New ObneDor.Fw.Win.bLabelControl
+        Me.timAutoHide = New ObneDor.Fw.Win.bTimer
         Me.SuspendLayout()
         '
         'lblVerzia
@@ -61,7 +61,7 @@ Partial Class frmSplash
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents lblVerzia As SunSoft.Fw.Win.bLabelControl
-    Friend WithEvents timAutoHide As SunSoft.Fw.Win.bTimer
+    Friend WithEvents lblVerzia As ObneDor.Fw.Win.bLabelControl
+    Friend WithEvents timAutoHide As ObneDor.Fw.Win.bTimer
 
 End Class

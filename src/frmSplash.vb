@@ -2,16 +2,13 @@ Option Strict On
 Option Explicit On
 
 Imports System.Windows.Forms
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw.Win
 
 Public NotInheritable Class frmSplash
 
-    Private Declare Function ShowWindow Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal cmdShow As Integer) As Integer
-
     Private Sub ShowWithoutActivate()
-        ' Calls native ShowWindow on Me.Handle, which creates the window handle if needed, instead
-        ' of Form.Show.
-        ShowWindow(Me.Handle, 4)
+        ' Form.Show in place of the native user32 ShowWindow, which Mono does not have.
+        Me.Show()
     End Sub
 
     Private Sub timAutoHide_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timAutoHide.Tick

@@ -1,4 +1,4 @@
-Imports SunSoft.Fw.Data
+Imports ObneDor.Fw.Data
 Imports DevExpress.Xpo
 
 ''' <summary>

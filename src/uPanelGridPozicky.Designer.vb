@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class uPanelGridPozicky
-    Inherits SunSoft.Fw.Win.uPanelGrid
+    Inherits ObneDor.Fw.Win.uPanelGrid
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

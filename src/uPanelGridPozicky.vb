@@ -1,6 +1,6 @@
-Imports SunSoft.Fw
-Imports SunSoft.Fw.Data
-Imports SunSoft.Fw.Win
+Imports ObneDor.Fw
+Imports ObneDor.Fw.Data
+Imports ObneDor.Fw.Win
 Imports DevExpress.XtraEditors
 
 Partial Public Class uPanelGridPozicky
