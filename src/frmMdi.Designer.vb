@@ -296,7 +296,6 @@ Partial Class frmMDI
         Me.BarStaticItemDatabase.Id = 23
         Me.BarStaticItemDatabase.Name = "BarStaticItemDatabase"
         Me.BarStaticItemDatabase.TextAlignment = System.Drawing.StringAlignment.Near
-        Me.BarStaticItemDatabase.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
         '
         'BarStaticItemVerzia
         '

@@ -98,7 +98,7 @@ Namespace ObneDor.Fw.Data
 
         Public ReadOnly Property KonvertorName As String
             Get
-                Return GetType().Name
+                Return Me.GetType().Name
             End Get
         End Property
 

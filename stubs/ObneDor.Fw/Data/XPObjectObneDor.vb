@@ -113,6 +113,9 @@ Namespace ObneDor.Fw.Data
     Public Class XPServerCollectionSourceSun
         Inherits XPServerCollectionSource
 
+        Public Sub New()
+        End Sub
+
         Public Sub New(ByVal session As Session, ByVal objectType As Type)
             MyBase.New(session, objectType)
         End Sub
