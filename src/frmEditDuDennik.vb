@@ -1,7 +1,7 @@
 Imports ObneDor.Fw.Data
 Imports ObneDor.Fw.Win
 Imports ObneDor.Fw.Win.SpolFun
-Imports AplikaciaWinDu
+Imports DomaceUctovnictvo.AplikaciaWinDu
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.Data.Filtering
 Imports DevExpress.Xpo

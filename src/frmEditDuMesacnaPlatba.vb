@@ -1,4 +1,4 @@
-Imports AplikaciaWinDu
+Imports DomaceUctovnictvo.AplikaciaWinDu
 
 Public Class frmEditDuMesacnaPlatba
 

@@ -8,7 +8,7 @@ Public Class uPanelGridDennik
 
     Private Sub BarButtonItem2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
 
-        Call DatoveGeneracneFunkcie.DogenerujZostatky(Me.oAplikaciaData, , True)
+        Call DatoveGeneracneFunkcie.DogenerujZostatky(Me.oAplikaciaData, Nothing, True)
 
     End Sub
 

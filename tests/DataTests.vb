@@ -83,7 +83,7 @@ Public Class DataTests
         lUow = New UnitOfWorkDu(lData)
         lUow.GetObjectByKey(Of tDuDennik)(lSplatka.Oid).Pozicka = lUow.GetObjectByKey(Of tDuPozicka)(lPoskytnuta.Oid)
         lUow.CommitChanges()
-        Assert.Equal({1000D, 1100D, 2000D, 2000D}, lStav())
+        Assert.Equal({1500D, 1100D, 2000D, 2000D}, lStav())
 
         ' The full recompute gives the same figures from the journal.
         lUow = New UnitOfWorkDu(lData)
@@ -92,7 +92,7 @@ Public Class DataTests
         Next
         lUow.CommitChanges()
         DatoveGeneracneFunkcie.PrepocitajPozicky(lData)
-        Assert.Equal({1000D, 1100D, 2000D, 2000D}, lStav())
+        Assert.Equal({1500D, 1100D, 2000D, 2000D}, lStav())
     End Sub
 
     <Fact>

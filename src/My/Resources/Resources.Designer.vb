@@ -308,9 +308,9 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property SunSoft_Logo_120x19() As System.Drawing.Bitmap
+        Friend ReadOnly Property ObneDor_Logo_120x19() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject("SunSoft_Logo_120x19", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("ObneDor_Logo_120x19", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
