@@ -276,6 +276,17 @@ Namespace ObneDor.Fw.Win
             NastavTlacidla()
         End Sub
 
+        ''' <summary>In a child panel: the reference of the listed class that its owner's collection is the association of.</summary>
+        Private Function ReferenciaNaVlastnika(ByVal lTyp As Type) As String
+            Dim lVlastnikTyp As Type = If(_druh = eDruh.DietaPanel, _rodic?._typObjektu, If(_druh = eDruh.DietaEdit, _editObjekt?.GetType(), Nothing))
+            Dim lKolekcia As PropertyInfo = If(lVlastnikTyp Is Nothing, Nothing, Popisy.Vlastnost(lVlastnikTyp, _vlastnost))
+            Dim lAsociacia = If(lKolekcia Is Nothing, Nothing, TryCast(Attribute.GetCustomAttribute(lKolekcia, GetType(AssociationAttribute)), AssociationAttribute))
+            If lAsociacia Is Nothing Then Return Nothing
+            Return lTyp.GetProperties(BindingFlags.Public Or BindingFlags.Instance).Where(
+                Function(p) Not GetType(IList).IsAssignableFrom(p.PropertyType) AndAlso
+                            TryCast(Attribute.GetCustomAttribute(p, GetType(AssociationAttribute)), AssociationAttribute)?.Name = lAsociacia.Name).Select(Function(p) p.Name).FirstOrDefault()
+        End Function
+
         ''' <summary>The class of a collection property's objects: from its Association, else its generic argument.</summary>
         Private Shared Function TypPrvkov(ByVal lTyp As Type, ByVal lVlastnost As String) As Type
             Dim lInfo As PropertyInfo = If(lTyp Is Nothing, Nothing, Popisy.Vlastnost(lTyp, lVlastnost))
@@ -300,11 +311,19 @@ Namespace ObneDor.Fw.Win
             If Not String.IsNullOrWhiteSpace(lZoznam) Then
                 lCesty = lZoznam.Split(";"c).Select(Function(s) s.Trim()).Where(Function(s) s <> "")
             Else
-                lCesty = lTyp.GetProperties(BindingFlags.Public Or BindingFlags.Instance).Where(
+                ' In a panel listing an owner's collection, the reference back to the owner is left out; a class with no
+                ' other ShowInGrid column shows its properties that have a DisplayName.
+                Dim lVlastnik As String = ReferenciaNaVlastnika(lTyp)
+                Dim lVlastnosti = lTyp.GetProperties(BindingFlags.Public Or BindingFlags.Instance).Where(Function(p) p.Name <> lVlastnik).ToList()
+                lCesty = lVlastnosti.Where(
                     Function(p)
                         Dim lAtribut = TryCast(Attribute.GetCustomAttribute(p, GetType(ShowInGridAttribute)), ShowInGridAttribute)
                         Return lAtribut IsNot Nothing AndAlso lAtribut.InGrid = InGrid.Set
-                    End Function).Select(Function(p) p.Name).Distinct()
+                    End Function).Select(Function(p) p.Name).Distinct().ToList()
+                If Not lCesty.Any() Then
+                    lCesty = lVlastnosti.Where(Function(p) Attribute.IsDefined(p, GetType(System.ComponentModel.DisplayNameAttribute)) AndAlso
+                                                          Not Attribute.IsDefined(p, GetType(ShowInGridAttribute))).Select(Function(p) p.Name).Distinct().ToList()
+                End If
             End If
             GridView.BeginUpdate()
             GridView.Columns.Clear()
