@@ -3,7 +3,8 @@ Imports System.Runtime.ExceptionServices
 Imports ObneDor.Fw.Base
 
 ''' <summary>
-''' Runs the program's windows as a user meets them: the start chain of Start.Main, and message boxes answered with their first button.
+''' Runs the program's windows as a user meets them: the start chain of Start.Main, menu and tool-bar clicks, modal windows
+''' filled in by a handler, and message boxes answered with their first button.
 ''' </summary>
 Public Module Okna
     ''' <summary>
@@ -26,17 +27,47 @@ Public Module Okna
         lChyba?.Throw()
     End Sub
 
+    ''' <summary>Clicks the menu or tool-bar item reached by these captions inside lOkno.</summary>
+    Public Sub Klikni(ByVal lOkno As Control, ByVal ParamArray lCesta() As String)
+        Dim lPolozky As IEnumerable(Of ToolStripItem) = Pasy(lOkno).SelectMany(Function(p) p.Items.Cast(Of ToolStripItem)())
+        Dim lPolozka As ToolStripItem = Nothing
+        For Each lText As String In lCesta
+            lPolozka = lPolozky.First(Function(p) p.Text = lText)
+            If TypeOf lPolozka Is ToolStripDropDownItem Then lPolozky = DirectCast(lPolozka, ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem)()
+        Next
+        lPolozka.PerformClick()
+    End Sub
+
+    ''' <summary>Presses the button with this caption inside lOkno.</summary>
+    Public Sub Stlac(ByVal lOkno As Control, ByVal lText As String)
+        Tlacidla(lOkno).First(Function(b) b.Text = lText).PerformClick()
+    End Sub
+
+    Private Function Tlacidla(ByVal lOkno As Control) As IEnumerable(Of Button)
+        Return lOkno.Controls.Cast(Of Control)().SelectMany(Function(c) If(TypeOf c Is Button, {DirectCast(c, Button)}, Tlacidla(c)))
+    End Function
+
+    Private Function Pasy(ByVal lOkno As Control) As IEnumerable(Of ToolStrip)
+        Return lOkno.Controls.Cast(Of Control)().SelectMany(Function(c) If(TypeOf c Is ToolStrip, {DirectCast(c, ToolStrip)}, Pasy(c)))
+    End Function
+
     ''' <summary>
-    ''' Runs lAkcia, answering every message box it opens with its first button (OK or Yes); returns their texts.
+    ''' Runs lAkcia; each window of type T it opens is handed to lObsluha, and every message box is answered with its first
+    ''' button (OK or Yes). Returns the texts of the message boxes.
     ''' </summary>
-    Public Function Spravy(ByVal lAkcia As Action) As List(Of String)
+    Public Function SOknom(Of T As Form)(ByVal lObsluha As Action(Of T), ByVal lAkcia As Action) As List(Of String)
         Dim lTexty As New List(Of String)
+        Dim lObsluzene As New HashSet(Of Form)
         Dim lCasovac As New Timer With {.Interval = 100}
         AddHandler lCasovac.Tick, Sub()
                                       For Each lOkno As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                          If lOkno.GetType().Name <> "MessageBoxForm" Then Continue For
-                                          lTexty.Add(CStr(lOkno.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lOkno)))
-                                          lOkno.Controls.OfType(Of Button)().First().PerformClick()
+                                          If Not lObsluzene.Add(lOkno) Then Continue For
+                                          If lOkno.GetType().Name = "MessageBoxForm" Then
+                                              lTexty.Add(CStr(lOkno.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lOkno)))
+                                              lOkno.Controls.OfType(Of Button)().First().PerformClick()
+                                          ElseIf TypeOf lOkno Is T Then
+                                              lObsluha(DirectCast(lOkno, T))
+                                          End If
                                       Next
                                   End Sub
         lCasovac.Start()
@@ -46,5 +77,11 @@ Public Module Okna
             lCasovac.Stop()
         End Try
         Return lTexty
+    End Function
+
+    ''' <summary>Runs lAkcia, answering its message boxes with their first button; returns their texts.</summary>
+    Public Function Spravy(ByVal lAkcia As Action) As List(Of String)
+        Return SOknom(Of Form)(Sub(f)
+                               End Sub, lAkcia)
     End Function
 End Module
