@@ -10,8 +10,11 @@ Namespace ObneDor.Fw.Win
     ''' The running program: opens the database, prepares the data and runs the main window.
     ''' </summary>
     Public Class AplikaciaWin
+        Private Shared _program As Assembly
+
         Public Sub New(ByVal lAplikaciaData As AplikaciaData)
             AplikaciaData = lAplikaciaData
+            _program = [GetType]().Assembly
         End Sub
 
         Public ReadOnly Property AplikaciaData As AplikaciaData
@@ -32,9 +35,9 @@ Namespace ObneDor.Fw.Win
         End Sub
 
         Public Class Verzia
-            ''' <summary>The program's version, e.g. "1.0.0".</summary>
+            ''' <summary>The program's version, e.g. "1.0.0": of the assembly of its application class, else of the entry assembly.</summary>
             Public Shared Function Projekt() As String
-                Dim lAssembly As Assembly = If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly())
+                Dim lAssembly As Assembly = If(_program, If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly()))
                 Return lAssembly.GetName().Version.ToString(3)
             End Function
         End Class

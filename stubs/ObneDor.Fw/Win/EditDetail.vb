@@ -15,11 +15,11 @@ Namespace ObneDor.Fw.Win
     Public Class ucStyriEditTlacitka
         Inherits UserControl
 
-        Public ReadOnly BtnUlozit As New Button With {.Text = "Uložiť", .Size = New Size(90, 26)}
-        Public ReadOnly BtnZrusit As New Button With {.Text = "Zrušiť", .Size = New Size(90, 26)}
+        Public ReadOnly BtnUlozit As New Button With {.Text = "Uložiť", .Size = New Size(90, 25)}
+        Public ReadOnly BtnZrusit As New Button With {.Text = "Zrušiť", .Size = New Size(90, 25)}
 
         Public Sub New()
-            Dim lPanel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6, 12, 6, 6)}
+            Dim lPanel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6, 4, 6, 4)}
             lPanel.Controls.Add(BtnZrusit)
             lPanel.Controls.Add(BtnUlozit)
             Controls.Add(lPanel)
@@ -60,6 +60,7 @@ Namespace ObneDor.Fw.Win
         Private ReadOnly _chyby As New Dictionary(Of ErrorType, DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider)
         Private _vnoreny As Boolean
         Private _nacitany As Boolean
+        Private _povodne As Dictionary(Of Reflection.PropertyInfo, Object)
 
         Protected Friend WithEvents BarManagerEdit As bBarManager
         Protected Friend WithEvents BarHlavny As Bar
@@ -79,6 +80,11 @@ Namespace ObneDor.Fw.Win
             _vnoreny = EDP.Vnoreny
             EditObject = If(EDP.EditObject, DirectCast(Activator.CreateInstance(EDP.ObjectType, EDP.Uow), XPBaseObject))
             EditCollection = New ArrayList From {EditObject}
+            If _vnoreny AndAlso EditMod = EditMod.OpravaZaznamu Then
+                ' An object edited in a calling form's unit of work gets its values back when the form is cancelled.
+                _povodne = EditObject.GetType().GetProperties().Where(Function(p) p.CanRead AndAlso p.CanWrite AndAlso p.GetIndexParameters().Length = 0) _
+                                     .ToDictionary(Function(p) p, Function(p) p.GetValue(EditObject, Nothing))
+            End If
             AddHandler DirectCast(EditObject, INotifyPropertyChanged).PropertyChanged, AddressOf EditObject_PropertyChanged
         End Sub
 
@@ -258,6 +264,15 @@ Namespace ObneDor.Fw.Win
         Public Sub Zrusit()
             DialogResult = DialogResult.Cancel
             Close()
+        End Sub
+
+        Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+            If DialogResult <> DialogResult.OK AndAlso _povodne IsNot Nothing Then
+                For Each lPolozka In _povodne
+                    If Not Equals(lPolozka.Key.GetValue(EditObject, Nothing), lPolozka.Value) Then lPolozka.Key.SetValue(EditObject, lPolozka.Value, Nothing)
+                Next
+            End If
+            MyBase.OnFormClosed(e)
         End Sub
 
         Private Sub BarButtonUlozit_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles BarButtonUlozit.ItemClick

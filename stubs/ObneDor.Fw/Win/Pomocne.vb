@@ -84,7 +84,7 @@ Namespace ObneDor.Fw.Win
             sb.AppendLine("Operačný systém:    " & Environment.OSVersion.ToString())
             sb.AppendLine("64-bitový systém:   " & If(Environment.Is64BitOperatingSystem, "áno", "nie"))
             sb.AppendLine("Runtime:            " & lRuntime)
-            sb.AppendLine("Jazyk:              " & Globalization.CultureInfo.CurrentCulture.Name)
+            sb.AppendLine("Jazyk:              " & If(Globalization.CultureInfo.CurrentCulture.Name = "", "invariantný", Globalization.CultureInfo.CurrentCulture.Name))
             Return sb.ToString()
         End Function
     End Class
