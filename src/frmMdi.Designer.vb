@@ -384,7 +384,6 @@ Partial Class frmMDI
         Me.NavBarItemOpakovanePlatby.Caption = "Mesačné platby"
         Me.NavBarItemOpakovanePlatby.Name = "NavBarItemOpakovanePlatby"
         Me.NavBarItemOpakovanePlatby.SmallImage = My.Resources.Resources.OpakovanePlatby_16x16
-        Me.NavBarItemOpakovanePlatby.Visible = False
         '
         'NavBarGroup2
         '
