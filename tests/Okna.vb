@@ -29,14 +29,36 @@ Public Module Okna
 
     ''' <summary>Clicks the menu or tool-bar item reached by these captions inside lOkno.</summary>
     Public Sub Klikni(ByVal lOkno As Control, ByVal ParamArray lCesta() As String)
+        Polozka(lOkno, lCesta).PerformClick()
+    End Sub
+
+    ''' <summary>The menu or tool-bar item reached by these captions inside lOkno.</summary>
+    Public Function Polozka(ByVal lOkno As Control, ByVal ParamArray lCesta() As String) As ToolStripItem
         Dim lPolozky As IEnumerable(Of ToolStripItem) = Pasy(lOkno).SelectMany(Function(p) p.Items.Cast(Of ToolStripItem)())
         Dim lPolozka As ToolStripItem = Nothing
         For Each lText As String In lCesta
             lPolozka = lPolozky.First(Function(p) p.Text = lText)
             If TypeOf lPolozka Is ToolStripDropDownItem Then lPolozky = DirectCast(lPolozka, ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem)()
         Next
-        lPolozka.PerformClick()
+        Return lPolozka
+    End Function
+
+    ''' <summary>Clicks with the left mouse button at lBod of lOvladac, as the mouse does: down, up, click.</summary>
+    Public Sub KlikniMysou(ByVal lOvladac As Control, ByVal lBod As Point)
+        Dim lArgs As New MouseEventArgs(MouseButtons.Left, 1, lBod.X, lBod.Y, 0)
+        For Each lMetoda As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(lMetoda, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lOvladac, {lArgs})
+        Next
     End Sub
+
+    ''' <summary>The first point of the nav bar that its hit info describes as lPodmienka says.</summary>
+    Public Function BodNavBaru(ByVal lNavBar As DevExpress.XtraNavBar.NavBarControl, ByVal lPodmienka As Func(Of DevExpress.XtraNavBar.NavBarHitInfo, Boolean)) As Point
+        For y As Integer = 0 To lNavBar.Height Step 2
+            Dim lBod As New Point(40, y)
+            If lPodmienka(lNavBar.CalcHitInfo(lBod)) Then Return lBod
+        Next
+        Throw New InvalidOperationException("Nav bar point not found")
+    End Function
 
     ''' <summary>Presses the button with this caption inside lOkno.</summary>
     Public Sub Stlac(ByVal lOkno As Control, ByVal lText As String)

@@ -17,4 +17,25 @@ Public Class ProgramTests
                                        lDennik.UPanelGridDuDennik.GridView.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) c.Caption))
                       End Sub)
     End Sub
+
+    <Fact>
+    Public Sub OknoSaOtvaraRazOknaSuVZoznameSkupinaSaZbali()
+        OtvorNovuDatabazu()
+        SpustiProgram(Sub(lMdi)
+                          Dim lNav = lMdi.BNavBarControl1
+                          KlikniMysou(lNav, BodNavBaru(lNav, Function(h) h.Link IsNot Nothing AndAlso h.Link.Caption = "Osoby"))
+                          Klikni(lMdi, "Evidencia", "Denník")
+                          Assert.Equal({"Denník", "Osoby"}, lMdi.MdiChildren.Select(Function(f) f.Text).OrderBy(Function(t) t).ToArray())
+                          Assert.Equal("Denník", lMdi.ActiveMdiChild.Text)
+
+                          Dim lOkna = DirectCast(Polozka(lMdi, "Okná"), ToolStripMenuItem)
+                          lOkna.ShowDropDown()
+                          Assert.Equal({"Denník", "Osoby"}, lOkna.DropDownItems.Cast(Of ToolStripItem)().Select(Function(p) p.Text).OrderBy(Function(t) t).ToArray())
+                          lOkna.HideDropDown()
+
+                          Dim lSkupina = lNav.Groups(0)
+                          KlikniMysou(lNav, BodNavBaru(lNav, Function(h) h.Group Is lSkupina AndAlso h.InGroupCaption AndAlso Not h.InGroupButton))
+                          Assert.False(lSkupina.Expanded)
+                      End Sub)
+    End Sub
 End Class
