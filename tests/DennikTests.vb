@@ -28,6 +28,21 @@ Public Class DennikTests
         lEditor.PerformClick(lEditor.Properties.Buttons.Cast(Of Controls.EditorButton)().First(Function(b) b.ToolTip = lTip))
     End Sub
 
+    ''' <summary>SOknom whose handler, when an assertion fails, closes the window and lets the failure through afterwards.</summary>
+    Private Shared Function VOkne(Of T As Form)(ByVal lObsluha As Action(Of T), ByVal lAkcia As Action) As List(Of String)
+        Dim lChyba As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Dim lTexty = SOknom(Of T)(Sub(f)
+                                      Try
+                                          lObsluha(f)
+                                      Catch ex As Exception
+                                          lChyba = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                                          f.Close()
+                                      End Try
+                                  End Sub, lAkcia)
+        lChyba?.Throw()
+        Return lTexty
+    End Function
+
     Private Shared Function Dennik(ByVal lMdi As frmMDI) As frmGridDuDennik
         Return lMdi.MdiChildren.OfType(Of frmGridDuDennik)().Single()
     End Function
@@ -38,7 +53,7 @@ Public Class DennikTests
         OtvorNovuDatabazu()
         SpustiProgram(Sub(lMdi)
                           Dim lPanel = Dennik(lMdi).UPanelGridDuDennik
-                          Dim lSpravy = SOknom(Of frmEditDuDennik)(
+                          Dim lSpravy = VOkne(Of frmEditDuDennik)(
                               Sub(f)
                                   Assert.Equal(Today, CDate(f.BDateEditDatum.EditValue).Date)
                                   Assert.Contains("Popis musí byť zadaný", Assert.Single(Spravy(Sub() Stlac(f, "Uložiť"))))
@@ -69,6 +84,63 @@ Public Class DennikTests
                           Assert.Equal(20D, lZapis.Vydaj)
                           Dim lZostatok = Assert.IsType(Of tDuZostatok)(Assert.Single(Riadky(Dennik(lMdi).UPanelGridZostatky)))
                           Assert.Equal({0D, 20D, -20D}, {lZostatok.Prijem, lZostatok.Vydaj, lZostatok.Zostatok})
+                      End Sub)
+    End Sub
+
+    ''' <summary>"Pridať do preddefinovaných" makes a template; choosing it fills a new entry; the button then updates it; clearing it empties the entry.</summary>
+    <Fact>
+    Public Sub PreddefinovanaPlatbaVytvoritVybratAktualizovat()
+        OtvorNovuDatabazu()
+        SpustiProgram(Sub(lMdi)
+                          Dim lPanel = Dennik(lMdi).UPanelGridDuDennik
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  f.BTextEditPopis.EditValue = "Tankovanie"
+                                  f.BCalcEditVydaj.EditValue = 60D
+                                  f.BGridLookUpEditHlavnaKategoria.EditValue = Polozky(Of tDuKategoria)(f.BGridLookUpEditHlavnaKategoria).Single(Function(k) k.Nazov = "Auto")
+                                  f.BLookUpEditPodkategoria.EditValue = Polozky(Of tDuPodKategoria)(f.BLookUpEditPodkategoria).Single(Function(k) k.Nazov = "PHM")
+                                  f.BGridLookUpEditRodinnyPrislusnik.EditValue = Polozky(Of tDuOsoba)(f.BGridLookUpEditRodinnyPrislusnik).Single(Function(o) o.Meno = "Otec")
+                                  f.BGridLookUpEditTypPlatby.EditValue = Polozky(Of tDuUcet)(f.BGridLookUpEditTypPlatby).Single(Function(u) u.Nazov = "Hotovosť")
+                                  Stlac(f, "Uložiť do preddefinovaných")
+                                  Assert.Equal("Aktualizovať preddefinovanú platbu", f.BSimpleButtonDoPreddef.Text)
+                                  Assert.Equal("Tankovanie", Assert.Single(Polozky(Of tDuPreddefinovana)(f.BLookUpEditXnoPreddefinovana)).Popis)
+                                  Stlac(f, "Uložiť")
+                              End Sub, Sub() Klikni(lPanel, "Nový"))
+
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  f.BLookUpEditXnoPreddefinovana.EditValue = Assert.Single(Polozky(Of tDuPreddefinovana)(f.BLookUpEditXnoPreddefinovana))
+                                  Assert.Equal({"Tankovanie", "60", "Auto", "PHM", "Otec", "Hotovosť"},
+                                               {f.BTextEditPopis.EditValue, f.BCalcEditVydaj.EditValue, f.EditObjectDennik.HlavnaKategoria.Nazov,
+                                                f.EditObjectDennik.PodKategoria.Nazov, f.EditObjectDennik.Osoba.Meno, f.EditObjectDennik.Ucet.Nazov}.Select(Function(v) CStr(v)))
+                                  Assert.Equal("Aktualizovať preddefinovanú platbu", f.BSimpleButtonDoPreddef.Text)
+                                  f.BCalcEditVydaj.EditValue = 65D
+                                  Stlac(f, "Aktualizovať preddefinovanú platbu")
+                                  Stlac(f, "Uložiť")
+                              End Sub, Sub() Klikni(lPanel, "Nový"))
+
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  Dim lPred = Assert.Single(Polozky(Of tDuPreddefinovana)(f.BLookUpEditXnoPreddefinovana))
+                                  Assert.Equal(65D, lPred.Vydaj)
+                                  f.BLookUpEditXnoPreddefinovana.EditValue = lPred
+                                  f.BLookUpEditXnoPreddefinovana.EditValue = Nothing
+                                  Assert.Equal({"", "0", "Pridať do preddefinovaných"}, {CStr(f.BTextEditPopis.EditValue), CStr(f.BCalcEditVydaj.EditValue), f.BSimpleButtonDoPreddef.Text})
+                                  Assert.Null(f.EditObjectDennik.HlavnaKategoria)
+                                  Stlac(f, "Zrušiť")
+                              End Sub, Sub() Klikni(lPanel, "Nový"))
+                          Assert.Equal({60D, 65D}, Riadky(lPanel).Cast(Of tDuDennik)().Select(Function(z) z.Vydaj).OrderBy(Function(v) v))
+
+                          ' Editing an entry: choosing a template changes nothing.
+                          lPanel.GridView.FocusedRowHandle = 0
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  Dim lPopis = f.EditObjectDennik.Popis
+                                  f.BTextEditPopis.EditValue = "Iné"
+                                  f.BLookUpEditXnoPreddefinovana.EditValue = Polozky(Of tDuPreddefinovana)(f.BLookUpEditXnoPreddefinovana).Single()
+                                  Assert.Equal("Iné", f.EditObjectDennik.Popis)
+                                  Stlac(f, "Zrušiť")
+                              End Sub, Sub() Klikni(lPanel, "Opraviť"))
                       End Sub)
     End Sub
 
