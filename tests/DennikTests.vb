@@ -144,4 +144,62 @@ Public Class DennikTests
                       End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The loan lookup's "Nový záznam" opens the loan form with the entry's date, text and type (Prijatá for income, else Poskytnutá);
+    ''' the saved loan is chosen, its Suma and Zostatok follow the entries; a repaid loan is no longer offered; a cancelled new loan is not kept.
+    ''' </summary>
+    <Fact>
+    Public Sub PozickaZLookupuZapisu()
+        OtvorNovuDatabazu()
+        SpustiProgram(Sub(lMdi)
+                          Dim lPanel = Dennik(lMdi).UPanelGridDuDennik
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  f.BDateEditDatum.EditValue = New Date(2026, 10, 5)
+                                  f.BTextEditPopis.EditValue = "Od brata"
+                                  f.BCalcEditPrijem.EditValue = 500D
+                                  VOkne(Of frmEditDuPozicka)(Sub(p)
+                                                                 Assert.Equal({"Od brata", "Prijatá", "Od koho"}, {CStr(p.BTextEditNazov.EditValue), p.BLookUpEditTyp.EditValue.ToString(), p.LayoutControlItem2.Text})
+                                                                 Assert.Equal(New Date(2026, 10, 5), p.BDateEditZaciatok.EditValue)
+                                                                 p.BTextEditKomu.EditValue = "Brat"
+                                                                 Stlac(p, "Uložiť")
+                                                             End Sub, Sub() StlacVEditore(f.BLookUpEditXnoPozicka, "Nový záznam"))
+                                  Assert.Equal("Brat", DirectCast(f.BLookUpEditXnoPozicka.EditValue, tDuPozicka).Komu)
+                                  Stlac(f, "Uložiť")
+                              End Sub, Sub() Klikni(lPanel, "Nový"))
+
+                          Dim lSplatka = Function(lSuma As Decimal) As tDuPozicka
+                                             Dim lPozicka As tDuPozicka = Nothing
+                                             VOkne(Of frmEditDuDennik)(Sub(f)
+                                                                           f.BTextEditPopis.EditValue = "Splátka"
+                                                                           f.BCalcEditVydaj.EditValue = lSuma
+                                                                           f.BLookUpEditXnoPozicka.EditValue = Polozky(Of tDuPozicka)(f.BLookUpEditXnoPozicka).Single(Function(p) p.Komu = "Brat")
+                                                                           lPozicka = DirectCast(f.BLookUpEditXnoPozicka.EditValue, tDuPozicka)
+                                                                           Stlac(f, "Uložiť")
+                                                                       End Sub, Sub() Klikni(lPanel, "Nový"))
+                                             Return lPozicka
+                                         End Function
+                          Dim lBrat = lSplatka(200D)
+                          Assert.Equal({500D, 300D}, {lBrat.Suma, lBrat.Zostatok})
+                          lBrat = lSplatka(300D)
+                          Assert.Equal({500D, 0D, True}, {lBrat.Suma, lBrat.Zostatok, CObj(lBrat.Ukoncena)})
+
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  Assert.Empty(Polozky(Of tDuPozicka)(f.BLookUpEditXnoPozicka))
+                                  f.BTextEditPopis.EditValue = "Pre suseda"
+                                  f.BCalcEditVydaj.EditValue = 100D
+                                  VOkne(Of frmEditDuPozicka)(Sub(p)
+                                                                 Assert.Equal({"Poskytnutá", "Komu"}, {p.BLookUpEditTyp.EditValue.ToString(), p.LayoutControlItem2.Text})
+                                                                 Stlac(p, "Zrušiť")
+                                                             End Sub, Sub() StlacVEditore(f.BLookUpEditXnoPozicka, "Nový záznam"))
+                                  Assert.Null(f.BLookUpEditXnoPozicka.EditValue)
+                                  Stlac(f, "Uložiť")
+                              End Sub, Sub() Klikni(lPanel, "Nový"))
+                          Klikni(lMdi, "Evidencia", "Pôžicky")
+                          Dim lPozicky = lMdi.MdiChildren.OfType(Of frmGridDuPozicka)().Single()
+                          Assert.Equal({"Od brata"}, Riadky(lPozicky.UPanelGridDuPozicka).Cast(Of tDuPozicka)().Select(Function(p) p.Nazov))
+                      End Sub)
+    End Sub
+
 End Class
