@@ -43,6 +43,12 @@ Public Class DennikTests
         Return lTexty
     End Function
 
+    ''' <summary>Clicks the tab of an MDI window.</summary>
+    Private Shared Sub Karta(ByVal lMdi As frmMDI, ByVal lText As String)
+        Dim lTaby = lMdi.Controls.OfType(Of TabControl)().Single()
+        lTaby.SelectedTab = lTaby.TabPages.Cast(Of TabPage)().Single(Function(t) t.Text = lText)
+    End Sub
+
     Private Shared Function Dennik(ByVal lMdi As frmMDI) As frmGridDuDennik
         Return lMdi.MdiChildren.OfType(Of frmGridDuDennik)().Single()
     End Function
@@ -199,6 +205,59 @@ Public Class DennikTests
                           Klikni(lMdi, "Evidencia", "Pôžicky")
                           Dim lPozicky = lMdi.MdiChildren.OfType(Of frmGridDuPozicka)().Single()
                           Assert.Equal({"Od brata"}, Riadky(lPozicky.UPanelGridDuPozicka).Cast(Of tDuPozicka)().Select(Function(p) p.Nazov))
+                      End Sub)
+    End Sub
+
+    ''' <summary>Entries in two months: the balance panel follows the focused entry; editing an amount or the date and deleting keep the running balances.</summary>
+    <Fact>
+    Public Sub ZostatkyPriUkladaniOpraveAMazani()
+        OtvorNovuDatabazu()
+        SpustiProgram(Sub(lMdi)
+                          Dim lOkno = Dennik(lMdi)
+                          Dim lPanel = lOkno.UPanelGridDuDennik
+                          Dim lNovy = Sub(lDatum As Date, lPrijem As Decimal, lVydaj As Decimal)
+                                          VOkne(Of frmEditDuDennik)(Sub(f)
+                                                                        f.BDateEditDatum.EditValue = lDatum
+                                                                        f.BTextEditPopis.EditValue = "zápis"
+                                                                        f.BCalcEditPrijem.EditValue = lPrijem
+                                                                        f.BCalcEditVydaj.EditValue = lVydaj
+                                                                        Stlac(f, "Uložiť")
+                                                                    End Sub, Sub() Klikni(lPanel, "Nový"))
+                                      End Sub
+                          Dim lZameraj = Sub(lVydaj As Decimal) lPanel.GridView.FocusedRowHandle = Riadky(lPanel).FindIndex(Function(z) CType(z, tDuDennik).Vydaj = lVydaj)
+                          Dim lZostatok = Function() As Decimal()
+                                              Dim z = DirectCast(Assert.Single(Riadky(lOkno.UPanelGridZostatky)), tDuZostatok)
+                                              Return {z.Prijem, z.Vydaj, z.Zostatok}
+                                          End Function
+                          lNovy(New Date(2026, 10, 5), 1000D, 0D)
+                          lNovy(New Date(2026, 11, 7), 0D, 300D)
+                          Assert.Equal({0D, 300D, 700D}, lZostatok())
+                          lZameraj(0D)
+                          Assert.Equal({1000D, 0D, 1000D}, lZostatok())
+
+                          VOkne(Of frmEditDuDennik)(Sub(f)
+                                                        f.BCalcEditPrijem.EditValue = 1500D
+                                                        Stlac(f, "Uložiť")
+                                                    End Sub, Sub() Klikni(lPanel, "Opraviť"))
+                          lZameraj(300D)
+                          Assert.Equal({0D, 300D, 1200D}, lZostatok())
+
+                          VOkne(Of frmEditDuDennik)(Sub(f)
+                                                        f.BDateEditDatum.EditValue = New Date(2026, 10, 20)
+                                                        Stlac(f, "Uložiť")
+                                                    End Sub, Sub() Klikni(lPanel, "Opraviť"))
+                          Assert.Equal({1500D, 300D, 1200D}, lZostatok())
+                          Klikni(lMdi, "Prehľady", "Zostatky")
+                          Dim lZostatky = lMdi.MdiChildren.OfType(Of frmGridDuZostatky)().Single().UPanelGridDuZostatky
+                          Assert.Equal({"10:1200", "11:1200"}, Riadky(lZostatky).Cast(Of tDuZostatok)().Select(Function(z) z.Mesiac & ":" & z.Zostatok.ToString("0")))
+
+                          Karta(lMdi, "Denník")
+                          Assert.Same(lOkno, lMdi.ActiveMdiChild)
+                          lZameraj(300D)
+                          Assert.Single(Spravy(Sub() Klikni(lPanel, "Zmazať")))
+                          Assert.Equal({1500D, 0D, 1500D}, lZostatok())
+                          Karta(lMdi, "Zostatky")
+                          Assert.Equal({"10:1500", "11:1500"}, Riadky(lZostatky).Cast(Of tDuZostatok)().Select(Function(z) z.Mesiac & ":" & z.Zostatok.ToString("0")))
                       End Sub)
     End Sub
 

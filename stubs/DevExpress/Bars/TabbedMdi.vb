@@ -62,6 +62,7 @@ Namespace DevExpress.XtraTabbedMdi
         Private _tabs As TabControl
         Private ReadOnly _pages As New List(Of XtraMdiTabPage)
         Private _syncing As Boolean
+        Private _active As Form
 
         Public Event PageAdded As MdiTabPageEventHandler
 
@@ -91,6 +92,9 @@ Namespace DevExpress.XtraTabbedMdi
             _syncing = True
             _tabs.SelectedTab = page.Tab
             _syncing = False
+            ' The window whose tab comes to the front gets Activated, as on Windows (Mono raises it only for top-level forms).
+            If child IsNot _active Then GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(child, {EventArgs.Empty})
+            _active = child
         End Sub
 
         Private Function AddPage(child As Form) As XtraMdiTabPage
