@@ -261,4 +261,53 @@ Public Class DennikTests
                       End Sub)
     End Sub
 
+    ''' <summary>The journal's hidden bar, shown from the bar area's right-click menu: insert monthly payments, recalculate balances and loans.</summary>
+    <Fact>
+    Public Sub SkrytyPanelMesacnePlatbyAPrepocty()
+        Dim lData = OtvorNovuDatabazu()
+        Dim lOd As New Date(Today.AddMonths(-1).Year, Today.AddMonths(-1).Month, 1)
+        Dim lUow As New UnitOfWorkDu(lData)
+        Dim lPozicka As New tDuPozicka(lUow) With {.Nazov = "Banka", .Typ = AplikaciaWinDu.eTypPozicky.Prijatá}
+        Dim lPlatba As New tDuMesacnaPlatba(lUow) With {.Popis = "Nájom", .Suma = 250, .Typ = AplikaciaWinDu.eTypPlatby.Výdavok,
+                                                         .PlatnostOd = lOd, .PlatnostDo = Today.AddYears(1), .DenVMesiaci = 1}
+        lUow.CommitChanges()
+        Zapis(lData, lOd.AddDays(2), 2000, 0, lPozicka)
+        lUow = New UnitOfWorkDu(lData)
+        lUow.GetObjectByKey(Of tDuPozicka)(lPozicka.Oid).Suma = 7
+        For Each lRiadok As tDuZostatok In New DevExpress.Xpo.XPCollection(lUow, GetType(tDuZostatok))
+            lRiadok.Prijem = 5 : lRiadok.Zostatok = 9
+        Next
+        lUow.CommitChanges()
+
+        SpustiProgram(Sub(lMdi)
+                          Dim lOkno = Dennik(lMdi)
+                          Dim lPanel = lOkno.UPanelGridDuDennik
+                          Dim lPas = lPanel.Bar1
+                          Assert.False(lPas.Visible)
+                          Dim lOblast = lPanel.Controls.OfType(Of DevExpress.XtraBars.BarDockControl)().First(Function(d) d.Dock = DockStyle.Top)
+                          lOblast.ContextMenuStrip.Show(lOblast, Drawing.Point.Empty)
+                          lOblast.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Generuj").PerformClick()
+                          Dim lPasy = lOblast.Controls.OfType(Of ToolStrip)().Where(Function(t) t.Visible).ToList()
+                          Assert.Contains("Vložiť mesačné platby", lPasy.SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).Select(Function(i) i.Text))
+
+                          Klikni(lPanel, "Vložiť mesačné platby")
+                          Dim lNajomy = Riadky(lPanel).Cast(Of tDuDennik)().Where(Function(z) z.Popis = "Nájom").ToList()
+                          Assert.Equal(2, lNajomy.Count)
+                          Assert.All(lNajomy, Sub(z) Assert.Equal(250D, z.Vydaj))
+                          Klikni(lPanel, "Vložiť mesačné platby")
+                          Assert.Equal(3, lPanel.GridView.RowCount)
+
+                          Klikni(lPanel, "Prepočítať zostatky")
+                          Klikni(lPanel, "Obnoviť")
+                          lPanel.GridView.FocusedRowHandle = Riadky(lPanel).FindIndex(Function(z) CType(z, tDuDennik).Prijem = 2000)
+                          Dim lZostatok = DirectCast(Assert.Single(Riadky(lOkno.UPanelGridZostatky)), tDuZostatok)
+                          Assert.Equal({2000D, 250D, 1750D}, {lZostatok.Prijem, lZostatok.Vydaj, lZostatok.Zostatok})
+
+                          Klikni(lPanel, "Prepočítať požičky")
+                          Klikni(lMdi, "Evidencia", "Pôžicky")
+                          Dim lBanka = Riadky(lMdi.MdiChildren.OfType(Of frmGridDuPozicka)().Single().UPanelGridDuPozicka).Cast(Of tDuPozicka)().Single()
+                          Assert.Equal({2000D, 2000D}, {lBanka.Suma, lBanka.Zostatok})
+                      End Sub)
+    End Sub
+
 End Class
