@@ -62,18 +62,28 @@ Public Class DennikTests
                           Dim lSpravy = VOkne(Of frmEditDuDennik)(
                               Sub(f)
                                   Assert.Equal(Today, CDate(f.BDateEditDatum.EditValue).Date)
+                                  f.BDateEditDatum.PerformClick(f.BDateEditDatum.Properties.Buttons(0))
+                                  Assert.Equal("Critical:Dátum zápisu musí byť zadaný", Znacka(f, f.BDateEditDatum))
+                                  f.BDateEditDatum.EditValue = Today
+                                  Assert.Equal("", Znacka(f, f.BDateEditDatum))
                                   Assert.Contains("Popis musí byť zadaný", Assert.Single(Spravy(Sub() Stlac(f, "Uložiť"))))
                                   Assert.Equal("Critical:Popis musí byť zadaný", Znacka(f, f.BTextEditPopis))
                                   f.BTextEditPopis.EditValue = "Nákup"
                                   f.BCalcEditPrijem.EditValue = 50D
                                   Assert.Equal("User1:Príjem", Znacka(f, f.BCalcEditPrijem))
-                                  f.BCalcEditVydaj.EditValue = 20D
+                                  f.BCalcEditVydaj.Text = "20"
+                                  Assert.Equal((20D).ToString("N2"), f.BCalcEditVydaj.Text)
                                   Assert.Equal("Critical:Nesmiete zadať súčasne príjem aj výdavok", Znacka(f, f.BCalcEditVydaj))
                                   Assert.Contains("Nesmiete zadať súčasne príjem aj výdavok", Assert.Single(Spravy(Sub() Stlac(f, "Uložiť"))))
                                   f.BCalcEditPrijem.EditValue = 0D
                                   Assert.Equal("", Znacka(f, f.BCalcEditPrijem))
                                   Assert.Equal("User2:Výdavok", Znacka(f, f.BCalcEditVydaj))
 
+                                  f.BGridLookUpEditHlavnaKategoria.EditValue = Polozky(Of tDuKategoria)(f.BGridLookUpEditHlavnaKategoria).Single(Function(k) k.Nazov = "Investície")
+                                  Assert.Empty(Polozky(Of tDuPodKategoria)(f.BLookUpEditPodkategoria))
+                                  Assert.Null(f.BLookUpEditPodkategoria.EditValue)
+                                  f.BGridLookUpEditHlavnaKategoria.PerformClick(f.BGridLookUpEditHlavnaKategoria.Properties.Buttons(0))
+                                  Assert.Null(f.BLookUpEditPodkategoria.Properties.DataSource)
                                   Dim lKategoria = Polozky(Of tDuKategoria)(f.BGridLookUpEditHlavnaKategoria).Single(Function(k) k.Nazov = "Domácnosť")
                                   f.BGridLookUpEditHlavnaKategoria.EditValue = lKategoria
                                   Dim lPodkategorie = Polozky(Of tDuPodKategoria)(f.BLookUpEditPodkategoria)
@@ -187,6 +197,18 @@ Public Class DennikTests
                                          End Function
                           Dim lBrat = lSplatka(200D)
                           Assert.Equal({500D, 300D}, {lBrat.Suma, lBrat.Zostatok})
+                          ' "Oprava záznamu" edits the chosen loan as it is; cancelling gives its values back.
+                          lPanel.GridView.FocusedRowHandle = Riadky(lPanel).FindIndex(Function(z) CType(z, tDuDennik).Vydaj = 200D)
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  VOkne(Of frmEditDuPozicka)(Sub(p)
+                                                                 Assert.Equal({"Od brata", "Brat"}, {CStr(p.BTextEditNazov.EditValue), CStr(p.BTextEditKomu.EditValue)})
+                                                                 p.BTextEditKomu.EditValue = "Sused"
+                                                                 Stlac(p, "Zrušiť")
+                                                             End Sub, Sub() StlacVEditore(f.BLookUpEditXnoPozicka, "Oprava záznamu"))
+                                  Assert.Equal("Brat", DirectCast(f.BLookUpEditXnoPozicka.EditValue, tDuPozicka).Komu)
+                                  Stlac(f, "Zrušiť")
+                              End Sub, Sub() Klikni(lPanel, "Opraviť"))
                           lBrat = lSplatka(300D)
                           Assert.Equal({500D, 0D, True}, {lBrat.Suma, lBrat.Zostatok, CObj(lBrat.Ukoncena)})
 
@@ -202,9 +224,13 @@ Public Class DennikTests
                                   Assert.Null(f.BLookUpEditXnoPozicka.EditValue)
                                   Stlac(f, "Uložiť")
                               End Sub, Sub() Klikni(lPanel, "Nový"))
+                          ' Deleting the last repayment reopens the loan.
+                          lPanel.GridView.FocusedRowHandle = Riadky(lPanel).FindIndex(Function(z) CType(z, tDuDennik).Vydaj = 300D)
+                          Spravy(Sub() Klikni(lPanel, "Zmazať"))
                           Klikni(lMdi, "Evidencia", "Pôžicky")
                           Dim lPozicky = lMdi.MdiChildren.OfType(Of frmGridDuPozicka)().Single()
-                          Assert.Equal({"Od brata"}, Riadky(lPozicky.UPanelGridDuPozicka).Cast(Of tDuPozicka)().Select(Function(p) p.Nazov))
+                          lBrat = Riadky(lPozicky.UPanelGridDuPozicka).Cast(Of tDuPozicka)().Single()
+                          Assert.Equal({"Od brata", "500", "300"}, {lBrat.Nazov, lBrat.Suma.ToString("0"), lBrat.Zostatok.ToString("0")})
                       End Sub)
     End Sub
 
