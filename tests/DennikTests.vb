@@ -96,8 +96,8 @@ Public Class DennikTests
                           Assert.Empty(lSpravy)
 
                           Dim lZapis = Assert.IsType(Of tDuDennik)(Assert.Single(Riadky(lPanel)))
-                          Assert.Equal({"Nákup", "Domácnosť"}, {lZapis.Popis, lZapis.HlavnaKategoria.Nazov})
-                          Assert.Equal(20D, lZapis.Vydaj)
+                          Assert.Equal({Today.ToString(), "Nákup", "", "Domácnosť", lZapis.PodKategoria.Nazov, "0", "20", "", ""},
+                                       lPanel.GridView.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) Convert.ToString(lPanel.GridView.GetRowCellValue(0, c.FieldName))))
                           Dim lZostatok = Assert.IsType(Of tDuZostatok)(Assert.Single(Riadky(Dennik(lMdi).UPanelGridZostatky)))
                           Assert.Equal({0D, 20D, -20D}, {lZostatok.Prijem, lZostatok.Vydaj, lZostatok.Zostatok})
                       End Sub)
@@ -106,7 +106,10 @@ Public Class DennikTests
     ''' <summary>"Pridať do preddefinovaných" makes a template; choosing it fills a new entry; the button then updates it; clearing it empties the entry.</summary>
     <Fact>
     Public Sub PreddefinovanaPlatbaVytvoritVybratAktualizovat()
-        OtvorNovuDatabazu()
+        Dim lData = OtvorNovuDatabazu()
+        Dim lUow As New UnitOfWorkDu(lData)
+        Dim lLizing As New tDuPozicka(lUow) With {.Nazov = "Lízing", .Typ = AplikaciaWinDu.eTypPozicky.Prijatá}
+        lUow.CommitChanges()
         SpustiProgram(Sub(lMdi)
                           Dim lPanel = Dennik(lMdi).UPanelGridDuDennik
                           VOkne(Of frmEditDuDennik)(
@@ -114,7 +117,8 @@ Public Class DennikTests
                                   f.BTextEditPopis.EditValue = "Tankovanie"
                                   f.BCalcEditVydaj.EditValue = 60D
                                   f.BGridLookUpEditHlavnaKategoria.EditValue = Polozky(Of tDuKategoria)(f.BGridLookUpEditHlavnaKategoria).Single(Function(k) k.Nazov = "Auto")
-                                  f.BLookUpEditPodkategoria.EditValue = Polozky(Of tDuPodKategoria)(f.BLookUpEditPodkategoria).Single(Function(k) k.Nazov = "PHM")
+                                  f.BLookUpEditPodkategoria.EditValue = Polozky(Of tDuPodKategoria)(f.BLookUpEditPodkategoria).Single(Function(k) k.Nazov = "Opravy")
+                                  f.BLookUpEditXnoPozicka.EditValue = Assert.Single(Polozky(Of tDuPozicka)(f.BLookUpEditXnoPozicka))
                                   f.BGridLookUpEditRodinnyPrislusnik.EditValue = Polozky(Of tDuOsoba)(f.BGridLookUpEditRodinnyPrislusnik).Single(Function(o) o.Meno = "Otec")
                                   f.BGridLookUpEditTypPlatby.EditValue = Polozky(Of tDuUcet)(f.BGridLookUpEditTypPlatby).Single(Function(u) u.Nazov = "Hotovosť")
                                   Stlac(f, "Uložiť do preddefinovaných")
@@ -126,9 +130,10 @@ Public Class DennikTests
                           VOkne(Of frmEditDuDennik)(
                               Sub(f)
                                   f.BLookUpEditXnoPreddefinovana.EditValue = Assert.Single(Polozky(Of tDuPreddefinovana)(f.BLookUpEditXnoPreddefinovana))
-                                  Assert.Equal({"Tankovanie", "60", "Auto", "PHM", "Otec", "Hotovosť"},
-                                               {f.BTextEditPopis.EditValue, f.BCalcEditVydaj.EditValue, f.EditObjectDennik.HlavnaKategoria.Nazov,
-                                                f.EditObjectDennik.PodKategoria.Nazov, f.EditObjectDennik.Osoba.Meno, f.EditObjectDennik.Ucet.Nazov}.Select(Function(v) CStr(v)))
+                                  Assert.Equal({"Tankovanie", "60", "Auto", "Opravy", "Otec", "Hotovosť", "Lízing"},
+                                               {f.BTextEditPopis.EditValue, f.BCalcEditVydaj.EditValue, f.EditObjectDennik.HlavnaKategoria.Nazov, f.EditObjectDennik.PodKategoria.Nazov,
+                                                f.EditObjectDennik.Osoba.Meno, f.EditObjectDennik.Ucet.Nazov, f.EditObjectDennik.Pozicka.Nazov}.Select(Function(v) CStr(v)))
+                                  Assert.Same(f.EditObjectDennik.PodKategoria, f.BLookUpEditPodkategoria.EditValue)
                                   Assert.Equal("Aktualizovať preddefinovanú platbu", f.BSimpleButtonDoPreddef.Text)
                                   f.BCalcEditVydaj.EditValue = 65D
                                   Stlac(f, "Aktualizovať preddefinovanú platbu")
@@ -320,6 +325,7 @@ Public Class DennikTests
                           Dim lNajomy = Riadky(lPanel).Cast(Of tDuDennik)().Where(Function(z) z.Popis = "Nájom").ToList()
                           Assert.Equal(2, lNajomy.Count)
                           Assert.All(lNajomy, Sub(z) Assert.Equal(250D, z.Vydaj))
+                          Assert.Equal("Nájom", lPanel.GridView.GetRowCellValue(Riadky(lPanel).IndexOf(lNajomy(0)), "MesacnaPlatba.Popis"))
                           Klikni(lPanel, "Vložiť mesačné platby")
                           Assert.Equal(3, lPanel.GridView.RowCount)
 
