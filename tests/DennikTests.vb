@@ -156,7 +156,7 @@ Public Class DennikTests
                           lPanel.GridView.FocusedRowHandle = 0
                           VOkne(Of frmEditDuDennik)(
                               Sub(f)
-                                  Dim lPopis = f.EditObjectDennik.Popis
+                                  Assert.Equal("Opravy", DirectCast(f.BLookUpEditPodkategoria.EditValue, tDuPodKategoria).Nazov)
                                   f.BTextEditPopis.EditValue = "Iné"
                                   f.BLookUpEditXnoPreddefinovana.EditValue = Polozky(Of tDuPreddefinovana)(f.BLookUpEditXnoPreddefinovana).Single()
                                   Assert.Equal("Iné", f.EditObjectDennik.Popis)
