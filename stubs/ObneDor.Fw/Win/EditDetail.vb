@@ -60,6 +60,7 @@ Namespace ObneDor.Fw.Win
         Private ReadOnly _chyby As New Dictionary(Of ErrorType, DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider)
         Private _vnoreny As Boolean
         Private _nacitany As Boolean
+        Private _plnim As Boolean
         Private _povodne As Dictionary(Of Reflection.PropertyInfo, Object)
 
         Protected Friend WithEvents BarManagerEdit As bBarManager
@@ -127,7 +128,16 @@ Namespace ObneDor.Fw.Win
         Public Overridable Sub InitPanels()
         End Sub
 
+        ''' <summary>As WinForms data bindings do, the editors get their values when the form is created, after every Bind call.</summary>
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            _plnim = True
+            Try
+                For Each lVazba As Vazba In _vazby
+                    NacitajDoEditora(lVazba)
+                Next
+            Finally
+                _plnim = False
+            End Try
             MyBase.OnLoad(e)
             FormLoad()
         End Sub
@@ -186,7 +196,7 @@ Namespace ObneDor.Fw.Win
         Private Sub PridajVazbu(ByVal lEditor As BaseEdit, ByVal lVlastnost As String)
             Dim lVazba As New Vazba With {.Editor = lEditor, .Vlastnost = lVlastnost.TrimEnd("!"c)}
             _vazby.Add(lVazba)
-            NacitajDoEditora(lVazba)
+            If _nacitany Then NacitajDoEditora(lVazba)
             AddHandler lEditor.EditValueChanged, Sub() ZapisDoObjektu(lVazba)
         End Sub
 
@@ -203,7 +213,7 @@ Namespace ObneDor.Fw.Win
         End Sub
 
         Private Sub ZapisDoObjektu(ByVal lVazba As Vazba)
-            If lVazba.Nastavujem Then Exit Sub
+            If lVazba.Nastavujem OrElse _plnim Then Exit Sub
             Dim lInfo = EditObject.GetType().GetProperty(lVazba.Vlastnost)
             If lInfo Is Nothing OrElse Not lInfo.CanWrite Then Exit Sub
             Dim lHodnota As Object = Nothing
