@@ -1,3 +1,5 @@
+Imports System.Drawing
+Imports System.Reflection
 Imports DevExpress.XtraEditors.DXErrorProvider
 Imports ObneDor.Fw.Win
 
@@ -68,4 +70,69 @@ Public Class EvidenciaTests
                           Assert.Equal({2000D, 1500D}, {lPozicka.Suma, lPozicka.Zostatok})
                       End Sub)
     End Sub
+    ''' <summary>Clicks the nav-bar link with this caption where the bar draws it.</summary>
+    Private Shared Sub KlikniOdkaz(ByVal lNavBar As DevExpress.XtraNavBar.NavBarControl, ByVal lText As String)
+        Dim lBod = Enumerable.Range(0, lNavBar.Height).Select(Function(y) New Point(40, y)).First(Function(p) lNavBar.CalcHitInfo(p).Link?.Caption = lText)
+        Dim lKlik As New MouseEventArgs(MouseButtons.Left, 1, lBod.X, lBod.Y, 0)
+        For Each lMetoda In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(lMetoda, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lNavBar, {lKlik})
+        Next
+    End Sub
+
+    ''' <summary>The marker text and type the edit form shows next to an editor.</summary>
+    Private Shared Function Znacka(ByVal lForm As _frmEditDetail, ByVal lEditor As Control) As String
+        Dim lChyby = CType(GetType(_frmEditDetail).GetField("_chyby", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lForm), IDictionary)
+        Return String.Join(";", lChyby.Values.Cast(Of DXErrorProvider)().Where(Function(p) p.GetError(lEditor) <> "").Select(Function(p) p.GetErrorType(lEditor).ToString() & " " & p.GetError(lEditor)))
+    End Function
+
+    <Fact>
+    Public Sub MesacnaPlatbaSaVlozidoDennika()
+        Dim lData = OtvorNovuDatabazu()
+        Dim lOd = New Date(Now.Year, Now.Month, 1).AddMonths(-2)
+        SpustiProgram(Sub(lMdi)
+                          KlikniOdkaz(lMdi.BNavBarControl1, "Mesačné platby")
+                          Dim lPanel = lMdi.MdiChildren.OfType(Of frmGridDuMesacnePlatby)().Single().UPanelGridDuDennik
+                          Assert.Equal(0, lPanel.GridView.RowCount)
+                          SOknom(Of frmEditDuMesacnaPlatba)(
+                              Sub(f)
+                                  Assert.Equal("Warning Suma by mala byť vyplnená", Znacka(f, f.BCalcEditSuma))
+                                  f.BTextEditPopis.EditValue = "Nájom"
+                                  f.BCalcEditSuma.EditValue = 400D
+                                  Assert.Equal("", Znacka(f, f.BCalcEditSuma))
+                                  CiselnikyTests.Vyber(f.BLookUpEditTyp, "Príjem")
+                                  Assert.Equal("User1 Príjem", Znacka(f, f.BCalcEditSuma))
+                                  CiselnikyTests.Vyber(f.BLookUpEditTyp, "Výdavok")
+                                  Assert.Equal("User2 Výdaj", Znacka(f, f.BCalcEditSuma))
+                                  f.BDateEditPlatnostOd.EditValue = lOd
+                                  f.BDateEditPlatnostDo.EditValue = lOd.AddYears(1)
+                                  f.BSpinEditDenVMesiaci.EditValue = 1
+                                  CiselnikyTests.Vyber(f.BGridLookUpEditRodinnyPrislusnik, "Otec")
+                                  CiselnikyTests.Vyber(f.BGridLookUpEditTypPlatby, "Banka")
+                                  CiselnikyTests.Vyber(f.BGridLookUpEditHlavnaKategoria, "Pôžičky a hypotéky")
+                                  Assert.Equal({"Mesačná splátka"}, CiselnikyTests.Ponuka(f.BGridLookUpEditPodKategoria).Where(Function(t) t <> ""))
+                                  CiselnikyTests.Vyber(f.BGridLookUpEditPodKategoria, "Mesačná splátka")
+                                  Stlac(f, "Uložiť")
+                              End Sub, Sub() Klikni(lPanel, "Nový"))
+                          Dim lPlatba = Assert.IsType(Of tDuMesacnaPlatba)(Assert.Single(Riadky(lPanel)))
+                          Assert.Equal({"Nájom", "400", "Výdavok", "1", "Otec", "Banka", "Mesačná splátka"},
+                                       {lPlatba.Popis, lPlatba.Suma.ToString("0"), lPlatba.Typ.ToString(), lPlatba.DenVMesiaci.ToString(), lPlatba.RodinnyPrislusnik.Meno, lPlatba.Ucet.Nazov, lPlatba.PodKategoria.Nazov})
+
+                          ' The journal's hidden bar, shown from the bar area's menu, inserts one entry a month up to today.
+                          Dim lDennik = lMdi.MdiChildren.OfType(Of frmGridDuDennik)().Single().UPanelGridDuDennik
+                          Dim lPlocha = Plochy(lDennik).First()
+                          lPlocha.ContextMenuStrip.Show(lPlocha, Point.Empty)
+                          lPlocha.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Generuj").PerformClick()
+                          Klikni(lDennik, "Vložiť mesačné platby")
+                          Dim lZapisy = Riadky(lDennik).Cast(Of tDuDennik)().OrderBy(Function(z) z.Datum).ToList()
+                          Assert.Equal({lOd, lOd.AddMonths(1), lOd.AddMonths(2)}, lZapisy.Select(Function(z) z.Datum))
+                          Assert.All(lZapisy, Sub(z) Assert.Equal({"Nájom", "400", "Mesačná splátka"}, {z.MesacnaPlatba.Popis, z.Vydaj.ToString("0"), z.PodKategoria.Nazov}))
+                          ' A second run changes nothing.
+                          Klikni(lDennik, "Vložiť mesačné platby")
+                          Assert.Equal(3, lDennik.GridView.RowCount)
+                      End Sub)
+    End Sub
+
+    Private Shared Function Plochy(ByVal lOkno As Control) As IEnumerable(Of Control)
+        Return lOkno.Controls.Cast(Of Control)().SelectMany(Function(c) If(c.ContextMenuStrip IsNot Nothing, {c}, Plochy(c)))
+    End Function
 End Class
