@@ -135,4 +135,55 @@ Public Class EvidenciaTests
     Private Shared Function Plochy(ByVal lOkno As Control) As IEnumerable(Of Control)
         Return lOkno.Controls.Cast(Of Control)().SelectMany(Function(c) If(c.ContextMenuStrip IsNot Nothing, {c}, Plochy(c)))
     End Function
+
+    ''' <summary>The marker a grid cell is painted with: its type and text (empty when none).</summary>
+    Private Shared Function ZnackaBunky(ByVal lPanel As uPanelGrid, ByVal lRiadok As Integer, ByVal lPole As String) As String
+        Dim lMriezka = Mriezky(lPanel).Single()
+        Dim lChyba = CType(GetType(DevExpress.XtraGrid.Views.Base.ColumnView).GetMethod("CellError", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lPanel.GridView, {lRiadok, lMriezka.Columns(lPole).Index}), DevExpress.XtraGrid.Views.Base.CellErrorEventArgs)
+        Return If(lChyba Is Nothing, "", lChyba.ErrorType.ToString() & " " & lChyba.ErrorText)
+    End Function
+
+    Private Shared Function Mriezky(ByVal lOkno As Control) As IEnumerable(Of DataGridView)
+        Return lOkno.Controls.Cast(Of Control)().SelectMany(Function(c) If(TypeOf c Is DataGridView, {DirectCast(c, DataGridView)}, Mriezky(c)))
+    End Function
+
+    <Fact>
+    Public Sub ZostatkyMesiaceGrafFilterAPrepocet()
+        Dim lData = OtvorNovuDatabazu()
+        Zapis(lData, New Date(2026, 1, 5), 0, 200)
+        Zapis(lData, New Date(2025, 11, 5), 500, 0)
+        Zapis(lData, New Date(2025, 12, 5), 0, 500)
+        SpustiProgram(Sub(lMdi)
+                          Klikni(lMdi, "Prehľady", "Zostatky")
+                          Dim lOkno = lMdi.MdiChildren.OfType(Of frmGridDuZostatky)().Single()
+                          Dim lPanel As uPanelGrid = lOkno.UPanelGridDuZostatky
+                          Dim lMesiace = Riadky(lPanel).Cast(Of tDuZostatok)().ToList()
+                          Assert.Equal({"2025-11", "2025-12", "2026-01"}, lMesiace.Select(Function(m) m.Datum.ToString("yyyy-MM")))
+                          Assert.Equal({500D, 0D, -200D}, lMesiace.Select(Function(m) m.Zostatok))
+                          Assert.Equal({500D, 0D, 0D}, lMesiace.Select(Function(m) m.Prijem))
+                          Assert.Equal({0D, 500D, 700D}, lMesiace.Select(Function(m) m.ZostatokVydaj))
+                          Assert.Equal({"User1 Zostatok v pluse", "Information Zostatok nula", "Warning Zostatok v mínuse"}, Enumerable.Range(0, 3).Select(Function(i) ZnackaBunky(lPanel, i, "Zostatok")))
+                          Assert.Equal("", ZnackaBunky(lPanel, 0, "Prijem"))
+                          lPanel.GridView.FocusedRowHandle = 1
+                          Assert.Equal(500D, Assert.Single(Riadky(lOkno.UPanelGridUdajeZDennika).Cast(Of tDuDennik)()).Vydaj)
+
+                          ' The chart draws the grid's months; a column filter narrows both.
+                          Dim lGraf = Function() CType(lOkno.BChartControl1.DataSource, System.ComponentModel.IListSource).GetList().Cast(Of tDuZostatok)().Select(Function(m) m.Datum.ToString("yyyy-MM")).ToList()
+                          Assert.Equal(3, lGraf().Count)
+                          lPanel.GridView.ActiveFilterString = "[Rok] = 2025"
+                          Assert.Equal(2, lPanel.GridView.RowCount)
+                          Assert.Equal({"2025-11", "2025-12"}, lGraf().OrderBy(Function(t) t))
+
+                          ' "Prepočítať zostatky" rebuilds a spoiled balance.
+                          lPanel.GridView.ActiveFilterString = ""
+                          Dim lUow As New UnitOfWorkDu(lData)
+                          lUow.FindObject(Of tDuZostatok)(DevExpress.Data.Filtering.CriteriaOperator.Parse("[IDZostatku] = ?", 202601)).Zostatok = 99
+                          lUow.CommitChanges()
+                          Klikni(lPanel, "Obnoviť")
+                          Assert.Equal(99D, Riadky(lPanel).Cast(Of tDuZostatok)().Last().Zostatok)
+                          Klikni(lPanel, "Prepočítať zostatky")
+                          Klikni(lPanel, "Obnoviť")
+                          Assert.Equal({500D, 0D, -200D}, Riadky(lPanel).Cast(Of tDuZostatok)().Select(Function(m) m.Zostatok))
+                      End Sub)
+    End Sub
 End Class
