@@ -151,28 +151,28 @@ Public Class EvidenciaTests
     Public Sub ZostatkyMesiaceGrafFilterAPrepocet()
         Dim lData = OtvorNovuDatabazu()
         Zapis(lData, New Date(2026, 1, 5), 0, 200)
-        Zapis(lData, New Date(2025, 11, 5), 500, 0)
-        Zapis(lData, New Date(2025, 12, 5), 0, 500)
+        Zapis(lData, New Date(2025, 10, 5), 500, 0)
+        Zapis(lData, New Date(2025, 11, 5), 0, 500)
         SpustiProgram(Sub(lMdi)
                           Klikni(lMdi, "Prehľady", "Zostatky")
                           Dim lOkno = lMdi.MdiChildren.OfType(Of frmGridDuZostatky)().Single()
                           Dim lPanel As uPanelGrid = lOkno.UPanelGridDuZostatky
                           Dim lMesiace = Riadky(lPanel).Cast(Of tDuZostatok)().ToList()
-                          Assert.Equal({"2025-11", "2025-12", "2026-01"}, lMesiace.Select(Function(m) m.Datum.ToString("yyyy-MM")))
-                          Assert.Equal({500D, 0D, -200D}, lMesiace.Select(Function(m) m.Zostatok))
-                          Assert.Equal({500D, 0D, 0D}, lMesiace.Select(Function(m) m.Prijem))
-                          Assert.Equal({0D, 500D, 700D}, lMesiace.Select(Function(m) m.ZostatokVydaj))
-                          Assert.Equal({"User1 Zostatok v pluse", "Information Zostatok nula", "Warning Zostatok v mínuse"}, Enumerable.Range(0, 3).Select(Function(i) ZnackaBunky(lPanel, i, "Zostatok")))
+                          Assert.Equal({"2025-10", "2025-11", "2025-12", "2026-01"}, lMesiace.Select(Function(m) m.Datum.ToString("yyyy-MM")))
+                          Assert.Equal({500D, 0D, 0D, -200D}, lMesiace.Select(Function(m) m.Zostatok))
+                          Assert.Equal({500D, 0D, 0D, 0D}, lMesiace.Select(Function(m) m.Prijem))
+                          Assert.Equal({0D, 500D, 500D, 700D}, lMesiace.Select(Function(m) m.ZostatokVydaj))
+                          Assert.Equal({"User1 Zostatok v pluse", "Information Zostatok nula", "Information Zostatok nula", "Warning Zostatok v mínuse"}, Enumerable.Range(0, 4).Select(Function(i) ZnackaBunky(lPanel, i, "Zostatok")))
                           Assert.Equal("", ZnackaBunky(lPanel, 0, "Prijem"))
                           lPanel.GridView.FocusedRowHandle = 1
                           Assert.Equal(500D, Assert.Single(Riadky(lOkno.UPanelGridUdajeZDennika).Cast(Of tDuDennik)()).Vydaj)
 
                           ' The chart draws the grid's months; a column filter narrows both.
                           Dim lGraf = Function() CType(lOkno.BChartControl1.DataSource, System.ComponentModel.IListSource).GetList().Cast(Of tDuZostatok)().Select(Function(m) m.Datum.ToString("yyyy-MM")).ToList()
-                          Assert.Equal(3, lGraf().Count)
+                          Assert.Equal(4, lGraf().Count)
                           lPanel.GridView.ActiveFilterString = "[Rok] = 2025"
-                          Assert.Equal(2, lPanel.GridView.RowCount)
-                          Assert.Equal({"2025-11", "2025-12"}, lGraf().OrderBy(Function(t) t))
+                          Assert.Equal(3, lPanel.GridView.RowCount)
+                          Assert.Equal({"2025-10", "2025-11", "2025-12"}, lGraf().OrderBy(Function(t) t))
 
                           ' "Prepočítať zostatky" rebuilds a spoiled balance.
                           lPanel.GridView.ActiveFilterString = ""
@@ -183,7 +183,28 @@ Public Class EvidenciaTests
                           Assert.Equal(99D, Riadky(lPanel).Cast(Of tDuZostatok)().Last().Zostatok)
                           Klikni(lPanel, "Prepočítať zostatky")
                           Klikni(lPanel, "Obnoviť")
-                          Assert.Equal({500D, 0D, -200D}, Riadky(lPanel).Cast(Of tDuZostatok)().Select(Function(m) m.Zostatok))
+                          Assert.Equal({500D, 0D, 0D, -200D}, Riadky(lPanel).Cast(Of tDuZostatok)().Select(Function(m) m.Zostatok))
                       End Sub)
+    End Sub
+    <Fact>
+    Public Sub MesacnePlatbyDenZaKoncomMesiacaASkratenaPlatnost()
+        Dim lData = OtvorNovuDatabazu()
+        Dim lOd = New Date(Now.Year, Now.Month, 1).AddMonths(-3)
+        Dim lUow As New UnitOfWorkDu(lData)
+        Dim lPlatba As New tDuMesacnaPlatba(lUow) With {.Popis = "Poistka", .Suma = 30, .Typ = AplikaciaWinDu.eTypPlatby.Výdavok,
+                                                         .PlatnostOd = lOd, .PlatnostDo = lOd.AddYears(2), .DenVMesiaci = 31}
+        lUow.CommitChanges()
+        Dim lDni = Function() New DevExpress.Xpo.XPCollection(New UnitOfWorkDu(lData), GetType(tDuDennik)).Cast(Of tDuDennik)().Where(Function(z) z.Datum < New Date(Now.Year, Now.Month, 1)).Select(Function(z) z.Datum).OrderBy(Function(d) d).ToList()
+
+        ' Day 31 falls on each month's last day.
+        DatoveGeneracneFunkcie.GenerujAutoUdalosti(lData)
+        Assert.Equal(Enumerable.Range(0, 3).Select(Function(i) lOd.AddMonths(i + 1).AddDays(-1)), lDni())
+
+        ' A later start removes the entry that now lies before it.
+        lUow = New UnitOfWorkDu(lData)
+        lUow.GetObjectByKey(Of tDuMesacnaPlatba)(lPlatba.Oid).PlatnostOd = lOd.AddMonths(1)
+        lUow.CommitChanges()
+        DatoveGeneracneFunkcie.GenerujAutoUdalosti(lData)
+        Assert.Equal(Enumerable.Range(1, 2).Select(Function(i) lOd.AddMonths(i + 1).AddDays(-1)), lDni())
     End Sub
 End Class
