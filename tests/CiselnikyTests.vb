@@ -106,6 +106,7 @@ Public Class CiselnikyTests
                           Assert.Equal(2, lPodNazvy().Count)
                           Dim lUow As New UnitOfWorkDu(lData)
                           Assert.Equal(15, New DevExpress.Xpo.XPCollection(lUow, GetType(tDuPodKategoria)).Count)
+                          Assert.Contains("Náradie", IO.File.ReadAllText(lData.AktualneDatoveProstredie.Subor))
 
                           ' Deleting the category deletes its subcategories.
                           lZamer("Záhrada")

@@ -93,6 +93,7 @@ Public Class EvidenciaTests
                           KlikniOdkaz(lMdi.BNavBarControl1, "Mesačné platby")
                           Dim lPanel = lMdi.MdiChildren.OfType(Of frmGridDuMesacnePlatby)().Single().UPanelGridDuDennik
                           Assert.Equal(0, lPanel.GridView.RowCount)
+                          Assert.Equal({"Popis", "Suma", "Typ", "Platnosť od", "Platnosť do", "Deň v mesiaci", "Člen rodiny", "Kategória", "Podkategória", "Účet"}, Stlpce(lPanel))
                           SOknom(Of frmEditDuMesacnaPlatba)(
                               Sub(f)
                                   Assert.Equal("Warning Suma by mala byť vyplnená", Znacka(f, f.BCalcEditSuma))
