@@ -88,11 +88,17 @@ Public Class CiselnikyTests
                                                                            Stlac(p, "Uložiť")
                                                                        End Sub, Sub() Klikni(f.UPanelGridPodkategorie, "Nový"))
                                   Next
-                                  Assert.Equal(2, f.UPanelGridPodkategorie.GridView.RowCount)
+                                  Dim lVnutri = f.UPanelGridPodkategorie
+                                  lVnutri.GridView.FocusedRowHandle = Riadky(lVnutri).FindIndex(Function(p) CType(p, tDuPodKategoria).Nazov = "Semená")
+                                  SOknom(Of frmEditDuPodKategoria)(Sub(p)
+                                                                       p.BTextEditNazov.EditValue = "Osivo"
+                                                                       Stlac(p, "Uložiť")
+                                                                   End Sub, Sub() Klikni(lVnutri, "Opraviť"))
+                                  Assert.Equal(2, lVnutri.GridView.RowCount)
                                   Stlac(f, "Uložiť")
                               End Sub, Sub() Klikni(lPanel, "Nový"))
                           lZamer("Záhrada")
-                          Assert.Equal({"Náradie", "Semená"}, lPodNazvy())
+                          Assert.Equal({"Náradie", "Osivo"}, lPodNazvy())
 
                           ' Cancelling the category form drops a subcategory added in it.
                           SOknom(Of frmEditDuHlavnaKategoria)(
