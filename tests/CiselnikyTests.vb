@@ -78,40 +78,33 @@ Public Class CiselnikyTests
                           lZamer("Poistky")
                           Assert.Equal(3, lPodNazvy().Count)
 
-                          ' A new category with two subcategories added inside the category form.
+                          ' A new category with two subcategories added and one renamed inside the category form.
+                          Dim lPodkategoria = Sub(lVnutri As uPanelGrid, lTlacidlo As String, lNazov As String)
+                                                  SOknom(Of frmEditDuPodKategoria)(Sub(p)
+                                                                                       p.BTextEditNazov.EditValue = lNazov
+                                                                                       Stlac(p, "Uložiť")
+                                                                                   End Sub, Sub() Klikni(lVnutri, lTlacidlo))
+                                              End Sub
                           SOknom(Of frmEditDuHlavnaKategoria)(
                               Sub(f)
                                   f.BTextEditNazov.EditValue = "Záhrada"
-                                  For Each lNazov In {"Semená", "Náradie"}
-                                      SOknom(Of frmEditDuPodKategoria)(Sub(p)
-                                                                           p.BTextEditNazov.EditValue = lNazov
-                                                                           Stlac(p, "Uložiť")
-                                                                       End Sub, Sub() Klikni(f.UPanelGridPodkategorie, "Nový"))
-                                  Next
-                                  Dim lVnutri = f.UPanelGridPodkategorie
-                                  lVnutri.GridView.FocusedRowHandle = Riadky(lVnutri).FindIndex(Function(p) CType(p, tDuPodKategoria).Nazov = "Semená")
-                                  SOknom(Of frmEditDuPodKategoria)(Sub(p)
-                                                                       p.BTextEditNazov.EditValue = "Osivo"
-                                                                       Stlac(p, "Uložiť")
-                                                                   End Sub, Sub() Klikni(lVnutri, "Opraviť"))
-                                  Assert.Equal(2, lVnutri.GridView.RowCount)
+                                  lPodkategoria(f.UPanelGridPodkategorie, "Nový", "Semená")
+                                  lPodkategoria(f.UPanelGridPodkategorie, "Nový", "Náradie")
+                                  f.UPanelGridPodkategorie.GridView.FocusedRowHandle = Riadky(f.UPanelGridPodkategorie).FindIndex(Function(p) CType(p, tDuPodKategoria).Nazov = "Semená")
+                                  lPodkategoria(f.UPanelGridPodkategorie, "Opraviť", "Osivo")
+                                  Assert.Equal(2, f.UPanelGridPodkategorie.GridView.RowCount)
                                   Stlac(f, "Uložiť")
                               End Sub, Sub() Klikni(lPanel, "Nový"))
                           lZamer("Záhrada")
                           Assert.Equal({"Náradie", "Osivo"}, lPodNazvy())
 
                           ' Cancelling the category form drops a subcategory added in it.
-                          SOknom(Of frmEditDuHlavnaKategoria)(
-                              Sub(f)
-                                  SOknom(Of frmEditDuPodKategoria)(Sub(p)
-                                                                       p.BTextEditNazov.EditValue = "Kvety"
-                                                                       Stlac(p, "Uložiť")
-                                                                   End Sub, Sub() Klikni(f.UPanelGridPodkategorie, "Nový"))
-                                  Stlac(f, "Zrušiť")
-                              End Sub, Sub() Klikni(lPanel, "Opraviť"))
+                          SOknom(Of frmEditDuHlavnaKategoria)(Sub(f)
+                                                                  lPodkategoria(f.UPanelGridPodkategorie, "Nový", "Kvety")
+                                                                  Stlac(f, "Zrušiť")
+                                                              End Sub, Sub() Klikni(lPanel, "Opraviť"))
                           Assert.Equal(2, lPodNazvy().Count)
-                          Dim lUow As New UnitOfWorkDu(lData)
-                          Assert.Equal(15, New DevExpress.Xpo.XPCollection(lUow, GetType(tDuPodKategoria)).Count)
+                          Assert.Equal(15, New DevExpress.Xpo.XPCollection(New UnitOfWorkDu(lData), GetType(tDuPodKategoria)).Count)
                           Assert.Contains("Náradie", IO.File.ReadAllText(lData.AktualneDatoveProstredie.Subor))
 
                           ' Deleting the category deletes its subcategories.
