@@ -24,11 +24,18 @@ Public Class SystemTests
                           Console.WriteLine("VZHLAD " & String.Join(",", lMdi.BarSubItemVzhlad.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Caption)))
                           Klikni(lMdi, "Systém", "Vzhľad", "Dark")
                           Console.WriteLine("farba " & lMdi.MdiChildren(0).BackColor.ToString())
+                          Dim lBin = IO.Path.Combine(IO.Path.GetTempPath(), "xdg-" & Guid.NewGuid().ToString("N"))
+                          IO.Directory.CreateDirectory(lBin)
+                          IO.File.WriteAllText(IO.Path.Combine(lBin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & lBin & "/otvorene""" & vbLf)
+                          Process.Start("chmod", "+x " & IO.Path.Combine(lBin, "xdg-open")).WaitForExit()
+                          Environment.SetEnvironmentVariable("PATH", lBin & ":" & Environment.GetEnvironmentVariable("PATH"))
                           Try
                               Console.WriteLine("PRIRUCKA " & String.Join(";", Spravy(Sub() Klikni(lMdi, "Pomoc", "Užívateľská príručka"))))
                           Catch ex As Exception
                               Console.WriteLine("PRIRUCKA EX " & ex.ToString())
                           End Try
+                          Threading.Thread.Sleep(1000)
+                          Console.WriteLine("OTVORENE " & IO.File.ReadAllText(IO.Path.Combine(lBin, "otvorene")))
                           Console.WriteLine("POMOC " & String.Join(";", Spravy(Sub() Klikni(lMdi, "Pomoc", "Vzdialená pomoc"))))
                           Console.WriteLine("AKT " & String.Join(";", SOknom(Of Form)(Sub(f)
                                                            If f.Text <> "Aktualizácia programu" Then Exit Sub

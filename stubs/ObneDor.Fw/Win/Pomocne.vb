@@ -89,6 +89,13 @@ Namespace ObneDor.Fw.Win
         End Function
     End Class
 
+    ''' <summary>The settings of the program's own .config: the one beside the assembly of its application data, also when a host runs it.</summary>
+    Friend Module Nastavenia
+        Public Function Citaj(ByVal lAplikaciaData As AplikaciaData, ByVal lKluc As String) As String
+            Return ConfigurationManager.OpenExeConfiguration(lAplikaciaData.GetType().Assembly.Location).AppSettings.Settings(lKluc)?.Value
+        End Function
+    End Module
+
     Public Enum eVzdialenaPomoc
         TeamViewer
     End Enum
@@ -105,7 +112,7 @@ Namespace ObneDor.Fw.Win
         End Sub
 
         Public Sub Spust(ByVal lTyp As eVzdialenaPomoc)
-            Dim lCesta As String = ConfigurationManager.AppSettings("VzdialenaPomoc")
+            Dim lCesta As String = Nastavenia.Citaj(_aplikaciaData, "VzdialenaPomoc")
             If Not String.IsNullOrEmpty(lCesta) AndAlso Not Path.IsPathRooted(lCesta) Then lCesta = Path.Combine(_aplikaciaData.Cesty.Adresar, lCesta)
             If String.IsNullOrEmpty(lCesta) OrElse Not File.Exists(lCesta) Then
                 Info.Vystraha(String.Format("Program vzdialenej pomoci ({0}) sa nenašiel.{1}{2}", lTyp, Environment.NewLine, lCesta))
@@ -134,7 +141,7 @@ Namespace ObneDor.Fw.Win
 
         Public ReadOnly Property WwwDownload As String
             Get
-                Dim lNastavenie As String = ConfigurationManager.AppSettings("WwwDownload")
+                Dim lNastavenie As String = Nastavenia.Citaj(_aplikaciaWin.AplikaciaData, "WwwDownload")
                 Return If(String.IsNullOrEmpty(lNastavenie), _aplikaciaWin.AplikaciaData.WwwDownload, lNastavenie)
             End Get
         End Property

@@ -198,7 +198,8 @@ Namespace ObneDor.Fw.Win
                 If lRiadok.Druh = eRiadok.Hlavicka Then lHlavicka = lRiadok
                 Dim lPismo As Font = If(lRiadok.Druh = eRiadok.Nadpis, _pismoNadpis, If(lRiadok.Druh = eRiadok.Data, _pismo, _pismoTucne))
                 Dim lVyska As Single = lPismo.GetHeight(g) + If(lRiadok.Druh = eRiadok.Skupina, 6, 2)
-                If y + lVyska > lPata AndAlso Not lPrva Then Exit While
+                ' A month heading goes to the next page unless its figures and column heads fit below it.
+                If y + lVyska * If(lRiadok.Druh = eRiadok.Skupina, 4, 1) > lPata AndAlso Not lPrva Then Exit While
                 If lPrva AndAlso lRiadok.Druh = eRiadok.Data AndAlso _pozicia > 0 Then
                     lHlavicka = _riadky.Take(_pozicia).LastOrDefault(Function(r) r.Druh = eRiadok.Hlavicka)
                     If lHlavicka IsNot Nothing AndAlso lRiadok.Bunky.Length = _sirky.Length Then y += KresliRiadok(g, lHlavicka, lOkraje.Left, y, lMierka, _pismoTucne, lFormat)
