@@ -48,6 +48,14 @@ Namespace ObneDor.Fw.Win
         ''' <summary>The splash window, closed by the main window once it is shown.</summary>
         Public Property Splash As Form
 
+        ''' <summary>
+        ''' Not raised for a main window closed while loading (Application.Exit from Load when the password is refused), as in .NET;
+        ''' Mono raises it, and a handler's DoEvents then takes the quit message, so the program would run on without a window.
+        ''' </summary>
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            If Not IsDisposed Then MyBase.OnShown(e)
+        End Sub
+
         Protected Friend WithEvents BXtraTabbedMdiManagerMain As DevExpress.XtraTabbedMdi.XtraTabbedMdiManager
     End Class
 
