@@ -9,11 +9,11 @@ Public Class SystemTests
     ''' <summary>Fills the password form and presses OK, after the timer that hands it over has returned (its message boxes need that timer).</summary>
     Private Shared Sub Heslo(ByVal f As frmNastavenieHesla, ByVal ParamArray lPokusy()() As String)
         Potom(f, Sub()
-                                     For Each lPokus In lPokusy
-                                         f.txtPovodne.Text = lPokus(0) : f.txtNove1.Text = lPokus(1) : f.txtNove2.Text = lPokus(2)
-                                         Stlac(f, "OK")
-                                     Next
-                                 End Sub)
+                     For Each lPokus In lPokusy
+                         f.txtPovodne.Text = lPokus(0) : f.txtNove1.Text = lPokus(1) : f.txtNove2.Text = lPokus(2)
+                         Stlac(f, "OK")
+                     Next
+                 End Sub)
     End Sub
 
     ''' <summary>Runs lAkcia on the form's thread once the timer that handed the form over has returned.</summary>
@@ -26,18 +26,18 @@ Public Class SystemTests
     End Sub
 
     ''' <summary>
-    ''' Starts the program answering the start password prompt with these passwords, then with Zrušiť (Nothing: Zrušiť at once), and runs
+    ''' Starts the program answering the start password prompt with these passwords, then with Zrušiť, and runs
     ''' lAkcia in it; True when the main window came up. lSpravy gets the texts of all message boxes (in no set order: two handlers answer them).
     ''' </summary>
     Private Shared Function Start(ByVal lSpravy As List(Of String), ByVal lAkcia As Action(Of frmMDI), ByVal ParamArray lHesla() As String) As Boolean
         Dim lOtvorene As Boolean = False
         lSpravy.AddRange(SOknom(Of frmHeslo)(Sub(f) Potom(f, Sub()
-                                                                                 For Each lHeslo In lHesla.Where(Function(h) h IsNot Nothing)
-                                                                                     f.txtHeslo.Text = lHeslo
-                                                                                     Stlac(f, "OK")
-                                                                                 Next
-                                                                                 If f.DialogResult = DialogResult.None Then Stlac(f, "Zrušiť")
-                                                                             End Sub),
+                                                                 For Each lHeslo In lHesla
+                                                                     f.txtHeslo.Text = lHeslo
+                                                                     Stlac(f, "OK")
+                                                                 Next
+                                                                 If f.DialogResult = DialogResult.None Then Stlac(f, "Zrušiť")
+                                                             End Sub),
                                              Sub() SpustiProgram(Sub(lMdi)
                                                                      lOtvorene = lMdi.MdiChildren.OfType(Of frmGridDuDennik)().Any()
                                                                      lAkcia?.Invoke(lMdi)
@@ -57,7 +57,7 @@ Public Class SystemTests
                                    End Sub))
         Assert.Equal({"Zabezpečenie programu heslom je zapnuté.", "Zadané nové a zopakované heslo nie sú rovnaké!"}, lSpravy.OrderBy(Function(t) t, StringComparer.Ordinal))
         lSpravy.Clear()
-        Assert.False(Start(lSpravy, Nothing, New String() {Nothing}))
+        Assert.False(Start(lSpravy, Nothing))
         Assert.Empty(lSpravy)
         Assert.True(Start(lSpravy, Nothing, "zle", "tajne"))
         Assert.Equal({"Zadané heslo nie je správne!"}, lSpravy)
