@@ -3,10 +3,6 @@ Imports ObneDor.Fw.Win
 <Collection("Program")>
 Public Class CiselnikyTests
 
-    Private Shared Function Riadky(ByVal lPanel As uPanelGrid) As List(Of Object)
-        Return Enumerable.Range(0, lPanel.GridView.RowCount).Select(Function(i) lPanel.GridView.GetRow(i)).ToList()
-    End Function
-
     <Fact>
     Public Sub OsobyPridatOpravitZmazat()
         OtvorNovuDatabazu()

@@ -6,21 +6,8 @@ Imports ObneDor.Fw.Win
 <Collection("Program")>
 Public Class DennikTests
 
-    Private Shared Function Riadky(ByVal lPanel As uPanelGrid) As List(Of Object)
-        Return Enumerable.Range(0, lPanel.GridView.RowCount).Select(Function(i) lPanel.GridView.GetRow(i)).ToList()
-    End Function
-
     Private Shared Function Polozky(Of T)(ByVal lEditor As LookUpEditBase) As List(Of T)
         Return CType(lEditor.Properties.DataSource, IEnumerable).Cast(Of T)().ToList()
-    End Function
-
-    ''' <summary>The marker beside an editor as the user sees it: its type and text ("" when none).</summary>
-    Private Shared Function Znacka(ByVal f As _frmEditDetail, ByVal lEditor As Control) As String
-        Dim lChyby = DirectCast(GetType(_frmEditDetail).GetField("_chyby", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), IDictionary)
-        For Each lProvider As DXErrorProvider In lChyby.Values
-            If lProvider.GetError(lEditor) <> "" Then Return lProvider.GetErrorType(lEditor).ToString() & ":" & lProvider.GetError(lEditor)
-        Next
-        Return ""
     End Function
 
     ''' <summary>Presses the lookup button with this tooltip ("Nový záznam", "Oprava záznamu").</summary>

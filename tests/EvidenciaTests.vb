@@ -6,10 +6,6 @@ Imports ObneDor.Fw.Win
 <Collection("Program")>
 Public Class EvidenciaTests
 
-    Private Shared Function Riadky(ByVal lPanel As uPanelGrid) As List(Of Object)
-        Return Enumerable.Range(0, lPanel.GridView.RowCount).Select(Function(i) lPanel.GridView.GetRow(i)).ToList()
-    End Function
-
     Private Shared Function Stlpce(ByVal lPanel As uPanelGrid) As String()
         Return lPanel.GridView.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Where(Function(c) c.Visible).Select(Function(c) c.Caption).ToArray()
     End Function
@@ -70,21 +66,6 @@ Public Class EvidenciaTests
                           Assert.Equal({2000D, 1500D}, {lPozicka.Suma, lPozicka.Zostatok})
                       End Sub)
     End Sub
-    ''' <summary>Clicks the nav-bar link with this caption where the bar draws it.</summary>
-    Private Shared Sub KlikniOdkaz(ByVal lNavBar As DevExpress.XtraNavBar.NavBarControl, ByVal lText As String)
-        Dim lBod = Enumerable.Range(0, lNavBar.Height).Select(Function(y) New Point(40, y)).First(Function(p) lNavBar.CalcHitInfo(p).Link?.Caption = lText)
-        Dim lKlik As New MouseEventArgs(MouseButtons.Left, 1, lBod.X, lBod.Y, 0)
-        For Each lMetoda In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            GetType(Control).GetMethod(lMetoda, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lNavBar, {lKlik})
-        Next
-    End Sub
-
-    ''' <summary>The marker text and type the edit form shows next to an editor.</summary>
-    Private Shared Function Znacka(ByVal lForm As _frmEditDetail, ByVal lEditor As Control) As String
-        Dim lChyby = CType(GetType(_frmEditDetail).GetField("_chyby", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lForm), IDictionary)
-        Return String.Join(";", lChyby.Values.Cast(Of DXErrorProvider)().Where(Function(p) p.GetError(lEditor) <> "").Select(Function(p) p.GetErrorType(lEditor).ToString() & " " & p.GetError(lEditor)))
-    End Function
-
     <Fact>
     Public Sub MesacnaPlatbaSaVlozidoDennika()
         Dim lData = OtvorNovuDatabazu()
@@ -96,14 +77,14 @@ Public Class EvidenciaTests
                           Assert.Equal({"Popis", "Suma", "Typ", "Platnosť od", "Platnosť do", "Deň v mesiaci", "Člen rodiny", "Kategória", "Podkategória", "Účet"}, Stlpce(lPanel))
                           SOknom(Of frmEditDuMesacnaPlatba)(
                               Sub(f)
-                                  Assert.Equal("Warning Suma by mala byť vyplnená", Znacka(f, f.BCalcEditSuma))
+                                  Assert.Equal("Warning:Suma by mala byť vyplnená", Znacka(f, f.BCalcEditSuma))
                                   f.BTextEditPopis.EditValue = "Nájom"
                                   f.BCalcEditSuma.EditValue = 400D
                                   Assert.Equal("", Znacka(f, f.BCalcEditSuma))
                                   CiselnikyTests.Vyber(f.BLookUpEditTyp, "Príjem")
-                                  Assert.Equal("User1 Príjem", Znacka(f, f.BCalcEditSuma))
+                                  Assert.Equal("User1:Príjem", Znacka(f, f.BCalcEditSuma))
                                   CiselnikyTests.Vyber(f.BLookUpEditTyp, "Výdavok")
-                                  Assert.Equal("User2 Výdaj", Znacka(f, f.BCalcEditSuma))
+                                  Assert.Equal("User2:Výdaj", Znacka(f, f.BCalcEditSuma))
                                   f.BDateEditPlatnostOd.EditValue = lOd
                                   f.BDateEditPlatnostDo.EditValue = lOd.AddYears(1)
                                   f.BSpinEditDenVMesiaci.EditValue = 1

@@ -60,6 +60,25 @@ Public Module Okna
         Throw New InvalidOperationException("Nav bar point not found")
     End Function
 
+    ''' <summary>The rows a panel's grid shows.</summary>
+    Public Function Riadky(ByVal lPanel As ObneDor.Fw.Win.uPanelGrid) As List(Of Object)
+        Return Enumerable.Range(0, lPanel.GridView.RowCount).Select(Function(i) lPanel.GridView.GetRow(i)).ToList()
+    End Function
+
+    ''' <summary>The marker beside an editor as the user sees it: its type and text ("" when none).</summary>
+    Public Function Znacka(ByVal f As ObneDor.Fw.Win._frmEditDetail, ByVal lEditor As Control) As String
+        Dim lChyby = DirectCast(GetType(ObneDor.Fw.Win._frmEditDetail).GetField("_chyby", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), IDictionary)
+        For Each lProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider In lChyby.Values
+            If lProvider.GetError(lEditor) <> "" Then Return lProvider.GetErrorType(lEditor).ToString() & ":" & lProvider.GetError(lEditor)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Clicks the nav-bar link with this caption where the bar draws it.</summary>
+    Public Sub KlikniOdkaz(ByVal lNavBar As DevExpress.XtraNavBar.NavBarControl, ByVal lText As String)
+        KlikniMysou(lNavBar, BodNavBaru(lNavBar, Function(h) h.Link IsNot Nothing AndAlso h.Link.Caption = lText))
+    End Sub
+
     ''' <summary>Presses the button with this caption inside lOkno.</summary>
     Public Sub Stlac(ByVal lOkno As Control, ByVal lText As String)
         Tlacidla(lOkno).First(Function(b) b.Text = lText).PerformClick()

@@ -23,7 +23,7 @@ Public Class ProgramTests
         OtvorNovuDatabazu()
         SpustiProgram(Sub(lMdi)
                           Dim lNav = lMdi.BNavBarControl1
-                          KlikniMysou(lNav, BodNavBaru(lNav, Function(h) h.Link IsNot Nothing AndAlso h.Link.Caption = "Osoby"))
+                          KlikniOdkaz(lNav, "Osoby")
                           Klikni(lMdi, "Evidencia", "Denník")
                           Assert.Equal({"Denník", "Osoby"}, lMdi.MdiChildren.Select(Function(f) f.Text).OrderBy(Function(t) t).ToArray())
                           Assert.Equal("Denník", lMdi.ActiveMdiChild.Text)
