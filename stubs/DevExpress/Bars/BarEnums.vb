@@ -4,15 +4,12 @@ Namespace DevExpress.XtraBars
     Public Enum BarItemPaintStyle
         Standard
         Caption
-        CaptionInMenu
         CaptionGlyph
     End Enum
 
     Public Enum BarItemVisibility
         Always
         Never
-        OnlyInCustomizing
-        OnlyInRuntime
     End Enum
 
     Public Enum BarDockStyle

@@ -183,11 +183,6 @@ Namespace DevExpress.XtraNavBar
         Public Property Link As NavBarItemLink
         Public Property InGroupCaption As Boolean
         Public Property InGroupButton As Boolean
-        Public ReadOnly Property InLink As Boolean
-            Get
-                Return Link IsNot Nothing
-            End Get
-        End Property
     End Class
 
     ''' <summary>

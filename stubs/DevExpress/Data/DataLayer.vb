@@ -8,7 +8,6 @@ Imports DevExpress.Data.Filtering
 Namespace DevExpress.Xpo.DB
     Public Enum AutoCreateOption
         None
-        SchemaOnly
         DatabaseAndSchema
     End Enum
 

@@ -172,11 +172,6 @@ Namespace DevExpress.Xpo
             Return If(rows.Count = 0, Nothing, ToInstance(CriteriaEvaluator.Eval(expression, rows(0))))
         End Function
 
-        Public Function IsNewObject(ByVal theObject As Object) As Boolean
-            Dim obj As XPBaseObject = TryCast(theObject, XPBaseObject)
-            Return obj IsNot Nothing AndAlso obj._isNew
-        End Function
-
 #End Region
 
 #Region "Changes"
@@ -214,20 +209,8 @@ Namespace DevExpress.Xpo
             Next
         End Sub
 
-        Public Sub BeginTransaction()
-        End Sub
-
         Public Sub CommitTransaction()
             DoCommit()
-        End Sub
-
-        ''' <summary>Drops the session's changes: changed, new and deleted instances leave the identity map.</summary>
-        Public Overridable Sub RollbackTransaction()
-            For Each obj As XPBaseObject In _dirty
-                _identity.Remove(obj.Oid)
-            Next
-            _dirty.Clear()
-            _dirtySet.Clear()
         End Sub
 
         ''' <summary>

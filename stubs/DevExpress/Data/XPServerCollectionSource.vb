@@ -49,8 +49,6 @@ Namespace DevExpress.Xpo
             End Set
         End Property
 
-        Public Property DisplayableProperties As String
-
         ''' <summary>"Prop" or "Prop DESC", several separated by ';'.</summary>
         Public Property DefaultSorting As String
             Get

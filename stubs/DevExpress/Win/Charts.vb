@@ -13,21 +13,14 @@ Namespace DevExpress.XtraCharts
     Public Enum FillMode
         Empty
         Solid
-        Gradient
-        Hatch
     End Enum
 
     Public Enum MarkerKind
         Square
-        Diamond
-        Triangle
-        InvertedTriangle
         Circle
         Plus
         Cross
         Star
-        Pentagon
-        Hexagon
     End Enum
 
     Public Enum SortingMode

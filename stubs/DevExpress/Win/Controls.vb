@@ -13,9 +13,6 @@ Namespace DevExpress.XtraEditors
         MiddleLeft
         MiddleCenter
         MiddleRight
-        BottomLeft
-        BottomCenter
-        BottomRight
     End Enum
 
     Public Enum LabelAutoSizeMode
@@ -43,14 +40,11 @@ Namespace DevExpress.XtraEditors.Controls
         Search
         SpinUp
         SpinDown
-        SpinLeft
-        SpinRight
         Left
         Right
         Up
         Down
         Undo
-        Redo
     End Enum
 
     Public Enum BorderStyles
@@ -58,25 +52,13 @@ Namespace DevExpress.XtraEditors.Controls
         NoBorder
         Simple
         Flat
-        HotFlat
-        UltraFlat
-        Style3D
-        Office2003
     End Enum
 
     Public Enum PictureSizeMode
         Clip
         Stretch
         Zoom
-        StretchHorizontal
-        StretchVertical
         Squeeze
-    End Enum
-
-    Public Enum TextEditStyles
-        Standard
-        DisableTextEditor
-        HideTextEditor
     End Enum
 
     ''' <summary>A button shown beside an editor's text; a click raises the editor's ButtonClick.</summary>
@@ -284,7 +266,6 @@ Namespace DevExpress.XtraEditors.Mask
     Partial Public Class MaskProperties
         Public Property MaskType As MaskType
         Public Property EditMask As String = ""
-        Public Property UseMaskAsDisplayFormat As Boolean
     End Class
 
 End Namespace

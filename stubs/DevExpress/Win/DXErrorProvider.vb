@@ -105,12 +105,6 @@ Namespace DevExpress.XtraEditors.DXErrorProvider
             Return If(_errors.TryGetValue(control, v), v.Value, ErrorType.None)
         End Function
 
-        Public ReadOnly Property HasErrors As Boolean
-            Get
-                Return _errors.Count > 0
-            End Get
-        End Property
-
         Public Sub ClearErrors()
             For Each p In _providers.Values
                 p.Clear()

@@ -11,15 +11,6 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
 
-    ''' <summary>A form / user control of the DevExpress look (plain).</summary>
-    Partial Public Class XtraForm
-        Inherits Form
-    End Class
-
-    Partial Public Class XtraUserControl
-        Inherits UserControl
-    End Class
-
     ''' <summary>Base of the editors: EditValue with EditValueChanged (raised by code and by user changes), Properties.</summary>
     Partial Public Class BaseEdit
         Inherits UserControl
@@ -610,12 +601,6 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Field paths shown in the drop-down list beside each other (the columns); empty: DisplayMember only.</summary>
         Protected Overridable Function GetColumnFields() As IList(Of String)
             Return New String() {}
-        End Function
-
-        ''' <summary>The list item whose value is EditValue (Nothing if none).</summary>
-        Public Function GetSelectedDataRow() As Object
-            Dim en = TryCast(Combo.SelectedItem, Entry)
-            Return If(en Is Nothing, Nothing, en.Item)
         End Function
 
         Protected Overrides ReadOnly Property CommitWhileTyping As Boolean

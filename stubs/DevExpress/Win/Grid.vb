@@ -78,17 +78,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return _mainView
-            End Get
-        End Property
-
-        ''' <summary>Re-reads the data source.</summary>
-        Public Sub RefreshDataSource()
-            If _mainView IsNot Nothing Then _mainView.RefreshData()
-        End Sub
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -171,12 +160,6 @@ Namespace DevExpress.XtraGrid.Columns
                 If value < 0 Then _visible = False Else _visible = True
                 Changed()
             End Set
-        End Property
-
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
-            End Get
         End Property
 
         Private Sub Changed()
@@ -634,14 +617,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Enum DrawFocusRectStyle
         CellFocus
         RowFocus
-        RowFullFocus
         None
     End Enum
 
     Partial Public Class GridViewAppearances
         Public ReadOnly Property EvenRow As New AppearanceObject
-        Public ReadOnly Property OddRow As New AppearanceObject
-        Public ReadOnly Property FocusedRow As New AppearanceObject
         Public ReadOnly Property Row As New AppearanceObject
     End Class
 
@@ -649,9 +629,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowGroupPanel As Boolean = True
         Public Property ColumnAutoWidth As Boolean = True
         Public Property EnableAppearanceEvenRow As Boolean
-        Public Property ShowIndicator As Boolean = True
-        Public Property ShowAutoFilterRow As Boolean
-        Public Property ShowFooter As Boolean
     End Class
 
     Partial Public Class GridOptionsBehavior
@@ -686,11 +663,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
                 g.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             End If
-        End Sub
-
-        ''' <summary>Sizes the columns to their contents.</summary>
-        Public Sub BestFitColumns()
-            If Grid IsNot Nothing Then Grid.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
     End Class
 

@@ -10,20 +10,16 @@ Namespace DevExpress.XtraLayout
 
     Public Enum SizeConstraintsType
         [Default]
-        SupportHorzAlignment
         Custom
     End Enum
 
     Public Enum TextAlignModeItem
         UseParentOptions
         AutoSize
-        CustomSize
-        UseParentOptionsAutoSize
     End Enum
 
     Partial Public Class OptionsToolTip
         Public Property ToolTip As String = ""
-        Public Property ToolTipTitle As String = ""
     End Class
 
     Partial Public Class OptionsItemText
@@ -64,7 +60,6 @@ Namespace DevExpress.XtraLayout
         Public Property Image As Image
         Public Property AllowHotTrack As Boolean
         Public Property MinSize As Size
-        Public Property MaxSize As Size
         Public Property SizeConstraintsType As SizeConstraintsType
         Public ReadOnly Property OptionsToolTip As New OptionsToolTip
 

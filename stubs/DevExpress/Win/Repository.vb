@@ -17,11 +17,8 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceDisabled As New AppearanceObject
-        Public ReadOnly Property AppearanceFocused As New AppearanceObject
-        Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
         Public Property BorderStyle As BorderStyles
         Public Property AllowNullInput As DefaultBoolean = DefaultBoolean.Default
-        Public Property AutoHeight As Boolean = True
 
         Public Property [ReadOnly] As Boolean
             Get
@@ -60,7 +57,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Mask As New MaskProperties
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property EditFormat As New FormatInfo
-        Public Property MaxLength As Integer
 
         Public Property UseSystemPasswordChar As Boolean
             Get
@@ -75,7 +71,6 @@ Namespace DevExpress.XtraEditors.Repository
     Partial Public Class RepositoryItemButtonEdit
         Inherits RepositoryItemTextEdit
         Public ReadOnly Property Buttons As New EditorButtonCollection
-        Public Property TextEditStyle As TextEditStyles
     End Class
 
     Partial Public Class RepositoryItemPopupBase
@@ -104,7 +99,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property Increment As Decimal = 1D
         Public Property MinValue As Decimal
         Public Property MaxValue As Decimal
-        Public Property IsFloatValue As Boolean = True
     End Class
 
     ''' <summary>Settings of the lookups: the list (an IList or IListSource), the shown property path and the value property path.</summary>
@@ -148,7 +142,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemLookUpEditBase
         ''' <summary>Columns shown in the drop-down list.</summary>
         Public ReadOnly Property Columns As New LookUpColumnInfoCollection
-        Public Property ShowHeader As Boolean = True
     End Class
 
     Partial Public Class RepositoryItemGridLookUpEdit

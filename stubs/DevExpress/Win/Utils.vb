@@ -24,13 +24,6 @@ Namespace DevExpress.Utils
         Far
     End Enum
 
-    Public Enum VertAlignment
-        [Default]
-        Top
-        Center
-        Bottom
-    End Enum
-
     Public Enum Locations
         [Default]
         Left
@@ -64,12 +57,10 @@ Namespace DevExpress.Utils
         Public Property UseFont As Boolean
         Public Property UseTextOptions As Boolean
         Public Property UseImage As Boolean
-        Public Property UseBorderColor As Boolean
     End Class
 
     Partial Public Class TextOptions
         Public Property HAlignment As HorzAlignment
-        Public Property VAlignment As VertAlignment
     End Class
 
     ''' <summary>Colours, font and text options of an element; setting a colour or font turns its Use* option on.</summary>
