@@ -18,7 +18,6 @@ Namespace DevExpress.XtraBars
         Top
         Right
         Bottom
-        Standalone
     End Enum
 
     <Flags>
@@ -36,7 +35,6 @@ Namespace DevExpress.XtraBars
     <Flags>
     Public Enum BarLinkUserDefines
         None = 0
-        Caption = 1
         PaintStyle = 2
     End Enum
 

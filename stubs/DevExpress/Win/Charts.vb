@@ -16,11 +16,9 @@ Namespace DevExpress.XtraCharts
     End Enum
 
     Public Enum MarkerKind
-        Square
         Circle
         Plus
         Cross
-        Star
     End Enum
 
     Public Enum SortingMode
@@ -345,8 +343,6 @@ Namespace DevExpress.XtraCharts
                     g.DrawLine(pen, p.X - r, p.Y, p.X + r, p.Y) : g.DrawLine(pen, p.X, p.Y - r, p.X, p.Y + r)
                 Case MarkerKind.Cross
                     g.DrawLine(pen, p.X - r, p.Y - r, p.X + r, p.Y + r) : g.DrawLine(pen, p.X - r, p.Y + r, p.X + r, p.Y - r)
-                Case MarkerKind.Square
-                    g.DrawRectangle(pen, p.X - r, p.Y - r, 2 * r, 2 * r)
                 Case Else
                     Using br As New SolidBrush(pen.Color)
                         g.FillEllipse(br, p.X - r, p.Y - r, 2 * r, 2 * r)

@@ -7,19 +7,12 @@ Namespace DevExpress.XtraEditors
 
     Public Enum ImageLocation
         [Default]
-        TopLeft
-        TopCenter
-        TopRight
-        MiddleLeft
         MiddleCenter
-        MiddleRight
     End Enum
 
     Public Enum LabelAutoSizeMode
         [Default]
         None
-        Horizontal
-        Vertical
     End Enum
 
 End Namespace
@@ -29,36 +22,13 @@ Namespace DevExpress.XtraEditors.Controls
     Public Enum ButtonPredefines
         Ellipsis
         Combo
-        DropDown
         Clear
-        Close
-        Delete
         Glyph
-        OK
-        Plus
-        Minus
-        Search
-        SpinUp
-        SpinDown
-        Left
-        Right
-        Up
-        Down
-        Undo
     End Enum
 
     Public Enum BorderStyles
         [Default]
         NoBorder
-        Simple
-        Flat
-    End Enum
-
-    Public Enum PictureSizeMode
-        Clip
-        Stretch
-        Zoom
-        Squeeze
     End Enum
 
     ''' <summary>A button shown beside an editor's text; a click raises the editor's ButtonClick.</summary>
@@ -85,27 +55,17 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Width = width
             _enabled = enabled
             _visible = visible
-            Me.IsLeft = isLeft
-            Me.ImageLocation = imageLocation
             _image = image
-            Me.Shortcut = shortcut
             If appearance IsNot Nothing Then Me.Appearance = appearance
             Me.ToolTip = toolTip
             Me.Tag = tag
-            Me.SuperTip = superTip
-            Me.EnableImageTransparency = enableImageTransparency
         End Sub
 
         Public Property Kind As ButtonPredefines
         Public Property Width As Integer = -1
-        Public Property IsLeft As Boolean
-        Public Property ImageLocation As ImageLocation
-        Public Property Shortcut As KeyShortcut
         Public Property Appearance As AppearanceObject = New SerializableAppearanceObject
         Public Property ToolTip As String
         Public Property Tag As Object
-        Public Property SuperTip As Object
-        Public Property EnableImageTransparency As Boolean
 
         Public Property Caption As String
             Get
@@ -141,13 +101,6 @@ Namespace DevExpress.XtraEditors.Controls
             Set(value As Boolean)
                 _enabled = value : Changed()
             End Set
-        End Property
-
-        ''' <summary>Position in the owning collection.</summary>
-        Public ReadOnly Property Index As Integer
-            Get
-                Return If(Collection Is Nothing, -1, Collection.IndexOf(Me))
-            End Get
         End Property
 
         Private Sub Changed()
@@ -256,11 +209,6 @@ Namespace DevExpress.XtraEditors.Mask
         None
         DateTime
         DateTimeAdvancingCaret
-        Numeric
-        RegEx
-        Regular
-        Simple
-        Custom
     End Enum
 
     Partial Public Class MaskProperties

@@ -240,7 +240,7 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Whether a button of the collection is drawn beside the text (drop-down arrows are the inner control's own).</summary>
         Protected Overridable Function ShowsButton(b As EditorButton) As Boolean
-            Return b.Kind <> ButtonPredefines.Combo AndAlso b.Kind <> ButtonPredefines.DropDown
+            Return b.Kind <> ButtonPredefines.Combo
         End Function
 
         ''' <summary>Extra buttons of the editor itself (e.g. the calendar of DateEdit).</summary>
@@ -286,12 +286,7 @@ Namespace DevExpress.XtraEditors
         Private Shared Function ButtonText(eb As EditorButton) As String
             If Not String.IsNullOrEmpty(eb.Caption) Then Return eb.Caption
             Select Case eb.Kind
-                Case ButtonPredefines.Clear, ButtonPredefines.Delete, ButtonPredefines.Close : Return "x"
-                Case ButtonPredefines.Ellipsis : Return "..."
-                Case ButtonPredefines.Plus, ButtonPredefines.SpinUp, ButtonPredefines.Up : Return "+"
-                Case ButtonPredefines.Minus, ButtonPredefines.SpinDown, ButtonPredefines.Down : Return "-"
-                Case ButtonPredefines.OK : Return "OK"
-                Case ButtonPredefines.Search : Return "?"
+                Case ButtonPredefines.Clear : Return "x"
                 Case Else : Return "..."
             End Select
         End Function
@@ -794,19 +789,7 @@ Namespace DevExpress.XtraEditors
             Dim img = Image
             Dim r = ClientRectangle
             If img IsNot Nothing Then
-                Dim dest As Rectangle
-                Select Case Properties.SizeMode
-                    Case PictureSizeMode.Stretch
-                        dest = r
-                    Case PictureSizeMode.Zoom, PictureSizeMode.Squeeze
-                        Dim f = Math.Min(r.Width / img.Width, r.Height / img.Height)
-                        If Properties.SizeMode = PictureSizeMode.Squeeze Then f = Math.Min(f, 1.0)
-                        Dim w = CInt(img.Width * f), h = CInt(img.Height * f)
-                        dest = New Rectangle((r.Width - w) \ 2, (r.Height - h) \ 2, w, h)
-                    Case Else
-                        dest = New Rectangle((r.Width - img.Width) \ 2, (r.Height - img.Height) \ 2, img.Width, img.Height)
-                End Select
-                e.Graphics.DrawImage(img, dest)
+                e.Graphics.DrawImage(img, New Rectangle((r.Width - img.Width) \ 2, (r.Height - img.Height) \ 2, img.Width, img.Height))
             End If
             If Properties.BorderStyle <> BorderStyles.NoBorder Then ControlPaint.DrawBorder(e.Graphics, r, SystemColors.ControlDark, ButtonBorderStyle.Solid)
         End Sub

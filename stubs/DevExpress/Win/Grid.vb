@@ -617,7 +617,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Enum DrawFocusRectStyle
         CellFocus
         RowFocus
-        None
     End Enum
 
     Partial Public Class GridViewAppearances

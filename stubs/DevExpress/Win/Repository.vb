@@ -152,7 +152,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Partial Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
-        Public Property SizeMode As PictureSizeMode
         Public Property ShowMenu As Boolean = True
     End Class
 

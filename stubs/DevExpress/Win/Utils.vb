@@ -14,12 +14,10 @@ Namespace DevExpress.Utils
         None
         Numeric
         DateTime
-        Custom
     End Enum
 
     Public Enum HorzAlignment
         [Default]
-        Near
         Center
         Far
     End Enum
@@ -27,9 +25,6 @@ Namespace DevExpress.Utils
     Public Enum Locations
         [Default]
         Left
-        Top
-        Right
-        Bottom
     End Enum
 
     ''' <summary>A key combination (stored only).</summary>
