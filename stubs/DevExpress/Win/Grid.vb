@@ -32,8 +32,6 @@ Namespace DevExpress.XtraGrid
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .RowHeadersVisible = False, .AllowUserToResizeRows = False,
             .BackgroundColor = SystemColors.Window}
 
-        Public ReadOnly Property ViewCollection As New ViewRepositoryCollection
-
         Public Sub New()
             Controls.Add(DataGridView)
             AddHandler DataGridView.CellDoubleClick, Sub(s, e)
@@ -71,10 +69,7 @@ Namespace DevExpress.XtraGrid
                 If _mainView Is value Then Return
                 If _mainView IsNot Nothing Then _mainView.Detach()
                 _mainView = value
-                If value IsNot Nothing Then
-                    If Not ViewCollection.Contains(value) Then ViewCollection.Add(value)
-                    value.Attach(Me)
-                End If
+                If value IsNot Nothing Then value.Attach(Me)
             End Set
         End Property
 
@@ -82,15 +77,6 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
-    End Class
-
-    Partial Public Class ViewRepositoryCollection
-        Inherits Collection(Of BaseView)
-        Public Sub AddRange(views As BaseView())
-            For Each v In views
-                Add(v)
-            Next
         End Sub
     End Class
 

@@ -26,12 +26,6 @@ Namespace ObneDor.Fw.Data
             End Get
         End Property
 
-        Public ReadOnly Property Validator As ValidatorBase
-            Get
-                Return _validator
-            End Get
-        End Property
-
         ''' <summary>
         ''' Joins the object to its class's validator; a new object takes the rules' default values.
         ''' </summary>
