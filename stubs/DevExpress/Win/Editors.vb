@@ -365,15 +365,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property DateTime As Date
-            Get
-                Return If(TypeOf EditValue Is Date, CDate(EditValue), Date.MinValue)
-            End Get
-            Set(value As Date)
-                EditValue = value
-            End Set
-        End Property
-
         Protected Overrides ReadOnly Property CommitWhileTyping As Boolean
             Get
                 Return False

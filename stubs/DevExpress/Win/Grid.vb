@@ -177,17 +177,6 @@ Namespace DevExpress.XtraGrid.Columns
             Return c
         End Function
 
-        ''' <summary>Adds a shown column.</summary>
-        Public Function AddVisible(fieldName As String) As GridColumn
-            Return AddVisible(fieldName, "")
-        End Function
-
-        Public Function AddVisible(fieldName As String, caption As String) As GridColumn
-            Dim c As New GridColumn(fieldName, caption)
-            Add(c)
-            Return c
-        End Function
-
         Default Public Overloads ReadOnly Property Item(fieldName As String) As GridColumn
             Get
                 Return ColumnByFieldName(fieldName)

@@ -86,12 +86,6 @@ Namespace DevExpress.XtraLayout
             End Get
         End Property
 
-        Public ReadOnly Property Bounds As Rectangle
-            Get
-                Return New Rectangle(Location, Size)
-            End Get
-        End Property
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 

@@ -36,11 +36,6 @@ Namespace DevExpress.Utils
             Me.Key = key
         End Sub
         Public Property Key As Keys
-        Public Shared ReadOnly Property Empty As KeyShortcut
-            Get
-                Return New KeyShortcut(Keys.None)
-            End Get
-        End Property
         Public Overrides Function ToString() As String
             Return If(Key = Keys.None, "", Key.ToString())
         End Function
