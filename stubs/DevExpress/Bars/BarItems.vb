@@ -203,12 +203,6 @@ Namespace DevExpress.XtraBars
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As BarItemLink
-            Get
-                Return _links(index)
-            End Get
-        End Property
-
         Public Function Add(item As BarItem) As BarItemLink
             Return Insert(_links.Count, item)
         End Function

@@ -28,7 +28,6 @@ Namespace DevExpress.XtraNavBar
         Public Property Name As String
         Public Property Hint As String
         Public Property SmallImage As Image
-        Public Property LargeImage As Image
         Friend Property NavBar As NavBarControl
 
         Public Property Caption As String
@@ -104,7 +103,6 @@ Namespace DevExpress.XtraNavBar
 
         Public ReadOnly Property ItemLinks As NavBarItemLinkCollection
         Public Property Name As String
-        Public Property SmallImage As Image
         Public Property LargeImage As Image
         Friend Property NavBar As NavBarControl
 

@@ -30,12 +30,6 @@ Namespace DevExpress.Xpo
             _disposeOnDisconnect = If(disposeOnDisconnect, New IDisposable() {})
         End Sub
 
-        Public ReadOnly Property DataLayer As IDataLayer
-            Get
-                Return _layer
-            End Get
-        End Property
-
         Friend ReadOnly Property Store As XmlDataLayer
             Get
                 Return _layer

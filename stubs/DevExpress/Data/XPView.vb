@@ -84,10 +84,6 @@ Namespace DevExpress.Xpo
             End Set
         End Property
 
-        Public Sub Reload()
-            _rows = Nothing
-        End Sub
-
         Public ReadOnly Property Count As Integer
             Get
                 Return Rows.Count

@@ -179,7 +179,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Width As Integer = 20
         Public Property Visible As Boolean = True
         Public Property FormatType As FormatType
-        Public Property FormatString As String = ""
     End Class
 
     Partial Public Class LookUpColumnInfoCollection

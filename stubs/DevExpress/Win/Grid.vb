@@ -596,7 +596,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Partial Public Class GridViewAppearances
         Public ReadOnly Property EvenRow As New AppearanceObject
-        Public ReadOnly Property Row As New AppearanceObject
     End Class
 
     Partial Public Class GridOptionsView

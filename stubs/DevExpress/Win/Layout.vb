@@ -146,7 +146,6 @@ Namespace DevExpress.XtraLayout
         Public ReadOnly Property Items As LayoutGroupItemCollection
         Public Property GroupBordersVisible As Boolean = True
         Public Property ExpandButtonVisible As Boolean
-        Public Property Expanded As Boolean = True
         Public Property EnableIndentsWithoutBorders As DefaultBoolean = DefaultBoolean.Default
         Public Property CaptionImage As Image
         Public ReadOnly Property AppearanceGroup As New AppearanceObject
