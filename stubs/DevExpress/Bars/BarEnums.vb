@@ -4,15 +4,12 @@ Namespace DevExpress.XtraBars
     Public Enum BarItemPaintStyle
         Standard
         Caption
-        CaptionInMenu
         CaptionGlyph
     End Enum
 
     Public Enum BarItemVisibility
         Always
         Never
-        OnlyInCustomizing
-        OnlyInRuntime
     End Enum
 
     Public Enum BarDockStyle
@@ -21,7 +18,6 @@ Namespace DevExpress.XtraBars
         Top
         Right
         Bottom
-        Standalone
     End Enum
 
     <Flags>
@@ -39,7 +35,6 @@ Namespace DevExpress.XtraBars
     <Flags>
     Public Enum BarLinkUserDefines
         None = 0
-        Caption = 1
         PaintStyle = 2
     End Enum
 

@@ -28,7 +28,6 @@ Namespace DevExpress.XtraNavBar
         Public Property Name As String
         Public Property Hint As String
         Public Property SmallImage As Image
-        Public Property LargeImage As Image
         Friend Property NavBar As NavBarControl
 
         Public Property Caption As String
@@ -104,7 +103,6 @@ Namespace DevExpress.XtraNavBar
 
         Public ReadOnly Property ItemLinks As NavBarItemLinkCollection
         Public Property Name As String
-        Public Property SmallImage As Image
         Public Property LargeImage As Image
         Friend Property NavBar As NavBarControl
 
@@ -183,11 +181,6 @@ Namespace DevExpress.XtraNavBar
         Public Property Link As NavBarItemLink
         Public Property InGroupCaption As Boolean
         Public Property InGroupButton As Boolean
-        Public ReadOnly Property InLink As Boolean
-            Get
-                Return Link IsNot Nothing
-            End Get
-        End Property
     End Class
 
     ''' <summary>

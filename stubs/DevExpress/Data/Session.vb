@@ -30,12 +30,6 @@ Namespace DevExpress.Xpo
             _disposeOnDisconnect = If(disposeOnDisconnect, New IDisposable() {})
         End Sub
 
-        Public ReadOnly Property DataLayer As IDataLayer
-            Get
-                Return _layer
-            End Get
-        End Property
-
         Friend ReadOnly Property Store As XmlDataLayer
             Get
                 Return _layer
@@ -172,11 +166,6 @@ Namespace DevExpress.Xpo
             Return If(rows.Count = 0, Nothing, ToInstance(CriteriaEvaluator.Eval(expression, rows(0))))
         End Function
 
-        Public Function IsNewObject(ByVal theObject As Object) As Boolean
-            Dim obj As XPBaseObject = TryCast(theObject, XPBaseObject)
-            Return obj IsNot Nothing AndAlso obj._isNew
-        End Function
-
 #End Region
 
 #Region "Changes"
@@ -214,20 +203,8 @@ Namespace DevExpress.Xpo
             Next
         End Sub
 
-        Public Sub BeginTransaction()
-        End Sub
-
         Public Sub CommitTransaction()
             DoCommit()
-        End Sub
-
-        ''' <summary>Drops the session's changes: changed, new and deleted instances leave the identity map.</summary>
-        Public Overridable Sub RollbackTransaction()
-            For Each obj As XPBaseObject In _dirty
-                _identity.Remove(obj.Oid)
-            Next
-            _dirty.Clear()
-            _dirtySet.Clear()
         End Sub
 
         ''' <summary>

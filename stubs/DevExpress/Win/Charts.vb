@@ -13,21 +13,12 @@ Namespace DevExpress.XtraCharts
     Public Enum FillMode
         Empty
         Solid
-        Gradient
-        Hatch
     End Enum
 
     Public Enum MarkerKind
-        Square
-        Diamond
-        Triangle
-        InvertedTriangle
         Circle
         Plus
         Cross
-        Star
-        Pentagon
-        Hexagon
     End Enum
 
     Public Enum SortingMode
@@ -352,8 +343,6 @@ Namespace DevExpress.XtraCharts
                     g.DrawLine(pen, p.X - r, p.Y, p.X + r, p.Y) : g.DrawLine(pen, p.X, p.Y - r, p.X, p.Y + r)
                 Case MarkerKind.Cross
                     g.DrawLine(pen, p.X - r, p.Y - r, p.X + r, p.Y + r) : g.DrawLine(pen, p.X - r, p.Y + r, p.X + r, p.Y - r)
-                Case MarkerKind.Square
-                    g.DrawRectangle(pen, p.X - r, p.Y - r, 2 * r, 2 * r)
                 Case Else
                     Using br As New SolidBrush(pen.Color)
                         g.FillEllipse(br, p.X - r, p.Y - r, 2 * r, 2 * r)

@@ -32,8 +32,6 @@ Namespace DevExpress.XtraGrid
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .RowHeadersVisible = False, .AllowUserToResizeRows = False,
             .BackgroundColor = SystemColors.Window}
 
-        Public ReadOnly Property ViewCollection As New ViewRepositoryCollection
-
         Public Sub New()
             Controls.Add(DataGridView)
             AddHandler DataGridView.CellDoubleClick, Sub(s, e)
@@ -71,37 +69,14 @@ Namespace DevExpress.XtraGrid
                 If _mainView Is value Then Return
                 If _mainView IsNot Nothing Then _mainView.Detach()
                 _mainView = value
-                If value IsNot Nothing Then
-                    If Not ViewCollection.Contains(value) Then ViewCollection.Add(value)
-                    value.Attach(Me)
-                End If
+                If value IsNot Nothing Then value.Attach(Me)
             End Set
         End Property
-
-        Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return _mainView
-            End Get
-        End Property
-
-        ''' <summary>Re-reads the data source.</summary>
-        Public Sub RefreshDataSource()
-            If _mainView IsNot Nothing Then _mainView.RefreshData()
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
-    End Class
-
-    Partial Public Class ViewRepositoryCollection
-        Inherits Collection(Of BaseView)
-        Public Sub AddRange(views As BaseView())
-            For Each v In views
-                Add(v)
-            Next
         End Sub
     End Class
 
@@ -173,12 +148,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
-            End Get
-        End Property
-
         Private Sub Changed()
             If View IsNot Nothing Then View.ColumnsChanged()
         End Sub
@@ -204,17 +173,6 @@ Namespace DevExpress.XtraGrid.Columns
         ''' <summary>Adds a column for the field (not shown until made Visible).</summary>
         Public Function AddField(fieldName As String) As GridColumn
             Dim c As New GridColumn(fieldName, "") With {.Visible = False}
-            Add(c)
-            Return c
-        End Function
-
-        ''' <summary>Adds a shown column.</summary>
-        Public Function AddVisible(fieldName As String) As GridColumn
-            Return AddVisible(fieldName, "")
-        End Function
-
-        Public Function AddVisible(fieldName As String, caption As String) As GridColumn
-            Dim c As New GridColumn(fieldName, caption)
             Add(c)
             Return c
         End Function
@@ -634,24 +592,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Enum DrawFocusRectStyle
         CellFocus
         RowFocus
-        RowFullFocus
-        None
     End Enum
 
     Partial Public Class GridViewAppearances
         Public ReadOnly Property EvenRow As New AppearanceObject
-        Public ReadOnly Property OddRow As New AppearanceObject
-        Public ReadOnly Property FocusedRow As New AppearanceObject
-        Public ReadOnly Property Row As New AppearanceObject
     End Class
 
     Partial Public Class GridOptionsView
         Public Property ShowGroupPanel As Boolean = True
         Public Property ColumnAutoWidth As Boolean = True
         Public Property EnableAppearanceEvenRow As Boolean
-        Public Property ShowIndicator As Boolean = True
-        Public Property ShowAutoFilterRow As Boolean
-        Public Property ShowFooter As Boolean
     End Class
 
     Partial Public Class GridOptionsBehavior
@@ -686,11 +636,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 g.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
                 g.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             End If
-        End Sub
-
-        ''' <summary>Sizes the columns to their contents.</summary>
-        Public Sub BestFitColumns()
-            If Grid IsNot Nothing Then Grid.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
     End Class
 

@@ -10,20 +10,16 @@ Namespace DevExpress.XtraLayout
 
     Public Enum SizeConstraintsType
         [Default]
-        SupportHorzAlignment
         Custom
     End Enum
 
     Public Enum TextAlignModeItem
         UseParentOptions
         AutoSize
-        CustomSize
-        UseParentOptionsAutoSize
     End Enum
 
     Partial Public Class OptionsToolTip
         Public Property ToolTip As String = ""
-        Public Property ToolTipTitle As String = ""
     End Class
 
     Partial Public Class OptionsItemText
@@ -64,7 +60,6 @@ Namespace DevExpress.XtraLayout
         Public Property Image As Image
         Public Property AllowHotTrack As Boolean
         Public Property MinSize As Size
-        Public Property MaxSize As Size
         Public Property SizeConstraintsType As SizeConstraintsType
         Public ReadOnly Property OptionsToolTip As New OptionsToolTip
 
@@ -88,12 +83,6 @@ Namespace DevExpress.XtraLayout
                     it = it.ParentGroup
                 End While
                 Return it.OwnerControl
-            End Get
-        End Property
-
-        Public ReadOnly Property Bounds As Rectangle
-            Get
-                Return New Rectangle(Location, Size)
             End Get
         End Property
 
@@ -157,7 +146,6 @@ Namespace DevExpress.XtraLayout
         Public ReadOnly Property Items As LayoutGroupItemCollection
         Public Property GroupBordersVisible As Boolean = True
         Public Property ExpandButtonVisible As Boolean
-        Public Property Expanded As Boolean = True
         Public Property EnableIndentsWithoutBorders As DefaultBoolean = DefaultBoolean.Default
         Public Property CaptionImage As Image
         Public ReadOnly Property AppearanceGroup As New AppearanceObject

@@ -14,29 +14,17 @@ Namespace DevExpress.Utils
         None
         Numeric
         DateTime
-        Custom
     End Enum
 
     Public Enum HorzAlignment
         [Default]
-        Near
         Center
         Far
-    End Enum
-
-    Public Enum VertAlignment
-        [Default]
-        Top
-        Center
-        Bottom
     End Enum
 
     Public Enum Locations
         [Default]
         Left
-        Top
-        Right
-        Bottom
     End Enum
 
     ''' <summary>A key combination (stored only).</summary>
@@ -48,11 +36,6 @@ Namespace DevExpress.Utils
             Me.Key = key
         End Sub
         Public Property Key As Keys
-        Public Shared ReadOnly Property Empty As KeyShortcut
-            Get
-                Return New KeyShortcut(Keys.None)
-            End Get
-        End Property
         Public Overrides Function ToString() As String
             Return If(Key = Keys.None, "", Key.ToString())
         End Function
@@ -64,12 +47,10 @@ Namespace DevExpress.Utils
         Public Property UseFont As Boolean
         Public Property UseTextOptions As Boolean
         Public Property UseImage As Boolean
-        Public Property UseBorderColor As Boolean
     End Class
 
     Partial Public Class TextOptions
         Public Property HAlignment As HorzAlignment
-        Public Property VAlignment As VertAlignment
     End Class
 
     ''' <summary>Colours, font and text options of an element; setting a colour or font turns its Use* option on.</summary>
