@@ -475,9 +475,9 @@ Public Class frmMDI
 
     Private Sub SpustPrirucku()
 
-        ' Opens the PDF through the shell with the associated viewer. Process.Start throws if the
-        ' file is missing or no viewer is registered.
-        Process.Start(AplikaciaData.Cesty.Adresar & "/Doc/Príručka Domáce účtovníctvo.pdf")
+        ' Opens the PDF with the system's viewer through xdg-open; Mono's shell execute of a document
+        ' calls kernel32, which is not here.
+        Process.Start("xdg-open", """" & AplikaciaData.Cesty.Adresar & "/Doc/Príručka Domáce účtovníctvo.pdf""")
 
     End Sub
 End Class
