@@ -439,15 +439,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property Value As Decimal
-            Get
-                Return NumericEdit.ToDecimal(EditValue)
-            End Get
-            Set(v As Decimal)
-                EditValue = v
-            End Set
-        End Property
-
         Protected Overrides Function GetNullValue() As Object
             Return 0D
         End Function
@@ -479,15 +470,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property Value As Decimal
-            Get
-                Return NumericEdit.ToDecimal(EditValue)
-            End Get
-            Set(v As Decimal)
-                EditValue = v
-            End Set
-        End Property
-
         Protected Overrides Function ShowsButton(b As EditorButton) As Boolean
             Return b.Kind = ButtonPredefines.Clear OrElse b.Kind = ButtonPredefines.Glyph
         End Function
@@ -506,7 +488,7 @@ Namespace DevExpress.XtraEditors
 
         Private Sub SpinKeyDown(sender As Object, e As KeyEventArgs)
             If Properties.ReadOnly OrElse (e.KeyCode <> Keys.Up AndAlso e.KeyCode <> Keys.Down) Then Return
-            Dim v = Value + If(e.KeyCode = Keys.Up, Properties.Increment, -Properties.Increment)
+            Dim v = NumericEdit.ToDecimal(EditValue) + If(e.KeyCode = Keys.Up, Properties.Increment, -Properties.Increment)
             If Properties.MaxValue > Properties.MinValue Then v = Math.Min(Properties.MaxValue, Math.Max(Properties.MinValue, v))
             EditValue = v
             e.Handled = True
