@@ -27,7 +27,7 @@ Namespace DevExpress.XtraGrid
         Private _mainView As BaseView
 
         ''' <summary>The WinForms grid showing the rows.</summary>
-        Public ReadOnly Property DataGridView As New DataGridView With {
+        Public ReadOnly Property DataGridView As New SettlingDataGridView With {
             .Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .RowHeadersVisible = False, .AllowUserToResizeRows = False,
             .BackgroundColor = SystemColors.Window}
@@ -77,6 +77,27 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A DataGridView whose scroll bars settle. Mono's shows one bar and hides the other at every paint, and back, when the
+    ''' columns fit only without the vertical bar and the rows only without the horizontal one; here the bar then shown
+    ''' brings in the other, as it takes that room.
+    ''' </summary>
+    Public Class SettlingDataGridView
+        Inherits DataGridView
+
+        Public Sub New()
+            AddHandler HorizontalScrollBar.VisibleChanged, AddressOf SettleScrollBars
+            AddHandler VerticalScrollBar.VisibleChanged, AddressOf SettleScrollBars
+        End Sub
+
+        Private Sub SettleScrollBars(sender As Object, e As EventArgs)
+            Dim width = Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Sum(Function(c) c.Width) + If(RowHeadersVisible, RowHeadersWidth, 0)
+            Dim height = Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).Sum(Function(r) r.Height) + If(ColumnHeadersVisible, ColumnHeadersHeight, 0)
+            If HorizontalScrollBar.Visible AndAlso Not VerticalScrollBar.Visible AndAlso RowCount > 1 AndAlso height + HorizontalScrollBar.Height > Me.Height Then VerticalScrollBar.Visible = True
+            If VerticalScrollBar.Visible AndAlso Not HorizontalScrollBar.Visible AndAlso width + VerticalScrollBar.Width > Me.Width Then HorizontalScrollBar.Visible = True
         End Sub
     End Class
 

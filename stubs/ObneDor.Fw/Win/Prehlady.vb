@@ -287,7 +287,7 @@ Namespace ObneDor.Fw.Win
 
         Private ReadOnly _volajuce As bXtraForm
         Private ReadOnly _nazov As String
-        Private ReadOnly _mriezka As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
+        Private ReadOnly _mriezka As New DevExpress.XtraGrid.SettlingDataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
                                                              .RowHeadersVisible = False, .SelectionMode = DataGridViewSelectionMode.CellSelect,
                                                              .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells, .BackgroundColor = SystemColors.Window}
         Private _riadky As New List(Of String)
