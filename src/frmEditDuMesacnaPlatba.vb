@@ -44,6 +44,7 @@ Public Class frmEditDuMesacnaPlatba
         Me.BindXpoGridLookup(CType(Me.BGridLookUpEditHlavnaKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuKategoria)), BindProperty(tDuMesacnaPlatba.Fields.HlavnaKategoria), New String() {"Nazov"})
         ' Starts with every subcategory; the main-category handler below narrows it.
         Me.BindXpoGridLookup(CType(Me.BGridLookUpEditPodKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPodKategoria)), BindProperty(tDuMesacnaPlatba.Fields.PodKategoria), New String() {"Nazov"})
+        Me.BindXpoGridLookup(CType(Me.BGridLookUpEdit1, DevExpress.XtraEditors.GridLookUpEdit), "Slovom", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPozicka)), BindProperty(tDuMesacnaPlatba.Fields.Pozicka), New String() {"Nazov", "Komu", "Suma", "Typ"})
 
         'Panels
         Call InitPanels()

@@ -16,7 +16,7 @@ Public Class DennikTests
     End Sub
 
     ''' <summary>SOknom whose handler, when an assertion fails, closes the window and lets the failure through afterwards.</summary>
-    Private Shared Function VOkne(Of T As Form)(ByVal lObsluha As Action(Of T), ByVal lAkcia As Action) As List(Of String)
+    Friend Shared Function VOkne(Of T As Form)(ByVal lObsluha As Action(Of T), ByVal lAkcia As Action) As List(Of String)
         Dim lChyba As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
         Dim lTexty = SOknom(Of T)(Sub(f)
                                       Try
@@ -326,6 +326,29 @@ Public Class DennikTests
                           Klikni(lMdi, "Evidencia", "Pôžicky")
                           Dim lBanka = Riadky(lMdi.MdiChildren.OfType(Of frmGridDuPozicka)().Single().UPanelGridDuPozicka).Cast(Of tDuPozicka)().Single()
                           Assert.Equal({2000D, 2000D}, {lBanka.Suma, lBanka.Zostatok})
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F3VLookupeOtvoriCiselnikOsob()
+        OtvorNovuDatabazu()
+        SpustiProgram(Sub(lMdi)
+                          VOkne(Of frmEditDuDennik)(
+                              Sub(f)
+                                  Dim lOsoba = f.BGridLookUpEditRodinnyPrislusnik
+                                  Dim lF3 = Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lOsoba.Controls.OfType(Of ComboBox)().Single(), {New KeyEventArgs(Keys.F3)})
+                                  VOkne(Of frmGridDuOsoby)(
+                                      Sub(g)
+                                          SOknom(Of frmEditDuOsoba)(Sub(o)
+                                                                        o.BTextEditMeno.EditValue = "Teta"
+                                                                        o.BTextEditPriezvisko.EditValue = "Mária"
+                                                                        Stlac(o, "Uložiť")
+                                                                    End Sub, Sub() Klikni(g.UPanelGridOsoba, "Nový"))
+                                          g.Close()
+                                      End Sub, lF3)
+                                  Assert.Contains("Teta Mária", CiselnikyTests.Ponuka(lOsoba))
+                                  Stlac(f, "Zrušiť")
+                              End Sub, Sub() Klikni(Dennik(lMdi).UPanelGridDuDennik, "Nový"))
                       End Sub)
     End Sub
 

@@ -70,12 +70,15 @@ Public Class EvidenciaTests
     Public Sub MesacnaPlatbaSaVlozidoDennika()
         Dim lData = OtvorNovuDatabazu()
         Dim lOd = New Date(Now.Year, Now.Month, 1).AddMonths(-2)
+        Dim lUow As New UnitOfWorkDu(lData)
+        Dim lHypoteka As New tDuPozicka(lUow) With {.Nazov = "Hypotéka", .Komu = "Banka", .Typ = AplikaciaWinDu.eTypPozicky.Prijatá, .DatumZaciatok = lOd}
+        lUow.CommitChanges()
         SpustiProgram(Sub(lMdi)
                           KlikniOdkaz(lMdi.BNavBarControl1, "Mesačné platby")
                           Dim lPanel = lMdi.MdiChildren.OfType(Of frmGridDuMesacnePlatby)().Single().UPanelGridDuDennik
                           Assert.Equal(0, lPanel.GridView.RowCount)
                           Assert.Equal({"Popis", "Suma", "Typ", "Platnosť od", "Platnosť do", "Deň v mesiaci", "Člen rodiny", "Kategória", "Podkategória", "Účet"}, Stlpce(lPanel))
-                          SOknom(Of frmEditDuMesacnaPlatba)(
+                          DennikTests.VOkne(Of frmEditDuMesacnaPlatba)(
                               Sub(f)
                                   Assert.Equal("Warning:Suma by mala byť vyplnená", Znacka(f, f.BCalcEditSuma))
                                   f.BTextEditPopis.EditValue = "Nájom"
@@ -93,6 +96,7 @@ Public Class EvidenciaTests
                                   CiselnikyTests.Vyber(f.BGridLookUpEditHlavnaKategoria, "Pôžičky a hypotéky")
                                   Assert.Equal({"Mesačná splátka"}, CiselnikyTests.Ponuka(f.BGridLookUpEditPodKategoria).Where(Function(t) t <> ""))
                                   CiselnikyTests.Vyber(f.BGridLookUpEditPodKategoria, "Mesačná splátka")
+                                  CiselnikyTests.Vyber(f.BGridLookUpEdit1, CiselnikyTests.Ponuka(f.BGridLookUpEdit1).Single(Function(t) t.StartsWith("Hypotéka")))
                                   Stlac(f, "Uložiť")
                               End Sub, Sub() Klikni(lPanel, "Nový"))
                           Dim lPlatba = Assert.IsType(Of tDuMesacnaPlatba)(Assert.Single(Riadky(lPanel)))
@@ -107,10 +111,11 @@ Public Class EvidenciaTests
                           Klikni(lDennik, "Vložiť mesačné platby")
                           Dim lZapisy = Riadky(lDennik).Cast(Of tDuDennik)().OrderBy(Function(z) z.Datum).ToList()
                           Assert.Equal({lOd, lOd.AddMonths(1), lOd.AddMonths(2)}, lZapisy.Select(Function(z) z.Datum))
-                          Assert.All(lZapisy, Sub(z) Assert.Equal({"Nájom", "400", "Mesačná splátka"}, {z.MesacnaPlatba.Popis, z.Vydaj.ToString("0"), z.PodKategoria.Nazov}))
-                          ' A second run changes nothing.
+                          Assert.All(lZapisy, Sub(z) Assert.Equal({"Nájom", "400", "Mesačná splátka", "Hypotéka"}, {z.MesacnaPlatba.Popis, z.Vydaj.ToString("0"), z.PodKategoria.Nazov, z.Pozicka.Nazov}))
+                          ' A second run changes nothing; the loan's balance follows the three repayments.
                           Klikni(lDennik, "Vložiť mesačné platby")
                           Assert.Equal(3, lDennik.GridView.RowCount)
+                          Assert.Equal(-1200D, New UnitOfWorkDu(lData).GetObjectByKey(Of tDuPozicka)(lHypoteka.Oid).Zostatok)
                       End Sub)
     End Sub
 

@@ -89,6 +89,11 @@ Namespace ObneDor.Fw.Win
 
         Private Sub bLookUpEdit_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles Me.ButtonClick
             If e.Button.Kind = ButtonPredefines.Clear Then EditValue = Nothing
+            If e.Button.Kind = ButtonPredefines.Ellipsis Then Ciselnik.Otvor(Me)
+        End Sub
+
+        Private Sub bLookUpEdit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+            If e.KeyCode = Keys.F3 Then Ciselnik.Otvor(Me)
         End Sub
     End Class
 
@@ -97,6 +102,11 @@ Namespace ObneDor.Fw.Win
 
         Private Sub bGridLookUpEdit_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles Me.ButtonClick
             If e.Button.Kind = ButtonPredefines.Clear Then EditValue = Nothing
+            If e.Button.Kind = ButtonPredefines.Ellipsis Then Ciselnik.Otvor(Me)
+        End Sub
+
+        Private Sub bGridLookUpEdit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+            If e.KeyCode = Keys.F3 Then Ciselnik.Otvor(Me)
         End Sub
     End Class
 
@@ -116,7 +126,13 @@ Namespace ObneDor.Fw.Win
                 EditValue = Nothing
             ElseIf TypeOf e.Button.Tag Is EditMod Then
                 OtvorEditForm(DirectCast(e.Button.Tag, EditMod))
+            ElseIf e.Button.Kind = ButtonPredefines.Ellipsis Then
+                Ciselnik.Otvor(Me)
             End If
+        End Sub
+
+        Private Sub bLookUpEditXno_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+            If e.KeyCode = Keys.F3 Then Ciselnik.Otvor(Me)
         End Sub
 
         Private Sub OtvorEditForm(ByVal lMod As EditMod)
@@ -124,7 +140,7 @@ Namespace ObneDor.Fw.Win
             If lZoznam Is Nothing Then Exit Sub
             Dim lObjekt As XPBaseObject = TryCast(EditValue, XPBaseObject)
             If lMod = EditMod.OpravaZaznamu AndAlso lObjekt Is Nothing Then Exit Sub
-            Dim lTypFormu As Type = EditFormTriedy(lZoznam.ObjectType)
+            Dim lTypFormu As Type = FormTriedy(lZoznam.ObjectType, "EditForm")
             If lTypFormu Is Nothing Then Exit Sub
             Dim lRodic As _frmEditDetail = TryCast(FindForm(), _frmEditDetail)
             Dim lParametre As New EditDetailParametre(lMod, If(lMod = EditMod.NovyZaznam, Nothing, lObjekt), lZoznam.ObjectType,
@@ -140,11 +156,32 @@ Namespace ObneDor.Fw.Win
             End Using
         End Sub
 
-        ''' <summary>The edit form of a persistent class: its Shared field EditForm.</summary>
-        Friend Shared Function EditFormTriedy(ByVal lTyp As Type) As Type
-            Dim lPole = lTyp.GetField("EditForm", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.FlattenHierarchy)
+        ''' <summary>A form of a persistent class: its Shared field EditForm (the edit form) or GridForm (the code list).</summary>
+        Friend Shared Function FormTriedy(ByVal lTyp As Type, ByVal lNazovPola As String) As Type
+            Dim lPole = lTyp.GetField(lNazovPola, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.FlattenHierarchy)
             Return If(lPole Is Nothing, Nothing, TryCast(lPole.GetValue(Nothing), Type))
         End Function
     End Class
+
+    ''' <summary>
+    ''' The code list a lookup opens by its "..." button or F3: the GridForm of the looked-up class, shown as a dialog over
+    ''' the edit form; when it closes, the lookup's list is read again, with what was added or changed there.
+    ''' </summary>
+    Friend Module Ciselnik
+        Friend Sub Otvor(ByVal lLookup As LookUpEditBase)
+            Dim lZdroj As Object = lLookup.Properties.DataSource
+            Dim lZoznam As XPCollection = TryCast(lZdroj, XPCollection)
+            Dim lTyp As Type = If(lZoznam IsNot Nothing, lZoznam.ObjectType, TryCast(lZdroj, XPServerCollectionSource)?.ObjectType)
+            If lTyp Is Nothing Then Exit Sub
+            Dim lTypFormu As Type = bLookUpEditXno.FormTriedy(lTyp, "GridForm")
+            If lTypFormu Is Nothing Then Exit Sub
+            Dim lRodic As bXtraForm = TryCast(lLookup.FindForm(), bXtraForm)
+            Using lForm As Form = DirectCast(Activator.CreateInstance(lTypFormu, lRodic?.AplikaciaWin, New GridFormParametre()), Form)
+                lForm.ShowDialog(lRodic)
+            End Using
+            If lZoznam IsNot Nothing Then lZoznam.Reload() Else DirectCast(lZdroj, XPServerCollectionSource).Reload()
+            lLookup.RefreshItems()
+        End Sub
+    End Module
 
 End Namespace
