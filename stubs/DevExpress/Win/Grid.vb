@@ -83,7 +83,7 @@ Namespace DevExpress.XtraGrid
     ''' <summary>
     ''' A DataGridView whose scroll bars settle. Mono's shows one bar and hides the other at every paint, and back, when the
     ''' columns fit only without the vertical bar and the rows only without the horizontal one; here the bar then shown
-    ''' brings in the other, as it takes that room.
+    ''' brings in the other, as it takes that room, where ScrollBars allows that bar.
     ''' </summary>
     Public Class SettlingDataGridView
         Inherits DataGridView
@@ -96,8 +96,8 @@ Namespace DevExpress.XtraGrid
         Private Sub SettleScrollBars(sender As Object, e As EventArgs)
             Dim width = Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Sum(Function(c) c.Width) + If(RowHeadersVisible, RowHeadersWidth, 0)
             Dim height = Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).Sum(Function(r) r.Height) + If(ColumnHeadersVisible, ColumnHeadersHeight, 0)
-            If HorizontalScrollBar.Visible AndAlso Not VerticalScrollBar.Visible AndAlso RowCount > 1 AndAlso height + HorizontalScrollBar.Height > Me.Height Then VerticalScrollBar.Visible = True
-            If VerticalScrollBar.Visible AndAlso Not HorizontalScrollBar.Visible AndAlso width + VerticalScrollBar.Width > Me.Width Then HorizontalScrollBar.Visible = True
+            If HorizontalScrollBar.Visible AndAlso Not VerticalScrollBar.Visible AndAlso (ScrollBars And ScrollBars.Vertical) <> 0 AndAlso RowCount > 1 AndAlso height + HorizontalScrollBar.Height > Me.Height Then VerticalScrollBar.Visible = True
+            If VerticalScrollBar.Visible AndAlso Not HorizontalScrollBar.Visible AndAlso (ScrollBars And ScrollBars.Horizontal) <> 0 AndAlso width + VerticalScrollBar.Width > Me.Width Then HorizontalScrollBar.Visible = True
         End Sub
     End Class
 
@@ -648,6 +648,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Sub ApplyOptions(g As DataGridView)
             g.MultiSelect = OptionsSelection.MultiSelect
+            g.ScrollBars = If(OptionsView.ColumnAutoWidth, ScrollBars.Vertical, ScrollBars.Both)
             If OptionsView.EnableAppearanceEvenRow AndAlso Appearance.EvenRow.Options.UseBackColor Then
                 g.AlternatingRowsDefaultCellStyle.BackColor = Appearance.EvenRow.BackColor
             End If
