@@ -159,6 +159,7 @@ Friend Class DatoveFunkcieDu
             With vTabulka
                 ' Values follow the column order Popis, Suma. The amount is passed as text.
                 .PridajRiadok("Vyplata", "300")
+                lRiadok = vUoW.FindObject(Of tDuMesacnaPlatba)(DevExpress.Data.Filtering.CriteriaOperator.Parse("[Popis] = ? ", "Vyplata"))
                 If lRiadok IsNot Nothing Then
                     lRiadok.Suma = 100
                     lRiadok.DenVMesiaci = 12
@@ -170,7 +171,7 @@ Friend Class DatoveFunkcieDu
 
 
                 .PridajVazbu("Vyplata", STR_HlavnaKategoria, STR_Vyplaty, STR_Nazov)
-                .PridajVazbu("Vyplata", "PodKategoria", "Vyplata", STR_Nazov)
+                .PridajVazbu("Vyplata", "PodKategoria", STR_Výplata, STR_Nazov)
                 ' RodinnyPrislusnik is matched on Meno, not Nazov, because family members have no
                 ' Nazov column.
                 .PridajVazbu("Vyplata", "RodinnyPrislusnik", "Otec", "Meno")

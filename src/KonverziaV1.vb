@@ -21,7 +21,7 @@ Public Class KonverziaV1
         Public Sub New(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
             MyBase.New(lAplikaciaData)
             Druh = ObneDor.Fw.Data.eDruhKonverzie.Iné
-            Sprava = String.Format("Konverzie na tabulke neprebehla", KonvertorName)
+            Sprava = String.Format("Konverzie {0} na tabulke neprebehla", KonvertorName)
             TypChyby = DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical
         End Sub
 

@@ -55,9 +55,8 @@ Public Class KonverzieDu
                 'this restructures the existing database, and creates it if it is empty
                 lUnitOfWork.UpdateSchema()
             Catch exp As System.Exception
-                Throw exp
-            Finally
                 JeChybaPriKonverze = True
+                Throw exp
             End Try
             ' Reached only when UpdateSchema succeeds, because its exception is rethrown.
             lUnitOfWork.CommitChanges()

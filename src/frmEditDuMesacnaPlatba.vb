@@ -51,8 +51,8 @@ Public Class frmEditDuMesacnaPlatba
     End Sub
 
     Private Sub BGridLookUpEditHlavnaKategoria_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BGridLookUpEditHlavnaKategoria.EditValueChanged
-        ' A DBNull value leaves the previous subcategory list in place.
-        If Not BGridLookUpEditHlavnaKategoria Is Nothing AndAlso (Not IsDBNull(BGridLookUpEditHlavnaKategoria.EditValue)) Then
+        ' A DBNull or Nothing value leaves the previous subcategory list in place.
+        If Not BGridLookUpEditHlavnaKategoria.EditValue Is Nothing AndAlso (Not IsDBNull(BGridLookUpEditHlavnaKategoria.EditValue)) Then
             ' Rebuilds the subcategory list on every change, keeping only rows whose
             ' HlavnaKategoria matches the chosen category's Oid.
             Me.BGridLookUpEditPodKategoria.Properties.DataSource = New ObneDor.Fw.Data.XPCollectionSun(EditUnitOfWork, GetType(tDuPodKategoria), DevExpress.Data.Filtering.CriteriaOperator.Parse("HlavnaKategoria=? ", CType(BGridLookUpEditHlavnaKategoria.EditValue, tDuKategoria).Oid))

@@ -18,6 +18,7 @@ Public NotInheritable Class frmSplash
     Public Sub Zobraz()
         lblVerzia.Text = String.Format("Verzia {0}", AplikaciaWin.Verzia.Projekt)
         ShowWithoutActivate()
+        timAutoHide.Start()
         ' Lets the splash paint before control returns to the caller.
         Application.DoEvents()
     End Sub

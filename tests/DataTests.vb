@@ -22,6 +22,16 @@ Public Class DataTests
         Dim lPodkategorie = New XPCollection(New UnitOfWorkDu(lData), GetType(tDuPodKategoria)).Cast(Of tDuPodKategoria)().ToList()
         Assert.Equal("Domácnosť", lPodkategorie.Single(Function(p) p.Nazov = "Potraviny").HlavnaKategoria.Nazov)
         Assert.Equal("Poistky", lPodkategorie.Single(Function(p) p.Nazov = "Iné").HlavnaKategoria.Nazov)
+        ' A structure update that succeeds is not reported as failed.
+        Dim lKonverzie As New KonverzieDu(lData)
+        lKonverzie.AktualizujStrukturu()
+        Assert.False(lKonverzie.JeChybaPriKonverze)
+
+        ' The salary payment is created complete and linked to the imported code lists.
+        DatoveFunkcieDu.VytvorOpakovanuAkciu(lData)
+        Dim lVyplata = New UnitOfWorkDu(lData).FindObject(Of tDuMesacnaPlatba)(CriteriaOperator.Parse("[Popis] = ?", "Vyplata"))
+        Assert.Equal({"100", "12", "Výplata", "Výplaty", "Otec", "Banka"}, {lVyplata.Suma.ToString("0"), lVyplata.DenVMesiaci.ToString(), lVyplata.PodKategoria?.Nazov, lVyplata.HlavnaKategoria?.Nazov, lVyplata.RodinnyPrislusnik?.Meno, lVyplata.Ucet?.Nazov})
+        Assert.Equal({New Date(Now.Year, 1, 1), New Date(Now.Year, 12, 31)}, {lVyplata.PlatnostOd, lVyplata.PlatnostDo})
 
         lData = Otvor()
         Assert.Equal({4, 3, 8, 13}, PocetCiselnikov(lData))

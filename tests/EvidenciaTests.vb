@@ -93,6 +93,8 @@ Public Class EvidenciaTests
                                   f.BSpinEditDenVMesiaci.EditValue = 1
                                   CiselnikyTests.Vyber(f.BGridLookUpEditRodinnyPrislusnik, "Otec")
                                   CiselnikyTests.Vyber(f.BGridLookUpEditTypPlatby, "Banka")
+                                  CiselnikyTests.Vyber(f.BGridLookUpEditHlavnaKategoria, "Auto")
+                                  f.BGridLookUpEditHlavnaKategoria.EditValue = Nothing
                                   CiselnikyTests.Vyber(f.BGridLookUpEditHlavnaKategoria, "Pôžičky a hypotéky")
                                   Assert.Equal({"Mesačná splátka"}, CiselnikyTests.Ponuka(f.BGridLookUpEditPodKategoria).Where(Function(t) t <> ""))
                                   CiselnikyTests.Vyber(f.BGridLookUpEditPodKategoria, "Mesačná splátka")

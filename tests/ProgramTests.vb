@@ -5,6 +5,12 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub StartOtvoriHlavneOknoSDennikom()
+        ' The splash closes itself after its two seconds, also while the start waits for the password.
+        Dim lSplash = AplikaciaWinDu.SplashScreen()
+        Dim lKoniec = Now.AddSeconds(4)
+        Do While Not lSplash.IsDisposed AndAlso Now < lKoniec : Application.DoEvents() : Loop
+        Assert.True(lSplash.IsDisposed)
+
         Dim lData = OtvorNovuDatabazu()
         Zapis(lData, New Date(2026, 11, 3), 120, 0)
         SpustiProgram(Sub(lMdi)
