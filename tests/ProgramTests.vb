@@ -5,7 +5,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub StartOtvoriHlavneOknoSDennikom()
-        ' The splash closes itself after its two seconds, also while the start waits for the password.
+        ' The splash closes itself after its two seconds.
         Dim lSplash = AplikaciaWinDu.SplashScreen()
         Dim lKoniec = Now.AddSeconds(4)
         Do While Not lSplash.IsDisposed AndAlso Now < lKoniec : Application.DoEvents() : Loop
