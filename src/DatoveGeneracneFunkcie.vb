@@ -8,18 +8,18 @@ Public Class DatoveGeneracneFunkcie
     ''' of its Datum. Changes are committed once per balance row, so an error part way through
     ''' leaves earlier months already linked.
     ''' </summary>
-    Public Shared Sub ZapisVezbuNaZostatok(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
+    Public Shared Sub ZapisVazbuNaZostatok(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
         Dim UnitWork As New UnitOfWorkDu(lAplikaciaData)
 
-        Dim Xpcollection As XPCollection
-        Dim denn As XPCollection
-        Xpcollection = New XPCollection(UnitWork, GetType(tDuZostatok))
+        Dim ZaxZostatky As XPCollection
+        Dim ZaxDennik As XPCollection
+        ZaxZostatky = New XPCollection(UnitWork, GetType(tDuZostatok))
 
-        For Each item As tDuZostatok In Xpcollection
-            denn = New XPCollection(UnitWork, GetType(tDuDennik), CriteriaOperator.Parse(" GetYear([Datum])= ? and GetMonth([Datum]) = ?", item.Rok, item.Mesiac))
-            If Not denn Is Nothing Then
-                For Each Den As tDuDennik In denn
-                    Den.ZaznamZostatok = item
+        For Each item As tDuZostatok In ZaxZostatky
+            ZaxDennik = New XPCollection(UnitWork, GetType(tDuDennik), CriteriaOperator.Parse(" GetYear([Datum])= ? and GetMonth([Datum]) = ?", item.Rok, item.Mesiac))
+            If Not ZaxDennik Is Nothing Then
+                For Each Zaznam As tDuDennik In ZaxDennik
+                    Zaznam.ZaznamZostatok = item
                 Next
             End If
 
@@ -68,20 +68,20 @@ Public Class DatoveGeneracneFunkcie
                     ' The start is anchored to day 1 so that AddMonths never clamps the day while
                     ' stepping.
                     Dim dtPrvyCyklus As Date = New Date(Sablona.PlatnostOd.Year, Sablona.PlatnostOd.Month, 1)
-                    Dim dtNaJeden2 As Date
-                    Dim dyyy As Date
+                    Dim dtPlatby As Date
+                    Dim dtMesiac As Date
                     Dim denVMesiaci As Integer
                     Dim maxDayInMonth As Integer
 
                     For i As Integer = 0 To PocetVygenerovanych - 1
-                        dyyy = dtPrvyCyklus.AddMonths(i)
+                        dtMesiac = dtPrvyCyklus.AddMonths(i)
 
                         denVMesiaci = 1
                         ' Day 0 in the template means the 1st of the month.
                         If Sablona.DenVMesiaci = 0 Then
                             denVMesiaci = 1
                         Else
-                            maxDayInMonth = Date.DaysInMonth(dyyy.Year, dyyy.Month)
+                            maxDayInMonth = Date.DaysInMonth(dtMesiac.Year, dtMesiac.Month)
                             ' A day beyond the month end is clamped. Day 31 becomes 30 in April
                             ' and 28 or 29 in February.
                             If maxDayInMonth < Sablona.DenVMesiaci Then
@@ -92,11 +92,11 @@ Public Class DatoveGeneracneFunkcie
 
                         End If
 
-                        dtNaJeden2 = New Date(dyyy.Year, dyyy.Month, denVMesiaci)
+                        dtPlatby = New Date(dtMesiac.Year, dtMesiac.Month, denVMesiaci)
 
                         ' Only dates up to now are generated, so a payment day later in the
                         ' current month waits for a later run.
-                        If Date.Compare(dtNaJeden2, Now) <= 0 Then
+                        If Date.Compare(dtPlatby, Now) <= 0 Then
 
 
                             pridatNovu = False
@@ -109,7 +109,7 @@ Public Class DatoveGeneracneFunkcie
                             ' At most one entry per template per month. An existing one is
                             ' overwritten with the template values, so manual edits to it are
                             ' replaced.
-                            zaznam = UnitWork.FindObject(Of tDuDennik)(CriteriaOperator.Parse("[MesacnaPlatba] = ? and GetYear([Datum])= ? and GetMonth([Datum]) = ?", Sablona, dtNaJeden2.Year, dtNaJeden2.Month))
+                            zaznam = UnitWork.FindObject(Of tDuDennik)(CriteriaOperator.Parse("[MesacnaPlatba] = ? and GetYear([Datum])= ? and GetMonth([Datum]) = ?", Sablona, dtPlatby.Year, dtPlatby.Month))
                             If zaznam Is Nothing Then pridatNovu = True
 
                             If pridatNovu = True Then zaznam = New tDuDennik(UnitWork)
@@ -128,7 +128,7 @@ Public Class DatoveGeneracneFunkcie
                             zaznam.Pozicka = Sablona.Pozicka
 
                             zaznam.AutoOperacia = 0
-                            zaznam.Datum = dtNaJeden2
+                            zaznam.Datum = dtPlatby
                             zaznam.MesacnaPlatba = Sablona
 
 
@@ -151,21 +151,21 @@ Public Class DatoveGeneracneFunkcie
     ''' Grouped view with one row per year and month, ascending, holding Sum of Vydaj and Sum of
     ''' Prijem. With Nothing it covers the whole journal.
     ''' </summary>
-    Public Shared Function DajSumColection(ByVal Uow As UnitOfWorkDu, ByVal AkyZapis As tDuDennik) As XPView
+    Public Shared Function DajSumCollection(ByVal Uow As UnitOfWorkDu, ByVal AkyZapis As tDuDennik) As XPView
 
-        Dim PoliceSum As XPView = New XPView(Uow, GetType(tDuDennik))
-        PoliceSum.Properties.AddRange(New ViewProperty() {New ViewProperty("Year", SortDirection.Ascending, "GetYear([Datum])", True, True), _
+        Dim Sumy As XPView = New XPView(Uow, GetType(tDuDennik))
+        Sumy.Properties.AddRange(New ViewProperty() {New ViewProperty("Year", SortDirection.Ascending, "GetYear([Datum])", True, True), _
         New ViewProperty("Month", SortDirection.Ascending, "GetMonth([Datum])", True, True), _
         New ViewProperty("SumVydaj", SortDirection.None, "Sum([Vydaj])", False, True), _
         New ViewProperty("SumPrijem", SortDirection.None, "Sum([Prijem])", False, True)})
         If Not AkyZapis Is Nothing Then
             ' The Datum condition alone would miss the earlier days of the entry's own month. The
             ' first condition adds that whole month.
-            PoliceSum.Criteria = CriteriaOperator.Parse("( GetYear([Datum])=? and GetMonth([Datum]) =? ) OR ( [Datum] >=? )", AkyZapis.Datum.Year, AkyZapis.Datum.Month, AkyZapis.Datum)
+            Sumy.Criteria = CriteriaOperator.Parse("( GetYear([Datum])=? and GetMonth([Datum]) =? ) OR ( [Datum] >=? )", AkyZapis.Datum.Year, AkyZapis.Datum.Month, AkyZapis.Datum)
         End If
 
 
-        Return PoliceSum
+        Return Sumy
     End Function
 
     'tato funkcia doplna chybajuce kombinacie mesiacov ak uz existuju ale nie su vypnocitane tak ich vypocita
@@ -211,16 +211,12 @@ Public Class DatoveGeneracneFunkcie
         If Min.Year = 1 Or Not IsDate(Max) Then Min = Now.AddMonths(-1)
 
         'prva fixacia - aby obdobie v ktorom generujem zostatky je o jeden miesiac viac nez je to posledny zaznam v denniku
-        Max = New Date(Max.Year, Max.Month, 1)
-        Dim ZaciatokX As Date
-        ZaciatokX = Max
         ' Max becomes the last day of its month. Max in month 5 gives month 5 day 1, plus one
         ' month, minus one day: day 31.
-        Max = ZaciatokX.AddMonths(1)
-        Max = Max.AddDays(-1)
+        Max = New Date(Max.Year, Max.Month, 1).AddMonths(1).AddDays(-1)
         'druha fixacia - aby vobdobie bloo vzdy od prveho dna v mesiaci kedze ine nas nezaujma
         Min = New Date(Min.Year, Min.Month, 1)
-        Dim Currendate As Date = Min
+        Dim AktualnyMesiac As Date = Min
 
         Dim ZaxCollectionZaznamyZostatky As XPCollection
 
@@ -230,59 +226,59 @@ Public Class DatoveGeneracneFunkcie
         ZaxCollectionZaznamyZostatky.Sorting = sorting
 
         Dim AkyMesiac As Integer
-        Dim AkyRoak As Integer
-        Dim KluccZoistatok As Integer
+        Dim AkyRok As Integer
+        Dim KlucZostatok As Integer
         Dim tmpZostatok As tDuZostatok
-        Dim PrediducziZostatok As tDuZostatok = Nothing
-        Dim DalsiTimeRequest As Boolean = False
+        Dim PredchadzajuciZostatok As tDuZostatok = Nothing
+        Dim PredchadzajuciNacitany As Boolean = False
 
         If NoDenik = False Then
-            While Currendate <= Max
-                AkyMesiac = Currendate.Month
-                AkyRoak = Currendate.Year
+            While AktualnyMesiac <= Max
+                AkyMesiac = AktualnyMesiac.Month
+                AkyRok = AktualnyMesiac.Year
                 ' Key is year * 100 + month. Month 3 of year 2000 gives 200003, so keys sort in
                 ' time order.
-                KluccZoistatok = (AkyRoak * 100) + AkyMesiac
-                tmpZostatok = UnitWork.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", KluccZoistatok))
+                KlucZostatok = (AkyRok * 100) + AkyMesiac
+                tmpZostatok = UnitWork.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", KlucZostatok))
                 If tmpZostatok Is Nothing Then
                     ' The previous month's row is fetched only at the first gap. After that, each
                     ' newly created row is the predecessor of the next one.
-                    If DalsiTimeRequest = False Then
-                        DalsiTimeRequest = True
-                        PrediducziZostatok = UnitWork.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", (CInt(Currendate.AddMonths(-1).Year * 100) + Currendate.AddMonths(-1).Month)))
+                    If PredchadzajuciNacitany = False Then
+                        PredchadzajuciNacitany = True
+                        PredchadzajuciZostatok = UnitWork.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", AktualnyMesiac.AddMonths(-1).Year * 100 + AktualnyMesiac.AddMonths(-1).Month))
                     End If
                     'vytvorit novy
                     tmpZostatok = New tDuZostatok(UnitWork)
                     tmpZostatok.Popis = "Zostatok"
-                    tmpZostatok.IDZostatku = KluccZoistatok
+                    tmpZostatok.IDZostatku = KlucZostatok
                     tmpZostatok.Mesiac = AkyMesiac
-                    tmpZostatok.Rok = AkyRoak
+                    tmpZostatok.Rok = AkyRok
                     'vypocita ide o aktualny zostatok a tak do Datumu su zadane Aktualny datum
-                    If AkyMesiac = Now.Month And AkyRoak = Now.Year Then
+                    If AkyMesiac = Now.Month And AkyRok = Now.Year Then
                         ' Past months are dated on their last day and the current month on now, so
                         ' sorting by Datum follows month order.
                         tmpZostatok.Datum = Now
                     Else
                         'alebo do zostatkov bude zadaun posledny den v danom mesiaci
-                        tmpZostatok.Datum = New Date(AkyRoak, AkyMesiac, 1).AddMonths(1).AddDays(-1)
+                        tmpZostatok.Datum = New Date(AkyRok, AkyMesiac, 1).AddMonths(1).AddDays(-1)
                     End If
                     tmpZostatok.ObdobieNazov = String.Format("{0} - {1}", tmpZostatok.Datum.Year.ToString, ObneDor.Fw.Base.PomocneFunkcie.NazovMesiacaSk(AkyMesiac))
                     'zastaviatlo ze objaev lsa chybejci mesiac
-                    If Not PrediducziZostatok Is Nothing Then
+                    If Not PredchadzajuciZostatok Is Nothing Then
                         ' A new row takes the running totals from its predecessor. Without one, it
                         ' starts from its own zero amounts.
-                        NapocitajSumy(tmpZostatok, PrediducziZostatok)
+                        NapocitajSumy(tmpZostatok, PredchadzajuciZostatok)
                     End If
                     ZaxCollectionZaznamyZostatky.Add(tmpZostatok)
 
-                    PrediducziZostatok = tmpZostatok
+                    PredchadzajuciZostatok = tmpZostatok
 
                 End If
 
                 'nacitat pridatnt mesiac do buduncosti a postupovat od uz nie Currena ale jeden nizsi mesia
                 'pridatnt mesiac do buduncosti 
                 'prejst cely zoznam zostatkov j epotebne vypocitat od posledne pridaneho zaznamu po posledny zaznam
-                Currendate = Currendate.AddMonths(1)
+                AktualnyMesiac = AktualnyMesiac.AddMonths(1)
             End While
 
         End If '--vyplnany chybajuci
@@ -290,9 +286,9 @@ Public Class DatoveGeneracneFunkcie
             '--spociatok naplnenie sumariduzich datovych pol vo vsetkyh zostatkoch somozneie to prepisat na tabulku a jeden prikaz na vypnacitanie
             '--Pre kriok vsetky poloziek v zostatkoch spocitat v dennniku potom vyplnit 
             'Vynuluje hodnoty z prihod a vydaj a zostatok
-            PrediducziZostatok = Nothing
+            PredchadzajuciZostatok = Nothing
             If ZaxCollectionZaznamyZostatky.Count > 0 Then
-                Dim prvyzoznam As tDuZostatok = ZaxCollectionZaznamyZostatky.Object(0)
+                Dim prvyZostatok As tDuZostatok = ZaxCollectionZaznamyZostatky.Object(0)
                 ' All rows are zeroed before re-summing, so months without journal entries end at
                 ' zero instead of keeping stale sums.
                 For Each item As tDuZostatok In ZaxCollectionZaznamyZostatky
@@ -303,36 +299,36 @@ Public Class DatoveGeneracneFunkcie
                     item.ZostatokPrijem = 0
                 Next
 
-                Dim PolicePrepost As XPView = DajSumColection(UnitWork, Nothing)
-                For Each zaznam As ViewRecord In PolicePrepost
+                Dim Sumy As XPView = DajSumCollection(UnitWork, Nothing)
+                For Each zaznam As ViewRecord In Sumy
                     AkyMesiac = zaznam("Month")
-                    AkyRoak = zaznam("Year")
-                    KluccZoistatok = AkyRoak * 100 + AkyMesiac
+                    AkyRok = zaznam("Year")
+                    KlucZostatok = AkyRok * 100 + AkyMesiac
 
                     ' Every month returned by the view needs an existing balance row under its
                     ' key.
-                    tmpZostatok = UnitWork.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", KluccZoistatok))
+                    tmpZostatok = UnitWork.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", KlucZostatok))
                     tmpZostatok.Vydaj = zaznam("SumVydaj")
                     tmpZostatok.Prijem = zaznam("SumPrijem")
-                    NapocitajSumy(tmpZostatok, PrediducziZostatok)
+                    NapocitajSumy(tmpZostatok, PredchadzajuciZostatok)
                 Next
 
                 ' Running totals are rebuilt in date order from the first row onward.
-                PreratajZostatky(prvyzoznam)
+                PreratajZostatky(prvyZostatok)
             Else
-                Dim PolicePrepost As XPCollection = New XPCollection(UnitWork, GetType(tDuZostatok), False)
+                Dim NaZmazanie As XPCollection = New XPCollection(UnitWork, GetType(tDuZostatok), False)
                 ' Only the leading run of all-zero rows is collected. The first row with any
                 ' amount stops the scan, so later zero months are kept.
                 For Each tmpZostatok In ZaxCollectionZaznamyZostatky
                     If tmpZostatok.Prijem = 0 And tmpZostatok.Vydaj = 0 And tmpZostatok.Zostatok = 0 Then
-                        PolicePrepost.Add(tmpZostatok)
+                        NaZmazanie.Add(tmpZostatok)
                     Else
                         Exit For
                     End If
 
 
                 Next
-                UnitWork.Delete(PolicePrepost)
+                UnitWork.Delete(NaZmazanie)
 
             End If
 
@@ -366,43 +362,43 @@ Public Class DatoveGeneracneFunkcie
 
             Dim iMon As Integer = Polozka.Datum.Month
             Dim iYear As Integer = Polozka.Datum.Year
-            Dim Klucc As Integer = (iYear * 100) + iMon
-            Dim PredosyZostatok As tDuZostatok = Polozka._ZaznamZostatokPred
+            Dim Kluc As Integer = (iYear * 100) + iMon
+            Dim PredoslyZostatok As tDuZostatok = Polozka._ZaznamZostatokPred
             Dim NajdenyZostatok As tDuZostatok = Nothing
             'uprava preapsany zaznam
-            If Not PredosyZostatok Is Nothing Then
+            If Not PredoslyZostatok Is Nothing Then
                 ' The old contribution is removed first so that a changed amount or month is not
                 ' counted twice. Vydaj changed from 50 to 80 in the same month nets +30.
-                PredosyZostatok.Vydaj = PredosyZostatok.Vydaj - Polozka._vydajPred
-                PredosyZostatok.Prijem = PredosyZostatok.Prijem - Polozka._prijemPred
+                PredoslyZostatok.Vydaj = PredoslyZostatok.Vydaj - Polozka._vydajPred
+                PredoslyZostatok.Prijem = PredoslyZostatok.Prijem - Polozka._prijemPred
             End If
             If (Polozka.ZaznamZostatok Is Nothing) Then
-                NajdenyZostatok = VlastenUow.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", Klucc))
+                NajdenyZostatok = VlastenUow.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", Kluc))
             End If
 
             ' A missing month row triggers generation over a range widened to this entry's date,
             ' then the lookup is repeated.
             If NajdenyZostatok Is Nothing Then
                 DogenerujZostatky(VlastenUow.AplikaciaData, Polozka)
-                NajdenyZostatok = VlastenUow.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", Klucc))
+                NajdenyZostatok = VlastenUow.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", Kluc))
             End If
             If NajdenyZostatok Is Nothing Then Throw New Exception("Nenasiel som zostatok pre dane obdobie")
 
             Polozka.ZaznamZostatok = NajdenyZostatok
             ' Relinks when the linked row belongs to another month, for example after the entry's
             ' date changed.
-            If (Not Polozka.ZaznamZostatok.IDZostatku = Klucc) Then Polozka.ZaznamZostatok = VlastenUow.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", Klucc))
+            If (Not Polozka.ZaznamZostatok.IDZostatku = Kluc) Then Polozka.ZaznamZostatok = VlastenUow.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", Kluc))
 
             Polozka.ZaznamZostatok.Vydaj = Polozka.ZaznamZostatok.Vydaj + Polozka.Vydaj
             Polozka.ZaznamZostatok.Prijem = Polozka.ZaznamZostatok.Prijem + Polozka.Prijem
 
-            If PredosyZostatok Is Nothing Then
+            If PredoslyZostatok Is Nothing Then
                 PreratajZostatky(Polozka.ZaznamZostatok)
             Else
                 ' Recalculation starts from the earlier of the old and new month, because every
                 ' later running total shifts.
-                If Date.Compare(Polozka.ZaznamZostatok.Datum, PredosyZostatok.Datum) > 0 Then
-                    PreratajZostatky(PredosyZostatok)
+                If Date.Compare(Polozka.ZaznamZostatok.Datum, PredoslyZostatok.Datum) > 0 Then
+                    PreratajZostatky(PredoslyZostatok)
                 Else
                     PreratajZostatky(Polozka.ZaznamZostatok)
                 End If
@@ -420,16 +416,15 @@ Public Class DatoveGeneracneFunkcie
     Private Shared Sub PreratajZostatky(ByVal lDuZostatok As tDuZostatok)
         Dim ZaxCollectionZaznamyZostatky As XPCollection
         Dim sorting As New SortingCollection()
-        Dim PrediducziZostatok As tDuZostatok = Nothing
+        Dim PredchadzajuciZostatok As tDuZostatok = Nothing
         sorting.Add(New SortProperty("Datum", DevExpress.Xpo.DB.SortingDirection.Ascending))
-        ' The row's session has to be a UnitOfWorkDu for this cast.
-        ZaxCollectionZaznamyZostatky = New XPCollection(CType(lDuZostatok.Session, UnitOfWorkDu), GetType(tDuZostatok), CriteriaOperator.Parse("[Datum] >= ? ", lDuZostatok.Datum))
+        ZaxCollectionZaznamyZostatky = New XPCollection(lDuZostatok.Session, GetType(tDuZostatok), CriteriaOperator.Parse("[Datum] >= ? ", lDuZostatok.Datum))
         ZaxCollectionZaznamyZostatky.Sorting = sorting
 
-        PrediducziZostatok = lDuZostatok.Session.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", (CInt(lDuZostatok.Datum.AddMonths(-1).Year * 100) + lDuZostatok.Datum.AddMonths(-1).Month)))
+        PredchadzajuciZostatok = lDuZostatok.Session.FindObject(Of tDuZostatok)(CriteriaOperator.Parse("[IDZostatku] = ? ", lDuZostatok.Datum.AddMonths(-1).Year * 100 + lDuZostatok.Datum.AddMonths(-1).Month))
         For Each item As tDuZostatok In ZaxCollectionZaznamyZostatky
-            NapocitajSumy(item, PrediducziZostatok)
-            PrediducziZostatok = item
+            NapocitajSumy(item, PredchadzajuciZostatok)
+            PredchadzajuciZostatok = item
 
         Next
     End Sub
@@ -439,10 +434,10 @@ Public Class DatoveGeneracneFunkcie
     Public Shared Sub PrepocitajPozicky(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
         Dim UnitWork As New UnitOfWorkDu(lAplikaciaData)
 
-        Dim PolickyPoslkytnute As XPCollection
+        Dim Pozicky As XPCollection
 
-        PolickyPoslkytnute = New XPCollection(UnitWork, GetType(tDuPozicka))
-        For Each Pozicka As tDuPozicka In PolickyPoslkytnute
+        Pozicky = New XPCollection(UnitWork, GetType(tDuPozicka))
+        For Each Pozicka As tDuPozicka In Pozicky
             PrepocitajAktualnuPozicku(Pozicka, UnitWork)
 
         Next
@@ -512,16 +507,16 @@ Public Class DatoveGeneracneFunkcie
     Public Shared Sub AktualizujPozicku(ByVal Zaznam As tDuDennik)
         ' Vratit z povodneho minuly stav
         If Not Zaznam._PozickaPred Is Nothing Then
-            Dim Vydaj As Decimal = New Decimal
+            Dim Suma As Decimal
             ' Suma counts only outflows for a lent loan and only inflows for a borrowed one,
             ' matching the full recompute.
             If Zaznam._PozickaPred.Typ = AplikaciaWinDu.eTypPozicky.Poskytnutá Then
-                Vydaj = Zaznam._vydajPred
+                Suma = Zaznam._vydajPred
             Else
-                Vydaj = Zaznam._prijemPred
+                Suma = Zaznam._prijemPred
 
             End If
-            Zaznam._PozickaPred.Suma = Zaznam._PozickaPred.Suma - Vydaj
+            Zaznam._PozickaPred.Suma = Zaznam._PozickaPred.Suma - Suma
             If Zaznam._PozickaPred.Typ = AplikaciaWinDu.eTypPozicky.Prijatá Then
                 Zaznam._PozickaPred.Zostatok = Zaznam._PozickaPred.Zostatok + Zaznam._vydajPred - Zaznam._prijemPred
             Else
@@ -535,17 +530,17 @@ Public Class DatoveGeneracneFunkcie
         If Zaznam.Pozicka Is Nothing Then
 
         Else
-            Dim Vydaj As Decimal = New Decimal
+            Dim Suma As Decimal
             If Zaznam.Pozicka.Typ = AplikaciaWinDu.eTypPozicky.Poskytnutá Then
-                Vydaj = Zaznam.Vydaj
+                Suma = Zaznam.Vydaj
             Else
-                Vydaj = Zaznam.Prijem
+                Suma = Zaznam.Prijem
 
             End If
 
             ' Lent loan: Vydaj 200 adds 200 to Suma and 200 to Zostatok. Prijem 50 lowers Zostatok
             ' by 50.
-            Zaznam.Pozicka.Suma = Zaznam.Pozicka.Suma + Vydaj
+            Zaznam.Pozicka.Suma = Zaznam.Pozicka.Suma + Suma
             If Zaznam.Pozicka.Typ = AplikaciaWinDu.eTypPozicky.Prijatá Then
                 Zaznam.Pozicka.Zostatok = Zaznam.Pozicka.Zostatok - Zaznam.Vydaj + Zaznam.Prijem
             Else
