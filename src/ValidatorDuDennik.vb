@@ -109,12 +109,12 @@ Public Class ValidatorDuDennik
 
         Public Overrides Function Validacia(ByVal BussinessObjekt As ObneDor.Fw.Data.XPObjectObneDor) As Boolean
             SetTypChyby()
-            Dim lOdberatel As tDuDennik
-            lOdberatel = DirectCast(BussinessObjekt, tDuDennik)
+            Dim ltDuDennik As tDuDennik
+            ltDuDennik = DirectCast(BussinessObjekt, tDuDennik)
 
             ' A linked monthly payment returns False with the User3 marker, so such entries are
             ' flagged even though they are valid.
-            If lOdberatel.MesacnaPlatba IsNot Nothing Then
+            If ltDuDennik.MesacnaPlatba IsNot Nothing Then
                 Return False
             End If
 
@@ -138,14 +138,14 @@ Public Class ValidatorDuDennik
 
         Public Overrides Function Validacia(ByVal BussinessObjekt As ObneDor.Fw.Data.XPObjectObneDor) As Boolean
             SetTypChyby()
-            Dim lOdberatel As tDuDennik
-            lOdberatel = DirectCast(BussinessObjekt, tDuDennik)
+            Dim ltDuDennik As tDuDennik
+            ltDuDennik = DirectCast(BussinessObjekt, tDuDennik)
             'Kontrola vydaje ci nie je naplneny aj prijem
-            ValidatorDuDennik.KontrolaVydajPrijem(lOdberatel, Me)
+            ValidatorDuDennik.KontrolaVydajPrijem(ltDuDennik, Me)
 
             ' With both amounts filled, the Critical message set above is returned here. If the
             ' call moved before SetTypChyby, the reset would erase it.
-            If lOdberatel.Vydaj <> 0 Then
+            If ltDuDennik.Vydaj <> 0 Then
                 Return False
             End If
             Return True
@@ -168,13 +168,13 @@ Public Class ValidatorDuDennik
 
         Public Overrides Function Validacia(ByVal BussinessObjekt As ObneDor.Fw.Data.XPObjectObneDor) As Boolean
             SetTypChyby()
-            Dim lOdberatel As tDuDennik
-            lOdberatel = DirectCast(BussinessObjekt, tDuDennik)
+            Dim ltDuDennik As tDuDennik
+            ltDuDennik = DirectCast(BussinessObjekt, tDuDennik)
             'Kontrola prijmu ci nie je naplneny aj vydaj
-            ValidatorDuDennik.KontrolaVydajPrijem(lOdberatel, Me)
+            ValidatorDuDennik.KontrolaVydajPrijem(ltDuDennik, Me)
             ' Same order rule as the expense check: the combined check must follow SetTypChyby,
             ' and with both amounts filled this returns the Critical message.
-            If lOdberatel.Prijem <> 0 Then
+            If ltDuDennik.Prijem <> 0 Then
                 Return False
             End If
             Return True

@@ -29,19 +29,19 @@ Public Class ValidatorDuOpakovanaUdalost
             ' Resets to the default warning, because the previous call may have left the income or
             ' expense message.
             SetTypChyby()
-            Dim lOdberatel As tDuMesacnaPlatba
-            lOdberatel = DirectCast(BussinessObjekt, tDuMesacnaPlatba)
+            Dim ltDuMesacnaPlatba As tDuMesacnaPlatba
+            ltDuMesacnaPlatba = DirectCast(BussinessObjekt, tDuMesacnaPlatba)
             ' A zero sum returns with the default warning. Otherwise the message follows the
             ' payment type: User1 for income, User2 for expense.
-            If lOdberatel.Suma = 0 Then
+            If ltDuMesacnaPlatba.Suma = 0 Then
                 Return False
             End If
-            If lOdberatel.Typ = AplikaciaWinDu.eTypPlatby.Príjem Then
+            If ltDuMesacnaPlatba.Typ = AplikaciaWinDu.eTypPlatby.Príjem Then
                 Sprava = "Príjem"
                 TypChyby = DevExpress.XtraEditors.DXErrorProvider.ErrorType.User1
                 Return False
             End If
-            If lOdberatel.Typ = AplikaciaWinDu.eTypPlatby.Výdavok Then
+            If ltDuMesacnaPlatba.Typ = AplikaciaWinDu.eTypPlatby.Výdavok Then
                 Sprava = "Výdaj"
                 TypChyby = DevExpress.XtraEditors.DXErrorProvider.ErrorType.User2
                 Return False

@@ -66,12 +66,12 @@ Public Class ValidatorDuPozicka
 
         Public Overrides Function Validacia(ByVal BussinessObjekt As ObneDor.Fw.Data.XPObjectObneDor) As Boolean
             SetTypChyby()
-            Dim lOdberatel As tDuDennik
-            lOdberatel = DirectCast(BussinessObjekt, tDuDennik)
+            Dim ltDuDennik As tDuDennik
+            ltDuDennik = DirectCast(BussinessObjekt, tDuDennik)
 
             ' Any linked monthly payment returns False with the User3 marker. An entry without one
             ' passes.
-            If lOdberatel.MesacnaPlatba IsNot Nothing Then
+            If ltDuDennik.MesacnaPlatba IsNot Nothing Then
                 Return False
             End If
 
@@ -94,12 +94,12 @@ Public Class ValidatorDuPozicka
 
         Public Overrides Function Validacia(ByVal BussinessObjekt As ObneDor.Fw.Data.XPObjectObneDor) As Boolean
             SetTypChyby()
-            Dim lOdberatel As tDuDennik
-            lOdberatel = DirectCast(BussinessObjekt, tDuDennik)
+            Dim ltDuDennik As tDuDennik
+            ltDuDennik = DirectCast(BussinessObjekt, tDuDennik)
 
             ' A nonzero expense returns False with the User2 marker, and zero passes. Example:
             ' Vydaj = 12.50 reports "Výdavok".
-            If lOdberatel.Vydaj <> 0 Then
+            If ltDuDennik.Vydaj <> 0 Then
                 Return False
             End If
             Return True
@@ -122,10 +122,10 @@ Public Class ValidatorDuPozicka
 
         Public Overrides Function Validacia(ByVal BussinessObjekt As ObneDor.Fw.Data.XPObjectObneDor) As Boolean
             SetTypChyby()
-            Dim lOdberatel As tDuDennik
-            lOdberatel = DirectCast(BussinessObjekt, tDuDennik)
+            Dim ltDuDennik As tDuDennik
+            ltDuDennik = DirectCast(BussinessObjekt, tDuDennik)
             ' A nonzero income returns False with the User1 marker, and zero passes.
-            If lOdberatel.Prijem <> 0 Then
+            If ltDuDennik.Prijem <> 0 Then
                 Return False
             End If
             Return True

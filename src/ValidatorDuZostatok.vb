@@ -31,25 +31,25 @@ Public Class ValidatorDuZostatok
             ' Resets the message and type, because an earlier call may have left the values of
             ' another branch.
             SetTypChyby()
-            Dim lOdberatel As tDuZostatok
-            lOdberatel = DirectCast(BussinessObjekt, tDuZostatok)
+            Dim ltDuZostatok As tDuZostatok
+            ltDuZostatok = DirectCast(BussinessObjekt, tDuZostatok)
 
             ' Each sign of the balance returns False with its own message and type: zero gives
             ' Information, negative gives Warning, positive gives User1.
-            If lOdberatel.Zostatok = 0 Then
+            If ltDuZostatok.Zostatok = 0 Then
                 Sprava = "Zostatok nula"
                 TypChyby = DevExpress.XtraEditors.DXErrorProvider.ErrorType.Information
                 Return False
             End If
 
-            If lOdberatel.Zostatok < 0 Then
+            If ltDuZostatok.Zostatok < 0 Then
                 Sprava = "Zostatok v mínuse"
                 TypChyby = DevExpress.XtraEditors.DXErrorProvider.ErrorType.Warning
                 Return False
             End If
 
 
-            If lOdberatel.Zostatok > 0 Then
+            If ltDuZostatok.Zostatok > 0 Then
                 Sprava = "Zostatok v pluse"
                 TypChyby = DevExpress.XtraEditors.DXErrorProvider.ErrorType.User1
                 Return False
