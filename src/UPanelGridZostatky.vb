@@ -14,7 +14,7 @@ Partial Public Class UPanelGridZostatky
     End Sub
 
 
-    Private Sub DUupanelGrid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub UPanelGridZostatky_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Forcing initialization builds the designer bars first, so BarHlavny is ready for the
         ' insert at index 4.
         BarManagerGrid.ForceInitialize()
@@ -29,14 +29,11 @@ Partial Public Class UPanelGridZostatky
 
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handles the balance recalculation button.
-    ''' </summary>
-    Private Sub BarButtonItem2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
+    Private Sub BarButtonItemPrepZostatky_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
         DatoveGeneracneFunkcie.DogenerujZostatky(oAplikaciaData, Nothing, True)
     End Sub
 
-    Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItemPrepPozicky_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         DatoveGeneracneFunkcie.PrepocitajPozicky(oAplikaciaData)
     End Sub
 End Class

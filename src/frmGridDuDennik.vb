@@ -19,17 +19,17 @@ Public Class frmGridDuDennik
 
     End Sub
 
-    Private Sub frmGridDuZostataky_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmGridDuDennik_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Activated fires each time the form regains focus, including after an edit form closes,
         ' so the ledger reloads then.
         UPanelGridDuDennik.RefreshGrid()
     End Sub
 
-    Private Sub GridHS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGridDuDennik_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lUow As UnitOfWorkDu = New UnitOfWorkDu(AplikaciaData)
-        Dim ksfc As New XPServerCollectionSourceSun(lUow, GetType(tDuDennik))
+        Dim lDataSource As New XPServerCollectionSourceSun(lUow, GetType(tDuDennik))
         ' Semicolon-separated column list; dotted paths pull a property from a related object.
-        ksfc.DisplayablePropertiesSun = _
+        lDataSource.DisplayablePropertiesSun = _
 "Datum;" & _
 "Popis;" & _
 "Osoba.MenoPriezvisko;" & _
@@ -40,7 +40,7 @@ Public Class frmGridDuDennik
 "MesacnaPlatba.Popis;" & _
 "Ucet"
 
-        UPanelGridDuDennik.InitAsParent(ksfc, GetType(frmEditDuDennik), AplikaciaWin, False)
+        UPanelGridDuDennik.InitAsParent(lDataSource, GetType(frmEditDuDennik), AplikaciaWin, False)
 
         ' Both flags are set before InitAsChildPanel so the balances panel starts read-only.
         UPanelGridZostatky.ZakazEdit = True

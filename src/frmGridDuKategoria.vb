@@ -27,15 +27,15 @@ Public Class frmGridDuKategoria
     ''' <summary>
     ''' Both grids read through this one unit of work.
     ''' </summary>
-    Private Sub GridHS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGridDuKategoria_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim uow As UnitOfWorkDu = New UnitOfWorkDu(AplikaciaData)
-        Dim xds As XPServerCollectionSourceSun = New XPServerCollectionSourceSun(uow, GetType(tDuKategoria))
+        Dim lDataSource As XPServerCollectionSourceSun = New XPServerCollectionSourceSun(uow, GetType(tDuKategoria))
 
         ' Only the Nazov and Popis columns are shown in the category grid.
-        xds.DisplayablePropertiesSun = "Nazov;Popis"
+        lDataSource.DisplayablePropertiesSun = "Nazov;Popis"
 
-        UPanelGridDuHlavnaKategoria.InitAsParent(xds, GetType(frmEditDuHlavnaKategoria), AplikaciaWin, False)
+        UPanelGridDuHlavnaKategoria.InitAsParent(lDataSource, GetType(frmEditDuHlavnaKategoria), AplikaciaWin, False)
         ' Lists the selected category's subcategories through its PodKategorie property, so this
         ' runs after the parent panel is set up.
         UPanelGridPodKategorie.InitAsChildPanel(UPanelGridDuHlavnaKategoria, "PodKategorie", GetType(frmEditDuPodKategoria), AplikaciaWin, False)

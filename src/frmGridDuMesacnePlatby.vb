@@ -20,7 +20,7 @@ Public Class frmGridDuMesacnePlatby
 
     End Sub
 
-    Private Sub GridHS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGridDuMesacnePlatby_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A new unit of work is created on every load and backs the data source.
         Dim lUow As New UnitOfWorkDu(AplikaciaData)
         Dim lDataSource As New XPServerCollectionSourceSun(lUow, GetType(tDuMesacnaPlatba))

@@ -20,7 +20,7 @@ Public Class frmGridDuPozicka : Inherits ObneDor.Fw.Win.bXtraForm
         UPanelGridDuPozicka.RefreshGrid()
     End Sub
 
-    Private Sub GridHS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGridDuPozicka_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lUow As UnitOfWorkDu
         Dim lSource As XPServerCollectionSourceSun
 

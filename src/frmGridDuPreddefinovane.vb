@@ -16,14 +16,14 @@ Public Class frmGridDuPreddefinovane
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
     End Sub
-    Private Sub GridHS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmGridDuPreddefinovane_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Each load creates a new unit of work for this grid, so its data session is not shared
         ' with other open forms.
         Dim Uow As New UnitOfWorkDu(AplikaciaData)
-        Dim xpCollection As New XPServerCollectionSourceSun(Uow, GetType(tDuPreddefinovana))
+        Dim lDataSource As New XPServerCollectionSourceSun(Uow, GetType(tDuPreddefinovana))
 
         ' Rows open frmEditDuPreddefinovane; unlike the accounts grid, no displayable properties
         ' are set.
-        UPanelGridDuDennik.InitAsParent(xpCollection, GetType(frmEditDuPreddefinovane), AplikaciaWin, False)
+        UPanelGridDuDennik.InitAsParent(lDataSource, GetType(frmEditDuPreddefinovane), AplikaciaWin, False)
     End Sub
 End Class

@@ -16,15 +16,15 @@ Public Class frmGridDuUcet
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
     End Sub
-    Private Sub GridHS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmGridDuUcet_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim Uow As New UnitOfWorkDu(AplikaciaData)
-        Dim xpCollection As New XPServerCollectionSourceSun(Uow, GetType(tDuUcet))
+        Dim lDataSource As New XPServerCollectionSourceSun(Uow, GetType(tDuUcet))
         ' Semicolon-separated property names of tDuUcet; if a property is renamed, this string
         ' must change too, because the compiler does not check it.
-        xpCollection.DisplayablePropertiesSun = "Nazov;Popis"
+        lDataSource.DisplayablePropertiesSun = "Nazov;Popis"
 
         ' Rows open frmEditDuUcet for editing.
-        UPanelGridDuTypPlatby.InitAsParent(xpCollection, GetType(frmEditDuUcet), AplikaciaWin, False)
+        UPanelGridDuTypPlatby.InitAsParent(lDataSource, GetType(frmEditDuUcet), AplikaciaWin, False)
     End Sub
 
 End Class

@@ -12,14 +12,14 @@ Public Class frmGridDuZostatky
         InitializeComponent()
     End Sub
 
-    Private Sub frmGridDuZostataky_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmGridDuZostatky_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         ' Reloads balances on every activation, not just on load.
         Me.UPanelGridDuZostatky.RefreshGrid()
 
     End Sub
 
-    Private Sub GridHS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGridDuZostatky_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         AddHandler Me.UPanelGridDuZostatky.GridView.ColumnFilterChanged, AddressOf view_ColumnFilterChanged
 

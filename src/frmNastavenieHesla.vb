@@ -7,7 +7,7 @@ Public Class frmNastavenieHesla
         InitializeComponent()
     End Sub
 
-    Private Sub frmSkinGallery_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmNastavenieHesla_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         If String.IsNullOrEmpty(AplikaciaWin.AplikaciaData.AktualnyUzivatel.Heslo) Then
             'ak heslo nie je zadane, tak nemusi byt vyplnene
             lblPovodne.Enabled = False

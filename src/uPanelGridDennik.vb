@@ -6,13 +6,13 @@ Public Class uPanelGridDennik
         Me.RefreshGrid()
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
+    Private Sub BarButtonItemPrepZostatky_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
 
         Call DatoveGeneracneFunkcie.DogenerujZostatky(Me.oAplikaciaData, Nothing, True)
 
     End Sub
 
-    Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepPozicky.ItemClick
+    Private Sub BarButtonItemPrepPozicky_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepPozicky.ItemClick
         Call DatoveGeneracneFunkcie.PrepocitajPozicky(Me.oAplikaciaData)
     End Sub
 
