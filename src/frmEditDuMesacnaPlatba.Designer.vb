@@ -20,7 +20,7 @@ Partial Class frmEditDuMesacnaPlatba
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.BLayoutControl1 = New ObneDor.Fw.Win.bLayoutControl
-        Me.BGridLookUpEdit1 = New ObneDor.Fw.Win.bGridLookUpEdit
+        Me.BGridLookUpEditPozicka = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.GridView4 = New DevExpress.XtraGrid.Views.Grid.GridView
         Me.BLookUpEditTyp = New ObneDor.Fw.Win.bLookUpEdit
         Me.BSpinEditDenVMesiaci = New ObneDor.Fw.Win.bSpinEdit
@@ -33,7 +33,7 @@ Partial Class frmEditDuMesacnaPlatba
         Me.BGridLookUpEditTypPlatby = New ObneDor.Fw.Win.bGridLookUpEdit
         Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView
         Me.BGridLookUpEditRodinnyPrislusnik = New ObneDor.Fw.Win.bGridLookUpEdit
-        Me.BGridLookUpEdit1View = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.BGridLookUpEditPozickaView = New DevExpress.XtraGrid.Views.Grid.GridView
         Me.BTextEditPopis = New ObneDor.Fw.Win.bTextEdit
         Me.BDateEditPlatnostOd = New ObneDor.Fw.Win.bDateEdit
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
@@ -54,7 +54,7 @@ Partial Class frmEditDuMesacnaPlatba
         CType(Me.BarManagerEdit, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BLayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.BLayoutControl1.SuspendLayout()
-        CType(Me.BGridLookUpEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BGridLookUpEditPozicka.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView4, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BLookUpEditTyp.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BSpinEditDenVMesiaci.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -68,7 +68,7 @@ Partial Class frmEditDuMesacnaPlatba
         CType(Me.BGridLookUpEditTypPlatby.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BGridLookUpEditRodinnyPrislusnik.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.BGridLookUpEdit1View, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BGridLookUpEditPozickaView, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BTextEditPopis.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BDateEditPlatnostOd.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BDateEditPlatnostOd.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -101,7 +101,7 @@ Partial Class frmEditDuMesacnaPlatba
         '
         'BLayoutControl1
         '
-        Me.BLayoutControl1.Controls.Add(Me.BGridLookUpEdit1)
+        Me.BLayoutControl1.Controls.Add(Me.BGridLookUpEditPozicka)
         Me.BLayoutControl1.Controls.Add(Me.BLookUpEditTyp)
         Me.BLayoutControl1.Controls.Add(Me.BSpinEditDenVMesiaci)
         Me.BLayoutControl1.Controls.Add(Me.BDateEditPlatnostDo)
@@ -123,23 +123,23 @@ Partial Class frmEditDuMesacnaPlatba
         Me.BLayoutControl1.TabIndex = 4
         Me.BLayoutControl1.Text = "BLayoutControl1"
         '
-        'BGridLookUpEdit1
+        'BGridLookUpEditPozicka
         '
-        Me.BGridLookUpEdit1.EnterMoveNextControl = True
-        Me.BGridLookUpEdit1.Location = New System.Drawing.Point(273, 202)
-        Me.BGridLookUpEdit1.MenuManager = Me.BarManagerEdit
-        Me.BGridLookUpEdit1.Name = "BGridLookUpEdit1"
-        Me.BGridLookUpEdit1.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
-        Me.BGridLookUpEdit1.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
-        Me.BGridLookUpEdit1.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.BGridLookUpEdit1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton})
-        Me.BGridLookUpEdit1.Properties.ImmediatePopup = True
-        Me.BGridLookUpEdit1.Properties.NullText = "-"
-        Me.BGridLookUpEdit1.Properties.View = Me.GridView4
-        Me.BGridLookUpEdit1.Size = New System.Drawing.Size(133, 20)
-        Me.BGridLookUpEdit1.StyleController = Me.BLayoutControl1
-        Me.BGridLookUpEdit1.TabIndex = 15
-        Me.BGridLookUpEdit1.ToolTip = "Číselník - F3"
+        Me.BGridLookUpEditPozicka.EnterMoveNextControl = True
+        Me.BGridLookUpEditPozicka.Location = New System.Drawing.Point(273, 202)
+        Me.BGridLookUpEditPozicka.MenuManager = Me.BarManagerEdit
+        Me.BGridLookUpEditPozicka.Name = "BGridLookUpEditPozicka"
+        Me.BGridLookUpEditPozicka.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.BGridLookUpEditPozicka.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.BGridLookUpEditPozicka.Properties.AppearanceDisabled.Options.UseForeColor = True
+        Me.BGridLookUpEditPozicka.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton})
+        Me.BGridLookUpEditPozicka.Properties.ImmediatePopup = True
+        Me.BGridLookUpEditPozicka.Properties.NullText = "-"
+        Me.BGridLookUpEditPozicka.Properties.View = Me.GridView4
+        Me.BGridLookUpEditPozicka.Size = New System.Drawing.Size(133, 20)
+        Me.BGridLookUpEditPozicka.StyleController = Me.BLayoutControl1
+        Me.BGridLookUpEditPozicka.TabIndex = 15
+        Me.BGridLookUpEditPozicka.ToolTip = "Číselník - F3"
         '
         'GridView4
         '
@@ -294,18 +294,18 @@ Partial Class frmEditDuMesacnaPlatba
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton})
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.ImmediatePopup = True
         Me.BGridLookUpEditRodinnyPrislusnik.Properties.NullText = "-"
-        Me.BGridLookUpEditRodinnyPrislusnik.Properties.View = Me.BGridLookUpEdit1View
+        Me.BGridLookUpEditRodinnyPrislusnik.Properties.View = Me.BGridLookUpEditPozickaView
         Me.BGridLookUpEditRodinnyPrislusnik.Size = New System.Drawing.Size(133, 20)
         Me.BGridLookUpEditRodinnyPrislusnik.StyleController = Me.BLayoutControl1
         Me.BGridLookUpEditRodinnyPrislusnik.TabIndex = 6
         Me.BGridLookUpEditRodinnyPrislusnik.ToolTip = "Číselník - F3"
         '
-        'BGridLookUpEdit1View
+        'BGridLookUpEditPozickaView
         '
-        Me.BGridLookUpEdit1View.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
-        Me.BGridLookUpEdit1View.Name = "BGridLookUpEdit1View"
-        Me.BGridLookUpEdit1View.OptionsSelection.EnableAppearanceFocusedCell = False
-        Me.BGridLookUpEdit1View.OptionsView.ShowGroupPanel = False
+        Me.BGridLookUpEditPozickaView.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+        Me.BGridLookUpEditPozickaView.Name = "BGridLookUpEditPozickaView"
+        Me.BGridLookUpEditPozickaView.OptionsSelection.EnableAppearanceFocusedCell = False
+        Me.BGridLookUpEditPozickaView.OptionsView.ShowGroupPanel = False
         '
         'BTextEditPopis
         '
@@ -498,7 +498,7 @@ Partial Class frmEditDuMesacnaPlatba
         '
         'LayoutControlItem10
         '
-        Me.LayoutControlItem10.Control = Me.BGridLookUpEdit1
+        Me.LayoutControlItem10.Control = Me.BGridLookUpEditPozicka
         Me.LayoutControlItem10.CustomizationFormText = "Pozicka"
         Me.LayoutControlItem10.Location = New System.Drawing.Point(198, 197)
         Me.LayoutControlItem10.Name = "LayoutControlItem10"
@@ -520,7 +520,7 @@ Partial Class frmEditDuMesacnaPlatba
         CType(Me.BarManagerEdit, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BLayoutControl1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.BLayoutControl1.ResumeLayout(False)
-        CType(Me.BGridLookUpEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BGridLookUpEditPozicka.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GridView4, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BLookUpEditTyp.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BSpinEditDenVMesiaci.Properties, System.ComponentModel.ISupportInitialize).EndInit()
@@ -534,7 +534,7 @@ Partial Class frmEditDuMesacnaPlatba
         CType(Me.BGridLookUpEditTypPlatby.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BGridLookUpEditRodinnyPrislusnik.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BGridLookUpEdit1View, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BGridLookUpEditPozickaView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BTextEditPopis.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BDateEditPlatnostOd.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BDateEditPlatnostOd.Properties, System.ComponentModel.ISupportInitialize).EndInit()
@@ -570,7 +570,7 @@ Partial Class frmEditDuMesacnaPlatba
     Friend WithEvents BGridLookUpEditTypPlatby As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents BGridLookUpEditRodinnyPrislusnik As ObneDor.Fw.Win.bGridLookUpEdit
-    Friend WithEvents BGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BGridLookUpEditPozickaView As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
@@ -584,7 +584,7 @@ Partial Class frmEditDuMesacnaPlatba
     Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents BLookUpEditTyp As ObneDor.Fw.Win.bLookUpEdit
     Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents BGridLookUpEdit1 As ObneDor.Fw.Win.bGridLookUpEdit
+    Friend WithEvents BGridLookUpEditPozicka As ObneDor.Fw.Win.bGridLookUpEdit
     Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup

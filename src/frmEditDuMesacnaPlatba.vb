@@ -27,24 +27,24 @@ Public Class frmEditDuMesacnaPlatba
     ''' </summary>
     Private Sub InitProperties()
         'Field bindings
-        Call BindXpoTextEdit(CType(Me.BDateEditPlatnostOd, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.PlatnostOd.PropertyName)
-        Call BindXpoTextEdit(CType(Me.BDateEditPlatnostDo, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.PlatnostDo.PropertyName)
-        Call BindXpoTextEdit(CType(Me.BTextEditPopis, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.Popis.PropertyName)
-        Call BindXpoTextEdit(CType(Me.BCalcEditSuma, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.Suma.PropertyName)
-        Call BindXpoTextEdit(CType(Me.BSpinEditDenVMesiaci, DevExpress.XtraEditors.TextEdit), tDuMesacnaPlatba.Fields.DenVMesiaci.PropertyName)
+        Call BindXpoTextEdit(Me.BDateEditPlatnostOd, tDuMesacnaPlatba.Fields.PlatnostOd.PropertyName)
+        Call BindXpoTextEdit(Me.BDateEditPlatnostDo, tDuMesacnaPlatba.Fields.PlatnostDo.PropertyName)
+        Call BindXpoTextEdit(Me.BTextEditPopis, tDuMesacnaPlatba.Fields.Popis.PropertyName)
+        Call BindXpoTextEdit(Me.BCalcEditSuma, tDuMesacnaPlatba.Fields.Suma.PropertyName)
+        Call BindXpoTextEdit(Me.BSpinEditDenVMesiaci, tDuMesacnaPlatba.Fields.DenVMesiaci.PropertyName)
 
         'Enum lookup
-        Call BindEnumLookup(CType(BLookUpEditTyp, DevExpress.XtraEditors.LookUpEdit), GetType(eTypPlatby), tDuMesacnaPlatba.Fields.Typ.PropertyName)
+        Call BindEnumLookup(BLookUpEditTyp, GetType(eTypPlatby), tDuMesacnaPlatba.Fields.Typ.PropertyName)
 
         'GridLookUp
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditRodinnyPrislusnik, DevExpress.XtraEditors.GridLookUpEdit), "MenoPriezvisko", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuOsoba)), BindProperty(tDuMesacnaPlatba.Fields.RodinnyPrislusnik), New String() {"Meno", "Priezvisko"})
+        Me.BindXpoGridLookup(Me.BGridLookUpEditRodinnyPrislusnik, "MenoPriezvisko", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuOsoba)), BindProperty(tDuMesacnaPlatba.Fields.RodinnyPrislusnik), New String() {"Meno", "Priezvisko"})
         ' This editor holds the account (Ucet); the payment type is the enum lookup
         ' BLookUpEditTyp.
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditTypPlatby, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuUcet)), BindProperty(tDuMesacnaPlatba.Fields.Ucet), New String() {"Nazov"})
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditHlavnaKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuKategoria)), BindProperty(tDuMesacnaPlatba.Fields.HlavnaKategoria), New String() {"Nazov"})
+        Me.BindXpoGridLookup(Me.BGridLookUpEditTypPlatby, "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuUcet)), BindProperty(tDuMesacnaPlatba.Fields.Ucet), New String() {"Nazov"})
+        Me.BindXpoGridLookup(Me.BGridLookUpEditHlavnaKategoria, "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuKategoria)), BindProperty(tDuMesacnaPlatba.Fields.HlavnaKategoria), New String() {"Nazov"})
         ' Starts with every subcategory; the main-category handler below narrows it.
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEditPodKategoria, DevExpress.XtraEditors.GridLookUpEdit), "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPodKategoria)), BindProperty(tDuMesacnaPlatba.Fields.PodKategoria), New String() {"Nazov"})
-        Me.BindXpoGridLookup(CType(Me.BGridLookUpEdit1, DevExpress.XtraEditors.GridLookUpEdit), "Slovom", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPozicka)), BindProperty(tDuMesacnaPlatba.Fields.Pozicka), New String() {"Nazov", "Komu", "Suma", "Typ"})
+        Me.BindXpoGridLookup(Me.BGridLookUpEditPodKategoria, "Nazov", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPodKategoria)), BindProperty(tDuMesacnaPlatba.Fields.PodKategoria), New String() {"Nazov"})
+        Me.BindXpoGridLookup(Me.BGridLookUpEditPozicka, "Slovom", New ObneDor.Fw.Data.XPServerCollectionSourceSun(EditUnitOfWork, GetType(tDuPozicka)), BindProperty(tDuMesacnaPlatba.Fields.Pozicka), New String() {"Nazov", "Komu", "Suma", "Typ"})
 
         'Panels
         Call InitPanels()

@@ -28,7 +28,7 @@ Partial Class frmEditDuPozicka
         Me.BTextEditKomu = New ObneDor.Fw.Win.bTextEdit
         Me.BTextEditNazov = New ObneDor.Fw.Win.bTextEdit
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup
-        Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem
+        Me.LayoutControlItemKomu = New DevExpress.XtraLayout.LayoutControlItem
         Me.LayoutControlItem6 = New DevExpress.XtraLayout.LayoutControlItem
         Me.LayoutControlItem5 = New DevExpress.XtraLayout.LayoutControlItem
         Me.LayoutControlItem4 = New DevExpress.XtraLayout.LayoutControlItem
@@ -49,7 +49,7 @@ Partial Class frmEditDuPozicka
         CType(Me.BTextEditKomu.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BTextEditNazov.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItemKomu, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -201,7 +201,7 @@ Partial Class frmEditDuPozicka
         Me.LayoutControlGroup1.CustomizationFormText = "Root"
         Me.LayoutControlGroup1.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
         Me.LayoutControlGroup1.GroupBordersVisible = False
-        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem2, Me.LayoutControlItem6, Me.LayoutControlItem5, Me.LayoutControlItem4, Me.LayoutControlItem7, Me.LayoutControlItem3, Me.LayoutControlGroup2})
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItemKomu, Me.LayoutControlItem6, Me.LayoutControlItem5, Me.LayoutControlItem4, Me.LayoutControlItem7, Me.LayoutControlItem3, Me.LayoutControlGroup2})
         Me.LayoutControlGroup1.Location = New System.Drawing.Point(0, 0)
         Me.LayoutControlGroup1.Name = "Root"
         Me.LayoutControlGroup1.OptionsItemText.TextToControlDistance = 5
@@ -209,16 +209,16 @@ Partial Class frmEditDuPozicka
         Me.LayoutControlGroup1.Text = "Root"
         Me.LayoutControlGroup1.TextVisible = False
         '
-        'LayoutControlItem2
+        'LayoutControlItemKomu
         '
-        Me.LayoutControlItem2.Control = Me.BTextEditKomu
-        Me.LayoutControlItem2.CustomizationFormText = "Popis-názov"
-        Me.LayoutControlItem2.Location = New System.Drawing.Point(195, 77)
-        Me.LayoutControlItem2.Name = "LayoutControlItem2"
-        Me.LayoutControlItem2.Size = New System.Drawing.Size(192, 30)
-        Me.LayoutControlItem2.Text = "Od koho"
-        Me.LayoutControlItem2.TextSize = New System.Drawing.Size(44, 13)
-        Me.LayoutControlItem2.TextToControlDistance = 5
+        Me.LayoutControlItemKomu.Control = Me.BTextEditKomu
+        Me.LayoutControlItemKomu.CustomizationFormText = "Popis-názov"
+        Me.LayoutControlItemKomu.Location = New System.Drawing.Point(195, 77)
+        Me.LayoutControlItemKomu.Name = "LayoutControlItemKomu"
+        Me.LayoutControlItemKomu.Size = New System.Drawing.Size(192, 30)
+        Me.LayoutControlItemKomu.Text = "Od koho"
+        Me.LayoutControlItemKomu.TextSize = New System.Drawing.Size(44, 13)
+        Me.LayoutControlItemKomu.TextToControlDistance = 5
         '
         'LayoutControlItem6
         '
@@ -322,7 +322,7 @@ Partial Class frmEditDuPozicka
         CType(Me.BTextEditKomu.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BTextEditNazov.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItemKomu, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).EndInit()
@@ -338,7 +338,7 @@ Partial Class frmEditDuPozicka
     Friend WithEvents BTextEditKomu As ObneDor.Fw.Win.bTextEdit
     Friend WithEvents BTextEditNazov As ObneDor.Fw.Win.bTextEdit
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItemKomu As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents BDateEditKoniec As ObneDor.Fw.Win.bDateEdit
     Friend WithEvents BDateEditZaciatok As ObneDor.Fw.Win.bDateEdit
     Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem

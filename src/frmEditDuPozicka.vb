@@ -48,9 +48,9 @@ Public Class frmEditDuPozicka
     Private Sub NastavTexty()
         ' Every type except Poskytnutá gets "Od koho".
         If BLookUpEditTyp.EditValue = AplikaciaWinDu.eTypPozicky.Poskytnutá Then
-            LayoutControlItem2.Text = "Komu"
+            LayoutControlItemKomu.Text = "Komu"
         Else
-            LayoutControlItem2.Text = "Od koho"
+            LayoutControlItemKomu.Text = "Od koho"
         End If
     End Sub
     '--------------------------------------------------------------------------------------------------

@@ -25,7 +25,7 @@ Partial Class uPanelGridPozicky
         Me.BarButtonItemPrepPozicky = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem1 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItemTlacPoziciek = New DevExpress.XtraBars.BarButtonItem()
-        Me.BarButtonItem2 = New DevExpress.XtraBars.BarButtonItem()
+        Me.BarButtonItemKnihaPoziciek = New DevExpress.XtraBars.BarButtonItem()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BarManagerGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -46,7 +46,7 @@ Partial Class uPanelGridPozicky
         'BarManagerGrid
         '
         Me.BarManagerGrid.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.Bar1})
-        Me.BarManagerGrid.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItemGenOpakUdal, Me.BarButtonItem1, Me.BarButtonItemPrepZostatky, Me.BarButtonItemPrepPozicky, Me.BarButtonItemTlacPoziciek, Me.BarButtonItem2})
+        Me.BarManagerGrid.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItemGenOpakUdal, Me.BarButtonItem1, Me.BarButtonItemPrepZostatky, Me.BarButtonItemPrepPozicky, Me.BarButtonItemTlacPoziciek, Me.BarButtonItemKnihaPoziciek})
         Me.BarManagerGrid.MaxItemId = 32
         '
         'BarHlavny
@@ -68,7 +68,7 @@ Partial Class uPanelGridPozicky
         '
         'BarSubItemTlac
         '
-        Me.BarSubItemTlac.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem2)})
+        Me.BarSubItemTlac.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemKnihaPoziciek)})
         '
         'Bar1
         '
@@ -115,11 +115,11 @@ Partial Class uPanelGridPozicky
         Me.BarButtonItemTlacPoziciek.Id = 30
         Me.BarButtonItemTlacPoziciek.Name = "BarButtonItemTlacPoziciek"
         '
-        'BarButtonItem2
+        'BarButtonItemKnihaPoziciek
         '
-        Me.BarButtonItem2.Caption = "Kniha pôžičiek"
-        Me.BarButtonItem2.Id = 31
-        Me.BarButtonItem2.Name = "BarButtonItem2"
+        Me.BarButtonItemKnihaPoziciek.Caption = "Kniha pôžičiek"
+        Me.BarButtonItemKnihaPoziciek.Id = 31
+        Me.BarButtonItemKnihaPoziciek.Name = "BarButtonItemKnihaPoziciek"
         '
         'uPanelGridPozicky
         '
@@ -139,5 +139,5 @@ Partial Class uPanelGridPozicky
     Friend WithEvents BarButtonItemPrepZostatky As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents BarButtonItemPrepPozicky As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents BarButtonItemTlacPoziciek As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItemKnihaPoziciek As DevExpress.XtraBars.BarButtonItem
 End Class

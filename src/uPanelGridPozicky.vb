@@ -14,7 +14,7 @@ Partial Public Class uPanelGridPozicky
     End Sub
 
 
-    Private Sub DUupanelGrid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub uPanelGridPozicky_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Forcing initialization builds the designer bars first, so BarHlavny and its links exist
         ' before the insert at index 4.
         BarManagerGrid.ForceInitialize()
@@ -27,19 +27,16 @@ Partial Public Class uPanelGridPozicky
         Link.BeginGroup = True
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handles the balance recalculation button.
-    ''' </summary>
-    Private Sub BarButtonItem2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
+    Private Sub BarButtonItemPrepZostatky_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepZostatky.ItemClick
         DatoveGeneracneFunkcie.DogenerujZostatky(oAplikaciaData, Nothing, True)
     End Sub
 
-    Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepPozicky.ItemClick
+    Private Sub BarButtonItemPrepPozicky_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemPrepPozicky.ItemClick
         DatoveGeneracneFunkcie.PrepocitajPozicky(oAplikaciaData)
         RefreshGrid()
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem2.ItemClick
+    Private Sub BarButtonItemKnihaPoziciek_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemKnihaPoziciek.ItemClick
         ' ParentForm must be set, so the panel has to sit on a form before the preview opens.
         Dim rep As New ReportPrehladBase(AplikaciaWin.MainForm, Nothing, Me, "rptPozicky", Name, ParentForm.Name)
         rep.ShowPreviewReport()

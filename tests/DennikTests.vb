@@ -167,7 +167,7 @@ Public Class DennikTests
                                   f.BTextEditPopis.EditValue = "Od brata"
                                   f.BCalcEditPrijem.EditValue = 500D
                                   VOkne(Of frmEditDuPozicka)(Sub(p)
-                                                                 Assert.Equal({"Od brata", "Prijatá", "Od koho"}, {CStr(p.BTextEditNazov.EditValue), p.BLookUpEditTyp.EditValue.ToString(), p.LayoutControlItem2.Text})
+                                                                 Assert.Equal({"Od brata", "Prijatá", "Od koho"}, {CStr(p.BTextEditNazov.EditValue), p.BLookUpEditTyp.EditValue.ToString(), p.LayoutControlItemKomu.Text})
                                                                  Assert.Equal(New Date(2026, 10, 5), p.BDateEditZaciatok.EditValue)
                                                                  p.BTextEditKomu.EditValue = "Brat"
                                                                  Stlac(p, "Uložiť")
@@ -210,7 +210,7 @@ Public Class DennikTests
                                   f.BTextEditPopis.EditValue = "Pre suseda"
                                   f.BCalcEditVydaj.EditValue = 100D
                                   VOkne(Of frmEditDuPozicka)(Sub(p)
-                                                                 Assert.Equal({"Poskytnutá", "Komu"}, {p.BLookUpEditTyp.EditValue.ToString(), p.LayoutControlItem2.Text})
+                                                                 Assert.Equal({"Poskytnutá", "Komu"}, {p.BLookUpEditTyp.EditValue.ToString(), p.LayoutControlItemKomu.Text})
                                                                  Stlac(p, "Zrušiť")
                                                              End Sub, Sub() StlacVEditore(f.BLookUpEditXnoPozicka, "Nový záznam"))
                                   Assert.Null(f.BLookUpEditXnoPozicka.EditValue)

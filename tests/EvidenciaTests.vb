@@ -34,9 +34,9 @@ Public Class EvidenciaTests
                                   f.BTextEditNazov.EditValue = "Jano"
                                   f.BTextEditKomu.EditValue = "Ján"
                                   CiselnikyTests.Vyber(f.BLookUpEditTyp, "Poskytnutá")
-                                  Assert.Equal("Komu", f.LayoutControlItem2.Text)
+                                  Assert.Equal("Komu", f.LayoutControlItemKomu.Text)
                                   CiselnikyTests.Vyber(f.BLookUpEditTyp, "Prijatá")
-                                  Assert.Equal("Od koho", f.LayoutControlItem2.Text)
+                                  Assert.Equal("Od koho", f.LayoutControlItemKomu.Text)
                                   CiselnikyTests.Vyber(f.BLookUpEditTyp, "Poskytnutá")
                                   f.BDateEditZaciatok.EditValue = Nothing
                                   Assert.Contains("Dátum pôžičky musí byť zadaný", Assert.Single(Spravy(Sub() Stlac(f, "Uložiť"))))
@@ -51,7 +51,7 @@ Public Class EvidenciaTests
                           lPanel.GridView.FocusedRowHandle = Riadky(lPanel).IndexOf(lJano)
                           Assert.Equal(0, lOkno.UPanelGridDennik.GridView.RowCount)
                           SOknom(Of frmEditDuPozicka)(Sub(f)
-                                                          Assert.Equal("Komu", f.LayoutControlItem2.Text)
+                                                          Assert.Equal("Komu", f.LayoutControlItemKomu.Text)
                                                           Stlac(f, "Zrušiť")
                                                       End Sub, Sub() Klikni(lPanel, "Opraviť"))
 
@@ -98,7 +98,7 @@ Public Class EvidenciaTests
                                   CiselnikyTests.Vyber(f.BGridLookUpEditHlavnaKategoria, "Pôžičky a hypotéky")
                                   Assert.Equal({"Mesačná splátka"}, CiselnikyTests.Ponuka(f.BGridLookUpEditPodKategoria).Where(Function(t) t <> ""))
                                   CiselnikyTests.Vyber(f.BGridLookUpEditPodKategoria, "Mesačná splátka")
-                                  CiselnikyTests.Vyber(f.BGridLookUpEdit1, CiselnikyTests.Ponuka(f.BGridLookUpEdit1).Single(Function(t) t.StartsWith("Hypotéka")))
+                                  CiselnikyTests.Vyber(f.BGridLookUpEditPozicka, CiselnikyTests.Ponuka(f.BGridLookUpEditPozicka).Single(Function(t) t.StartsWith("Hypotéka")))
                                   Stlac(f, "Uložiť")
                               End Sub, Sub() Klikni(lPanel, "Nový"))
                           Dim lPlatba = Assert.IsType(Of tDuMesacnaPlatba)(Assert.Single(Riadky(lPanel)))
