@@ -144,7 +144,7 @@ Friend Class DatoveFunkcieDu
     Public Shared Sub VytvorOpakovanuAkciu(ByVal lAplikaciaData As ObneDor.Fw.Data.AplikaciaData)
         Dim vUoW As New UnitOfWorkDu(lAplikaciaData)
 
-        Dim vUdrzbovaciAid As Boolean = True
+        Dim vLenChybajuce As Boolean = True
 
         Dim lRiadok As tDuMesacnaPlatba
 
@@ -154,7 +154,7 @@ Friend Class DatoveFunkcieDu
         lRiadok = vUoW.FindObject(Of tDuMesacnaPlatba)(DevExpress.Data.Filtering.CriteriaOperator.Parse("[Popis] = ? ", "Vyplata"))
 
         If lRiadok Is Nothing Then
-            Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, vUdrzbovaciAid, {"Popis", "Suma"}, GetType(tDuMesacnaPlatba), vUoW)
+            Dim vTabulka As New ObneDor.Fw.Data.TabulkaCiselnika(lAplikaciaData, vLenChybajuce, {"Popis", "Suma"}, GetType(tDuMesacnaPlatba), vUoW)
 
             With vTabulka
                 ' Values follow the column order Popis, Suma. The amount is passed as text.

@@ -34,11 +34,7 @@ Public Class KonverziaV1
         ''' conversion run.
         ''' </summary>
         Public Overrides Function Konvertuj() As Boolean
-
-            Dim RetOK As Boolean = True
-
-
-            Return RetOK
+            Return True
 
         End Function
     End Class

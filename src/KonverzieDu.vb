@@ -1,19 +1,19 @@
 Imports ObneDor.Fw.Data
 
 ''' <summary>
-''' Upgrades the household data store to version INT_Constant and seeds its initial data.
+''' Upgrades the household data store to version INT_VerziaDat and seeds its initial data.
 ''' </summary>
 Public Class KonverzieDu
     Inherits Konverzie
 
-    Const INT_Constant As Integer = 3    ' tu bude toj konštanta pre verziu ulozisk a zaroven pocet konverzii
+    Const INT_VerziaDat As Integer = 3    ' tu bude toj konštanta pre verziu ulozisk a zaroven pocet konverzii
 
     Public Sub New(ByVal lAplikaciaData As AplikaciaData, ByVal PotrebnaVerzia As Integer)
-        MyBase.New(lAplikaciaData, INT_Constant)
+        MyBase.New(lAplikaciaData, INT_VerziaDat)
     End Sub
 
     Public Sub New(ByVal lAplikaciaData As AplikaciaData)
-        MyBase.New(lAplikaciaData, INT_Constant)
+        MyBase.New(lAplikaciaData, INT_VerziaDat)
     End Sub
 
     Public Overrides Sub CoVytvorPoradie()

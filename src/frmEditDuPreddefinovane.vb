@@ -14,9 +14,9 @@ Public Class frmEditDuPreddefinovane
         InitProperties()
     End Sub
 
-    Public ReadOnly Property EditObjectDennik() As tDuDennik
+    Public ReadOnly Property EditObjectPreddefinovana() As tDuPreddefinovana
         Get
-            Return CType(Me.EditObject, tDuDennik)
+            Return CType(Me.EditObject, tDuPreddefinovana)
         End Get
     End Property
 

@@ -380,9 +380,8 @@ Public Class frmMDI
         System.Windows.Forms.Application.DoEvents()
         Splash.Close()
 
-        ' Opacity runs from 0 to 1, and WinForms clamps larger values to 1, so 100 makes the
-        ' window fully opaque. This undoes the 0 set in the constructor.
-        Me.Opacity = 100
+        ' This undoes the 0 set in the constructor.
+        Me.Opacity = 1
     End Sub
 
     Public Sub New()

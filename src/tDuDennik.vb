@@ -221,7 +221,7 @@ Public Property PodKategoria() As tDuPodKategoria
 #End Region
 #End Region
 
-#Region "Dotacne hodnoty"
+#Region "Povodne hodnoty"
     ''' <summary>
     ''' These are the values as they were loaded from the database. They are not persisted. On a
     ''' new entry that was never loaded, they stay at their type defaults: zero, the minimum
@@ -266,7 +266,7 @@ Public Property PodKategoria() As tDuPodKategoria
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         If AutoOperacia = 0 Then
-            DatoveGeneracneFunkcie.ZapisujZostatky(CType(Session, UnitOfWorkDu), Me)
+            DatoveGeneracneFunkcie.ZapisujZostatky(Uow, Me)
             DatoveGeneracneFunkcie.AktualizujPozicku(Me)
         End If
     End Sub
