@@ -42,7 +42,7 @@ Partial Class frmMDI
         Me.BarButtonItemSystemKoniec = New DevExpress.XtraBars.BarButtonItem
         Me.BarSubItemVzhlad = New DevExpress.XtraBars.BarSubItem
         Me.BarButtonItemNastavenieHesla = New DevExpress.XtraBars.BarButtonItem
-        Me.BarButtonItem1 = New DevExpress.XtraBars.BarButtonItem
+        Me.BarButtonItemKontrolaAktualizacii = New DevExpress.XtraBars.BarButtonItem
         Me.BarButtonItemOAplikacii = New DevExpress.XtraBars.BarButtonItem
         Me.BarButtonItemSystemoveInformacie = New DevExpress.XtraBars.BarButtonItem
         Me.BarSubItemPomoc = New DevExpress.XtraBars.BarSubItem
@@ -91,7 +91,7 @@ Partial Class frmMDI
         Me.BarManager.DockControls.Add(Me.barDockControlLeft)
         Me.BarManager.DockControls.Add(Me.barDockControlRight)
         Me.BarManager.Form = Me
-        Me.BarManager.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarSubItemEvidencia, Me.BarSubItemPrehlady, Me.BarSubItemSystem, Me.BarButtonItemSystemKoniec, Me.BarButtonItemEvidenciaDennik, Me.BarSubItemCiselniky, Me.BarButtonItemCiselnikyRodinnyPrislusnici, Me.BarButtonItemCiselnikyKategoriePohybov, Me.BarButtonItemCiselnikyTypyPlatieb, Me.BarButtonItemCiselnikyOpakovaneUdalosti, Me.BarButtonItemEvidenciaZostatky, Me.BarButtonItemEvidenciaPozickyPrijate, Me.BarButtonItemEvidenciaPozickyPoskytnute, Me.BarButtonItemEvidenciaPozicky, Me.BarSubItemVzhlad, Me.BarButtonItemOAplikacii, Me.BarButtonItemSystemoveInformacie, Me.BarSubItemPomoc, Me.BarButtonItemVzdialenaPomoc, Me.BarMdiChildrenListItemOkna, Me.BarButtonItemPrehladyPrijmy, Me.BarStaticItemDatabase, Me.BarStaticItemVerzia, Me.BarButtonItemCiselnikyPreddefinovane, Me.BarButtonItemPrehladyVydavky, Me.BarButtonItem1, Me.BarButtonItemNastavenieHesla, Me.BarButtonItemHelp})
+        Me.BarManager.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarSubItemEvidencia, Me.BarSubItemPrehlady, Me.BarSubItemSystem, Me.BarButtonItemSystemKoniec, Me.BarButtonItemEvidenciaDennik, Me.BarSubItemCiselniky, Me.BarButtonItemCiselnikyRodinnyPrislusnici, Me.BarButtonItemCiselnikyKategoriePohybov, Me.BarButtonItemCiselnikyTypyPlatieb, Me.BarButtonItemCiselnikyOpakovaneUdalosti, Me.BarButtonItemEvidenciaZostatky, Me.BarButtonItemEvidenciaPozickyPrijate, Me.BarButtonItemEvidenciaPozickyPoskytnute, Me.BarButtonItemEvidenciaPozicky, Me.BarSubItemVzhlad, Me.BarButtonItemOAplikacii, Me.BarButtonItemSystemoveInformacie, Me.BarSubItemPomoc, Me.BarButtonItemVzdialenaPomoc, Me.BarMdiChildrenListItemOkna, Me.BarButtonItemPrehladyPrijmy, Me.BarStaticItemDatabase, Me.BarStaticItemVerzia, Me.BarButtonItemCiselnikyPreddefinovane, Me.BarButtonItemPrehladyVydavky, Me.BarButtonItemKontrolaAktualizacii, Me.BarButtonItemNastavenieHesla, Me.BarButtonItemHelp})
         Me.BarManager.MainMenu = Me.Bar2
         Me.BarManager.MaxItemId = 30
         Me.BarManager.StatusBar = Me.Bar3
@@ -211,7 +211,7 @@ Partial Class frmMDI
         '
         Me.BarSubItemSystem.Caption = "Systém"
         Me.BarSubItemSystem.Id = 2
-        Me.BarSubItemSystem.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemSystemKoniec), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItemVzhlad, True), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemNastavenieHesla, True), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemOAplikacii), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemSystemoveInformacie)})
+        Me.BarSubItemSystem.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemSystemKoniec), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItemVzhlad, True), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemNastavenieHesla, True), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemKontrolaAktualizacii), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemOAplikacii), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItemSystemoveInformacie)})
         Me.BarSubItemSystem.Name = "BarSubItemSystem"
         '
         'BarButtonItemSystemKoniec
@@ -235,12 +235,12 @@ Partial Class frmMDI
         Me.BarButtonItemNastavenieHesla.Id = 28
         Me.BarButtonItemNastavenieHesla.Name = "BarButtonItemNastavenieHesla"
         '
-        'BarButtonItem1
+        'BarButtonItemKontrolaAktualizacii
         '
-        Me.BarButtonItem1.Caption = "Kontrola aktualizácií"
-        Me.BarButtonItem1.Glyph = My.Resources.Resources.State_Validation_Valid
-        Me.BarButtonItem1.Id = 27
-        Me.BarButtonItem1.Name = "BarButtonItem1"
+        Me.BarButtonItemKontrolaAktualizacii.Caption = "Kontrola aktualizácií"
+        Me.BarButtonItemKontrolaAktualizacii.Glyph = My.Resources.Resources.State_Validation_Valid
+        Me.BarButtonItemKontrolaAktualizacii.Id = 27
+        Me.BarButtonItemKontrolaAktualizacii.Name = "BarButtonItemKontrolaAktualizacii"
         '
         'BarButtonItemOAplikacii
         '
@@ -559,7 +559,7 @@ Partial Class frmMDI
     Friend WithEvents NavBarItemPreddefinovane As DevExpress.XtraNavBar.NavBarItem
     Friend WithEvents BarButtonItemCiselnikyPreddefinovane As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents BarButtonItemPrehladyVydavky As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItemKontrolaAktualizacii As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents NavBarItemVydavky As DevExpress.XtraNavBar.NavBarItem
     Friend WithEvents NavBarItemPrijmy As DevExpress.XtraNavBar.NavBarItem
     Friend WithEvents NavBarItemKontrolaAktualizacii As DevExpress.XtraNavBar.NavBarItem

@@ -166,8 +166,8 @@ Public Class frmMDI
 
     Private Sub SpustVzhlad()
 
-        Dim tVzhladii As New frmSkinGallery
-        tVzhladii.ShowDialog()
+        Dim tVzhlad As New frmSkinGallery
+        tVzhlad.ShowDialog()
 
     End Sub
 
@@ -447,7 +447,7 @@ Public Class frmMDI
         Call Me.SpustKontrolaVerziezWebu()
     End Sub
 
-    Private Sub BarButtonItem1_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
+    Private Sub BarButtonItemKontrolaAktualizacii_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemKontrolaAktualizacii.ItemClick
         Call Me.SpustKontrolaVerziezWebu()
     End Sub
 
