@@ -112,7 +112,7 @@ Public Class frmEditDuDennik
         MyBase.FormLoad()
     End Sub
 
-    Private Sub BGridLookUpEditOpakovanaUdalost_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BLookUpEditXnoPreddefinovana.EditValueChanged
+    Private Sub BLookUpEditXnoPreddefinovana_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BLookUpEditXnoPreddefinovana.EditValueChanged
         Dim Pred As tDuPreddefinovana
         ' Templates only fill new records; when editing an existing one, choosing a template
         ' changes nothing.
